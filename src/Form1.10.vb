@@ -104,7 +104,7 @@ Partial Public Class Form1
             ' Particles are spawned only while the ship's BonBon_Cnt is 10 to 40. Any particle
             ' that leaves the field in that window is respawned at the ship.
             If ch_Jiki1_1_BonBon_Cnt >= 10 And ch_Jiki1_1_BonBon_Cnt <= 40 Then
-                If ch_Jiki1_1_Bakuhatuen1_1_0_active(no) = 0 And ch_Jiki1_1_Active >= 2 Then
+                If ch_Jiki1_1_Bakuhatuen1_1_0_active(no) = 0 And ch_Jiki1_1_Active >= 1 Then
                     ch_Jiki1_1_Bakuhatuen1_1_0_x(no) = ch_Jiki1_1_Px + 60
                     ch_Jiki1_1_Bakuhatuen1_1_0_y(no) = ch_Jiki1_1_Py + 25
                     ch_Jiki1_1_Bakuhatuen1_1_0_dx(no) = Rnd.Next(ch_Teki1_1_Bakuhatuen1_1_0_MAX) + Rnd.Next(ch_Teki1_1_Bakuhatuen1_1_0_MAX) + 8
@@ -215,7 +215,7 @@ Partial Public Class Form1
                                     GraphicsUnit.Pixel)
                             End With
                         End If
-                        If no >= 98 And no <= 109 Then
+                        If no >= 97 And no <= 109 Then
                             With Graphics.FromImage(CanvasWork)
                                 .DrawImage(PicZbak5bb.Image, _
                                     New Rectangle(New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(no) - 30, ch_Jiki1_1_Bakuhatuen1_1_0_y(no) - 30), New Size(60, 60)), _

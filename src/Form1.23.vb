@@ -137,7 +137,7 @@ Partial Public Class Form1
                         Dim g2 As Graphics = Graphics.FromImage(CanvasWork)
                         g2.Transform = matrix2
                         If i >= 34 And i <= 38 Then
-                            g2.DrawImage(PicSt3_S03_Robo0_2_Val00.Image, New Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_U_V1_Val3_0_0_x(i, j) - 23), CInt(ch_Teki1_1_U_V1_Val3_0_0_y(i, j) - 9)), New System.Drawing.Size(46, 18)), New Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(46, 18)), GraphicsUnit.Pixel)
+                            g2.DrawImage(PicSt3_S03_Robo0_2_Val01.Image, New Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_U_V1_Val3_0_0_x(i, j) - 23), CInt(ch_Teki1_1_U_V1_Val3_0_0_y(i, j) - 9)), New System.Drawing.Size(46, 18)), New Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(46, 18)), GraphicsUnit.Pixel)
                         End If
                     End If
                     j += 1
@@ -381,7 +381,7 @@ Partial Public Class Form1
                         g.Transform = matrix1
                         ' The height comes from ch_Back4_0_0_O_B00_MAX for both the source and the
                         ' destination rectangles, so the sprite is not scaled.
-                        g.DrawImage(PicZak3y_Val05.Image, New Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_D_V1_Val0_0_0_x(i, j) - 19), CInt(ch_Teki1_1_D_V1_Val0_0_0_y(i, j) - 6)), New System.Drawing.Size(38, ch_Back4_0_0_O_B00_MAX)), New Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(38, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                        g.DrawImage(PicZak3y_Val06.Image, New Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_D_V1_Val0_0_0_x(i, j) - 19), CInt(ch_Teki1_1_D_V1_Val0_0_0_y(i, j) - 6)), New System.Drawing.Size(38, ch_Back4_0_0_O_B00_MAX)), New Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(38, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
                     End If
                     j += 1
                 Loop

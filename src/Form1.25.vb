@@ -420,7 +420,7 @@ Partial Public Class Form1
                     ' steering is limited to stages 1 to 7.
                     ch_Teki1_1_V3_Val0_0_0_x(i, j) += ch_Teki1_1_V3_Val0_0_0_dx(i, j) * Math.Cos(ch_Teki1_1_V3_Val0_0_0_dr(i, j))
                     ch_Teki1_1_V3_Val0_0_0_y(i, j) += ch_Teki1_1_V3_Val0_0_0_dy(i, j) * Math.Sin(ch_Teki1_1_V3_Val0_0_0_dr(i, j))
-                    ' Bounds are wider than the other wave's, most of all in y (-600 to 1320), so
+                    ' Bounds are wider than the screen, most of all in y (-600 to 1320), so
                     ' curving shots travel further off the visible area before being parked.
                     If ch_Teki1_1_V3_Val0_0_0_x(i, j) <= -60 Or ch_Teki1_1_V3_Val0_0_0_x(i, j) >= 1340 Or ch_Teki1_1_V3_Val0_0_0_y(i, j) <= -600 Or ch_Teki1_1_V3_Val0_0_0_y(i, j) >= 1320 Then
                         ch_Teki1_1_V3_Val0_0_0_x(i, j) = 3830

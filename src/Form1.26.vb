@@ -265,10 +265,10 @@ Partial Public Class Form1
                     ' Each axis has its own speed; Put sets both to 15.
                     ch_Teki1_1_V3_Val1_0_0_x(i, j) += ch_Teki1_1_V3_Val1_0_0_dx(i, j) * Math.Cos(ch_Teki1_1_V3_Val1_0_0_dr(i, j))
                     ch_Teki1_1_V3_Val1_0_0_y(i, j) += ch_Teki1_1_V3_Val1_0_0_dy(i, j) * Math.Sin(ch_Teki1_1_V3_Val1_0_0_dr(i, j))
-                    ' The cull bounds are x at or below -60 or at or above 1240 (300*4+40), and y
-                    ' at or below -600 or at or above 1220 (300*4+20). dr and drt are not cleared
-                    ' here; Put resets them before the slot is reused.
-                    If ch_Teki1_1_V3_Val1_0_0_x(i, j) <= -60 Or ch_Teki1_1_V3_Val1_0_0_x(i, j) >= 300 * 4 + 40 Or ch_Teki1_1_V3_Val1_0_0_y(i, j) <= -600 Or ch_Teki1_1_V3_Val1_0_0_y(i, j) >= 300 * 4 + 20 Then
+                    ' The cull bounds are x at or below -60 or at or above 1340, and y at or below
+                    ' -600 or at or above 1320. dr and drt are not cleared here; Put resets them
+                    ' before the slot is reused.
+                    If ch_Teki1_1_V3_Val1_0_0_x(i, j) <= -60 Or ch_Teki1_1_V3_Val1_0_0_x(i, j) >= 1340 Or ch_Teki1_1_V3_Val1_0_0_y(i, j) <= -600 Or ch_Teki1_1_V3_Val1_0_0_y(i, j) >= 1320 Then
                         ch_Teki1_1_V3_Val1_0_0_x(i, j) = 3830
                         ch_Teki1_1_V3_Val1_0_0_y(i, j) = 355
                         ch_Teki1_1_V3_Val1_0_0_dx(i, j) = 0

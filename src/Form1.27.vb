@@ -329,7 +329,7 @@ Partial Public Class Form1
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = mat
                         If ie0 = 28 Then
-                            g.DrawImage(PicSt3_Sfs1_4_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(ie0, ie1) - 27), CInt(ch_Teki1_1_V5_Val0_0_0_y(ie0, ie1) - 9)), New Size(54, 18)), New Rectangle(New Point(0, 0), New Size(54, 18)), GraphicsUnit.Pixel)
+                            g.DrawImage(PicSt3_Sfs1_4_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(ie0, ie1) - 27), CInt(ch_Teki1_1_V5_Val0_0_0_y(ie0, ie1) - 9)), New Size(54, 18)), New Rectangle(New Point(0, 0), New Size(54, 18)), GraphicsUnit.Pixel)
                         End If
                         If ie0 = 29 Or ie0 = 30 Then
                             g.DrawImage(PicSt3_Sfs1_1_Op1_1_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(ie0, ie1) - 30), CInt(ch_Teki1_1_V5_Val0_0_0_y(ie0, ie1) - 9)), New Size(60, 18)), New Rectangle(New Point(0, 0), New Size(60, 18)), GraphicsUnit.Pixel)

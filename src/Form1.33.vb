@@ -142,13 +142,13 @@ Partial Public Class Form1
                     Dim grap As Graphics
                     grap = Graphics.FromImage(CanvasWork)
                     ' Ship 1 sits at Px - 174 and Py + 160*i - 45 and jitters by -19 to +19 px. It
-                    ' is drawn 360 by 120 while jittering and 422 by 114 otherwise.
+                    ' is drawn 360 by 120.
                     grap.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 31 + 34 + Rnd.Next(20) - Rnd.Next(20), ch_StaffRoll1_1_Py + (160 * i) - 54 + 6 + 3 + Rnd.Next(20) - Rnd.Next(20), 360, 120)
 
                 Else
                     Dim grap As Graphics
                     grap = Graphics.FromImage(CanvasWork)
-                    grap.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 31 + 34, ch_StaffRoll1_1_Py + (160 * i) - 54 + 6 + 3, 360 + 62, 120 - 6)
+                    grap.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 31 + 34, ch_StaffRoll1_1_Py + (160 * i) - 54 + 6 + 3, 360, 120)
                 End If
             Next
         End If

@@ -72,8 +72,8 @@ Partial Public Class Form1
                 ' shows as negative. For example, m_Score = 3000 shows row 08 as -500.
                 Graphics.FromImage(CanvasWork).DrawString("Sc-No-01 : " + Str(m_Score), drawFont, drawBrush, drawPoint)
                 Dim drawPoint02 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 61), 179)
-                ' In the first two columns each row is 500 below the one above it. Row 02 is
-                ' m_Score - 500, and row 20 is m_Score - 9500.
+                ' Each row is 500 below the one above it. Row 02 is m_Score - 500, and row 30
+                ' is m_Score - 14500.
                 Graphics.FromImage(CanvasWork).DrawString("Sc-No-02 : " + Str((m_Score - 500)), drawFont, drawBrush, drawPoint02)
                 Dim drawPoint03 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 61), 229)
                 Graphics.FromImage(CanvasWork).DrawString("Sc-No-03 : " + Str((m_Score - 1000)), drawFont, drawBrush, drawPoint03)
@@ -116,25 +116,25 @@ Partial Public Class Form1
                 ' Rows 21 to 30 use the third column, at base+861 for the text, with the same Y
                 ' values as the other columns.
                 Dim drawPoint21 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 800 + 61), 129)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-21 : " + Str((m_Score - 5000)), drawFont, drawBrush, drawPoint21)
+                Graphics.FromImage(CanvasWork).DrawString("Sc-No-21 : " + Str((m_Score - 10000)), drawFont, drawBrush, drawPoint21)
                 Dim drawPoint22 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 800 + 61), 179)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-22 : " + Str((m_Score - 5500)), drawFont, drawBrush, drawPoint22)
+                Graphics.FromImage(CanvasWork).DrawString("Sc-No-22 : " + Str((m_Score - 10500)), drawFont, drawBrush, drawPoint22)
                 Dim drawPoint23 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 800 + 61), 229)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-23 : " + Str((m_Score - 6000)), drawFont, drawBrush, drawPoint23)
+                Graphics.FromImage(CanvasWork).DrawString("Sc-No-23 : " + Str((m_Score - 11000)), drawFont, drawBrush, drawPoint23)
                 Dim drawPoint24 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 800 + 61), 279)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-24 : " + Str((m_Score - 6500)), drawFont, drawBrush, drawPoint24)
+                Graphics.FromImage(CanvasWork).DrawString("Sc-No-24 : " + Str((m_Score - 11500)), drawFont, drawBrush, drawPoint24)
                 Dim drawPoint25 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 800 + 61), 329)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-25 : " + Str((m_Score - 7000)), drawFont, drawBrush, drawPoint25)
+                Graphics.FromImage(CanvasWork).DrawString("Sc-No-25 : " + Str((m_Score - 12000)), drawFont, drawBrush, drawPoint25)
                 Dim drawPoint26 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 800 + 61), 379)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-26 : " + Str((m_Score - 7500)), drawFont, drawBrush, drawPoint26)
+                Graphics.FromImage(CanvasWork).DrawString("Sc-No-26 : " + Str((m_Score - 12500)), drawFont, drawBrush, drawPoint26)
                 Dim drawPoint27 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 800 + 61), 429)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-27 : " + Str((m_Score - 8000)), drawFont, drawBrush, drawPoint27)
+                Graphics.FromImage(CanvasWork).DrawString("Sc-No-27 : " + Str((m_Score - 13000)), drawFont, drawBrush, drawPoint27)
                 Dim drawPoint28 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 800 + 61), 479)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-28 : " + Str((m_Score - 8500)), drawFont, drawBrush, drawPoint28)
+                Graphics.FromImage(CanvasWork).DrawString("Sc-No-28 : " + Str((m_Score - 13500)), drawFont, drawBrush, drawPoint28)
                 Dim drawPoint29 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 800 + 61), 529)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-29 : " + Str((m_Score - 9000)), drawFont, drawBrush, drawPoint29)
+                Graphics.FromImage(CanvasWork).DrawString("Sc-No-29 : " + Str((m_Score - 14000)), drawFont, drawBrush, drawPoint29)
                 Dim drawPoint30 As Point = New Point(((1389 - (6 * (m_GameTime - Suu7001))) + 800 + 61), 579)
-                Graphics.FromImage(CanvasWork).DrawString("Sc-No-30 : " + Str((m_Score - 9500)), drawFont, drawBrush, drawPoint30)
+                Graphics.FromImage(CanvasWork).DrawString("Sc-No-30 : " + Str((m_Score - 14500)), drawFont, drawBrush, drawPoint30)
                 ' The ship artwork is 270x600 at base+1200, Y = 60, drawn after the text. Its
                 ' right edge is at base+1470. At the last tick (base = -1611) that is -141, so the
                 ' whole banner has left the canvas's left edge by then. Only m_Jiki_No 1, 2 or 3

@@ -103,7 +103,7 @@ Partial Public Class Form1
                     ' Same layout as ship 1, only recoloured.
                     System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(DrawPen, 70, 80 + Offset_2, CInt(70 + 50 * Cos(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))), CInt(80 + Offset_2 + 50 * Sin(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))))
                     Poi1 = New Font("Geneva", 12, FontStyle.Bold)
-                    Poi2 = New SolidBrush(Color.Cyan)
+                    Poi2 = New SolidBrush(Color.OrangeRed)
                     Poi3 = New Point(130, 50 + Offset_2)
                     System.Drawing.Graphics.FromImage(CanvasWork).DrawString("JIKI LIFE", Poi1, Poi2, Poi3)
                     Poi4 = New Pen(Color.DarkOrange, 16)

@@ -116,7 +116,7 @@ Partial Public Class Form1
                 D2_1D = 1
             Case Keys.W
 
-                D2_1D = 1
+                D2_1D = 0
             Case Keys.E
 
                 m_Lock_Mk = 1
@@ -823,7 +823,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub GageToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GageToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles GageToolStripMenuItem.Click
 
         ' F1 and F2 set m_Gage_On without updating this check.
         If GageToolStripMenuItem.Checked = True Then
@@ -835,7 +835,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ScoreToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ScoreToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ScoreToolStripMenuItem.Click
 
         ' F5 and F6 set m_Score_On without updating this check.
         If ScoreToolStripMenuItem.Checked = True Then
@@ -847,7 +847,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub JikiSuuGageToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub JikiSuuGageToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles JikiSuuGageToolStripMenuItem.Click
 
         ' F3 and F4 set m_Jiki_Suu_Gage_On without updating this check.
         If JikiSuuGageToolStripMenuItem.Checked = True Then

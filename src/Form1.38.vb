@@ -21,7 +21,7 @@ Partial Public Class Form1
         If Not StopToolStripMenuItem.Checked Then Timer1.Enabled = True
     End Sub
 
-    Private Sub StaffRollKazarigataToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub StaffRollKazarigataToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles StaffRollKazarigataToolStripMenuItem1.Click
         If StaffRollKazarigataToolStripMenuItem1.Checked Then m_Kz_Staff_Roll_On = 1
         If Not StaffRollKazarigataToolStripMenuItem1.Checked Then m_Kz_Staff_Roll_On = 0
     End Sub

@@ -355,6 +355,7 @@ Partial Class Form1
         ' 
         ' JikiSuu10ToolStripMenuItem
         ' 
+        JikiSuu10ToolStripMenuItem.CheckOnClick = True
         JikiSuu10ToolStripMenuItem.Name = "JikiSuu10ToolStripMenuItem"
         JikiSuu10ToolStripMenuItem.Size = New Size(176, 26)
         JikiSuu10ToolStripMenuItem.Text = "Jiki Suu 10"

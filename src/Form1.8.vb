@@ -402,10 +402,10 @@ Partial Public Class Form1
 
                 For si = 0 To ch_Teki1_1_MAX
                     ' The hit box reaches 90 pixels right of the shot's x and 10 pixels left of
-                    ' the enemy's x, and only enemies at x 580 or less count. Every enemy is
+                    ' the enemy's x, and only enemies at x 1310 or less count. Every enemy is
                     ' tested even after the shot is cleared, so one shot can score on several
                     ' overlapping enemies in one frame.
-                    If ch_Teki1_1_Px(si) <= 580 And
+                    If ch_Teki1_1_Px(si) <= 1310 And
                  ch_Jiki1_1_Shot1_1_Px(m_Suu) + 90 >= ch_Teki1_1_Px(si) - 10 And
                  ch_Jiki1_1_Shot1_1_Px(m_Suu) <= ch_Teki1_1_Px(si) + 30 And
                  ch_Jiki1_1_Shot1_1_Py(m_Suu) + 30 >= ch_Teki1_1_Py(si) And

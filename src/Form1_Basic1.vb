@@ -68,13 +68,13 @@ Partial Public Class Form1
                         ' swings through straight up and faces straight left (180°) by tick 17.
                         If ch_Teki1_1_Bw_U_V1_Val1_0_0_drt(Kazu0, ie1) >= 4 And ch_Teki1_1_Bw_U_V1_Val1_0_0_drt(Kazu0, ie1) <= 17 Then _
                           ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) -= Math.PI / 18 '10
-                        ' From tick 18 to 600 the heading drifts by only 0.4° a tick, 583 × 0.4 =
-                        ' 233.2° in total, so the path becomes a slow wide curve.
-                        If ch_Teki1_1_Bw_U_V1_Val1_0_0_drt(Kazu0, ie1) >= 18 And ch_Teki1_1_Bw_U_V1_Val1_0_0_drt(Kazu0, ie1) <= 600 Then _
+                        ' From tick 18 to 400 the heading drifts by only 0.4° a tick, 383 × 0.4 =
+                        ' 153.2° in total, so the path becomes a slow wide curve.
+                        If ch_Teki1_1_Bw_U_V1_Val1_0_0_drt(Kazu0, ie1) >= 18 And ch_Teki1_1_Bw_U_V1_Val1_0_0_drt(Kazu0, ie1) <= 400 Then _
                           ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) -= Math.PI / 450 '0.4
-                        ' At 601 the tick count restarts, so on the next frame the heading snaps
+                        ' At 401 the tick count restarts, so on the next frame the heading snaps
                         ' back to 320° and the turn sequence repeats.
-                        If ch_Teki1_1_Bw_U_V1_Val1_0_0_drt(Kazu0, ie1) >= 601 Then _
+                        If ch_Teki1_1_Bw_U_V1_Val1_0_0_drt(Kazu0, ie1) >= 401 Then _
                           ch_Teki1_1_Bw_U_V1_Val1_0_0_drt(Kazu0, ie1) = 0
                     End If
 
@@ -273,9 +273,8 @@ Partial Public Class Form1
                               ch_Teki1_1_Bw_U_V1_Val2_0_0_dr(Kazu0, ie1) = 8 * Math.PI / 4.5 '320
                             If ch_Teki1_1_Bw_U_V1_Val2_0_0_drt(Kazu0, ie1) >= 4 And ch_Teki1_1_Bw_U_V1_Val2_0_0_drt(Kazu0, ie1) <= 17 Then _
                               ch_Teki1_1_Bw_U_V1_Val2_0_0_dr(Kazu0, ie1) -= Math.PI / 18 '10
-                            ' Same turn as the first pattern, but the slow drift runs only to tick
-                            ' 400: 383 × 0.4 = 153.2°. After that the heading resets to 320°
-                            ' sooner.
+                            ' Same turn as the first pattern: the slow drift runs to tick 400,
+                            ' 383 × 0.4 = 153.2°, and then the heading resets to 320°.
                             If ch_Teki1_1_Bw_U_V1_Val2_0_0_drt(Kazu0, ie1) >= 18 And ch_Teki1_1_Bw_U_V1_Val2_0_0_drt(Kazu0, ie1) <= 400 Then _
                               ch_Teki1_1_Bw_U_V1_Val2_0_0_dr(Kazu0, ie1) -= Math.PI / 450 '0.4
                             If ch_Teki1_1_Bw_U_V1_Val2_0_0_drt(Kazu0, ie1) >= 401 Then _
