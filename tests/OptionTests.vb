@@ -52,6 +52,21 @@ Public Class OptionTests
     End Sub
 
     <Fact>
+    Public Sub FunctionAndLetterKeysSwitchTheirFlags()
+        Using g As New Game()
+            For Each pair In {Tuple.Create(Keys.F2, Keys.F1, "m_Gage_On"), Tuple.Create(Keys.F4, Keys.F3, "m_Jiki_Suu_Gage_On"),
+                              Tuple.Create(Keys.F6, Keys.F5, "m_Score_On"), Tuple.Create(Keys.F8, Keys.F7, "m_Filter_On"),
+                              Tuple.Create(Keys.T, Keys.Y, "m_Laser_On"), Tuple.Create(Keys.U, Keys.I, "m_SpeedUp_On"),
+                              Tuple.Create(Keys.E, Keys.R, "m_Lock_Mk")}
+                g.Press(pair.Item2)
+                Assert.Equal(0, g.Int(pair.Item3))
+                g.Press(pair.Item1)
+                Assert.Equal(1, g.Int(pair.Item3))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub QAndWSwitchTheSwingingShotOffsets()
         Using g As New Game()
             g.Press(Keys.W)

@@ -44,6 +44,34 @@ Public Class StageTests
     End Sub
 
     <Fact>
+    Public Sub ItemsOfAKilledEnemyHomeInScoreAndSpeedUpUntilIStopsIt()
+        Using g As New Game()
+            g.StartRun(2500)
+            g.SetValue("ch_Jiki1_1_Px", 100)
+            g.SetValue("ch_Jiki1_1_Py", 300)
+            g.Call("PutTeki1_1p", 20, 400, 320, 0, 0)
+            DirectCast(g.GetValue("ch_Teki1_1_BonBon"), Integer())(20) = 1
+            Dim ticks As Integer = 0
+            Do While g.Int("m_Itemusuu") = 0 AndAlso ticks < 150
+                g.Tick()
+                ticks += 1
+            Loop
+            Assert.True(g.Int("m_Itemusuu") > 0)
+            Assert.True(g.Int("ch_Item1_1_Jiki1_1_Speed") > 0)
+            Dim score As Integer = g.Int("m_Score_p1")
+
+            g.Press(Keys.I)
+            Dim picked As Integer = g.Int("m_Itemusuu")
+            Do While g.Int("m_Itemusuu") = picked AndAlso ticks < 300
+                g.Tick()
+                ticks += 1
+            Loop
+            Assert.Equal(0, g.Int("ch_Item1_1_Jiki1_1_Speed"))
+            Assert.True(g.Int("m_Score_p1") > score)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RobotShotNearTheRightEdgeLivesAndOnePastTheBoundIsRemoved()
         Using g As New Game()
             g.StartRun(7000)
