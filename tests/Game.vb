@@ -55,6 +55,14 @@ Public NotInheritable Class Game
         Next
     End Sub
 
+    ''' <summary>Ticks until the condition holds, at most the given number of ticks.</summary>
+    Public Sub TickUntil(ByVal condition As Func(Of Boolean), ByVal most As Integer)
+        For i As Integer = 1 To most
+            If condition() Then Return
+            Tick()
+        Next
+    End Sub
+
     ''' <summary>Starts a run the way Game_Loop0_0 does, then jumps the clock to the given time.</summary>
     Public Sub StartRun(ByVal time As Integer)
         SetValue("m_Back_No", 0)

@@ -28,11 +28,7 @@ Public Class StageTests
             g.Call("PutTeki1_1p", 20, 900, 320, 0, 0)
             g.Press(Keys.Space)
             Dim bonBon = DirectCast(g.GetValue("ch_Teki1_1_BonBon"), Integer())
-            Dim ticks As Integer = 0
-            Do While bonBon(20) = 0 AndAlso ticks < 60
-                g.Tick()
-                ticks += 1
-            Loop
+            g.TickUntil(Function() bonBon(20) = 1, 60)
             Assert.Equal(1, bonBon(20))
             Assert.True(g.Int("m_Score") > 0)
             g.Release(Keys.Space)
@@ -51,21 +47,14 @@ Public Class StageTests
             g.SetValue("ch_Jiki1_1_Py", 300)
             g.Call("PutTeki1_1p", 20, 400, 320, 0, 0)
             DirectCast(g.GetValue("ch_Teki1_1_BonBon"), Integer())(20) = 1
-            Dim ticks As Integer = 0
-            Do While g.Int("m_Itemusuu") = 0 AndAlso ticks < 150
-                g.Tick()
-                ticks += 1
-            Loop
+            g.TickUntil(Function() g.Int("m_Itemusuu") > 0, 150)
             Assert.True(g.Int("m_Itemusuu") > 0)
             Assert.True(g.Int("ch_Item1_1_Jiki1_1_Speed") > 0)
             Dim score As Integer = g.Int("m_Score_p1")
 
             g.Press(Keys.I)
             Dim picked As Integer = g.Int("m_Itemusuu")
-            Do While g.Int("m_Itemusuu") = picked AndAlso ticks < 300
-                g.Tick()
-                ticks += 1
-            Loop
+            g.TickUntil(Function() g.Int("m_Itemusuu") > picked, 150)
             Assert.Equal(0, g.Int("ch_Item1_1_Jiki1_1_Speed"))
             Assert.True(g.Int("m_Score_p1") > score)
         End Using
