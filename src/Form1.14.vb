@@ -68,6 +68,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DisplayTeki1_1_Bakuhatuen1_1_0(ByVal CanvasWork As System.Drawing.Bitmap)
+        Using CanvasGraphics As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
             For Kazu1 As Integer = 0 To ch_Teki1_1_Bakuhatuen1_1_0_MAX
                 If ch_Teki1_1_Bakuhatuen1_1_0_active(Kazu0, Kazu1) = 1 Then
@@ -80,25 +81,25 @@ Partial Public Class Form1
                             If Kazu1 >= 0 And Kazu1 <= 15 Then
                                 ' The destination is offset by half its size, so the sprite is
                                 ' centred on the piece's position.
-                                System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicZbak5b_y.Image, _
+                                CanvasGraphics.DrawImage(PicZbak5b_y.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 10, ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 10), New Size(20, 20)), New Rectangle(New Point(80, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             If Kazu1 >= 16 And Kazu1 <= 31 Then
-                                System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicZbak5b_y.Image, _
+                                CanvasGraphics.DrawImage(PicZbak5b_y.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 20, ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 20), New Size(40, 40)), New Rectangle(New Point(160, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             If Kazu1 >= 32 And Kazu1 <= 47 Then
-                                System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicZbak5b.Image, _
+                                CanvasGraphics.DrawImage(PicZbak5b.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 30, ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 30), New Size(60, 60)), New Rectangle(New Point(240, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             If Kazu1 >= 48 And Kazu1 <= 55 Then
-                                System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicZbak5b_y.Image, _
+                                CanvasGraphics.DrawImage(PicZbak5b_y.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40, ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40), New Size(80, 80)), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             ' The lower bound here is ch_Teki1_1_MAX, 56, so this last tier moves
                             ' if that enemy constant changes.
                             If Kazu1 >= ch_Teki1_1_MAX And Kazu1 <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
-                                System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicZbak5b.Image, _
+                                CanvasGraphics.DrawImage(PicZbak5b.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40, ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40), New Size(80, 80)), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                         End If
@@ -109,23 +110,23 @@ Partial Public Class Form1
                         ' px tier is drawn 20 by 20 at x - 10, y - 10.
                         If ch_Teki1_1_BonBon_Cnt(Kazu0) >= ch_Back4_0_0_O_B00_MAX And ch_Teki1_1_BonBon_Cnt(Kazu0) <= 22 Then
                             If Kazu1 >= 0 And Kazu1 <= 15 Then
-                                System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicZbak5b_y.Image, _
+                                CanvasGraphics.DrawImage(PicZbak5b_y.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 10 + (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 10 + (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX)), New Size(20 - 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), 20 - 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX))), New Rectangle(New Point(80, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             If Kazu1 >= 16 And Kazu1 <= 31 Then
-                                System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicZbak5b_y.Image, _
+                                CanvasGraphics.DrawImage(PicZbak5b_y.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 20 + 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 20 + 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX)), New Size(40 - 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), 40 - 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX))), New Rectangle(New Point(160, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             If Kazu1 >= 32 And Kazu1 <= 47 Then
-                                System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicZbak5b.Image, _
+                                CanvasGraphics.DrawImage(PicZbak5b.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 30 + 3 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 30 + 3 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX)), New Size(60 - 6 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), 60 - 6 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX))), New Rectangle(New Point(240, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             If Kazu1 >= 48 And Kazu1 <= 55 Then
-                                System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicZbak5b_y.Image, _
+                                CanvasGraphics.DrawImage(PicZbak5b_y.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX)), New Size(80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), 80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX))), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             If Kazu1 >= ch_Teki1_1_MAX And Kazu1 <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
-                                System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicZbak5b.Image, _
+                                CanvasGraphics.DrawImage(PicZbak5b.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX)), New Size(80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), 80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX))), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                         End If
@@ -134,6 +135,7 @@ Partial Public Class Form1
                 End If
             Next Kazu1
         Next Kazu0
+        End Using
     End Sub
 
     ''' <summary>
