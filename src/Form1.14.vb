@@ -256,12 +256,12 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Rings fire only while m_Back_No is 1, and only for enemies 0-30, 34-45 and 56. Each call
+    ''' Rings fire only while m_Back_No is 1 to 7, and only for enemies 0-30, 34-45 and 56. Each call
     ''' advances the enemy's counter. Rings go out at counts 10, 15, 30, 35, 50 and 55, as pairs 5
     ''' calls apart.
     ''' </summary>
     Private Sub SetTeki1_1_V18_108_En_C_Val0_0_0(ByVal Kazu0 As Integer)
-        If m_Back_No = 1 And m_Back_No <= 7 And (Kazu0 >= 0 And Kazu0 <= 30 Or Kazu0 >= 34 And Kazu0 <= 45 Or Kazu0 = ch_Teki1_1_MAX) Then
+        If m_Back_No >= 1 And m_Back_No <= 7 And (Kazu0 >= 0 And Kazu0 <= 30 Or Kazu0 >= 34 And Kazu0 <= 45 Or Kazu0 = ch_Teki1_1_MAX) Then
             ch_Teki1_1_V18_108_En_C_Val0_0_0_cnt(Kazu0) += 1
             If ch_Teki1_1_V18_108_En_C_Val0_0_0_cnt(Kazu0) = 10 Then
                 For Kazu1 As Integer = 0 To 17

@@ -73,6 +73,8 @@ Partial Public Class Form1
                                          New System.Drawing.Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(46, 22)), _
                                          System.Drawing.GraphicsUnit.Pixel)
                         End If
+                        gr.Dispose()
+                        matrix.Dispose()
 
                     End If
                 Next
@@ -106,6 +108,8 @@ Partial Public Class Form1
                                 New System.Drawing.Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(46, 16)), _
                                 System.Drawing.GraphicsUnit.Pixel)
                         End If
+                        gr.Dispose()
+                        matrix.Dispose()
 
                     End If
                 Next
@@ -126,6 +130,8 @@ Partial Public Class Form1
                             New System.Drawing.Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_x(i, j) - 23), CInt(ch_Teki1_1_V18_108_En_C_Val0_0_0_y(i, j) - 7)), New System.Drawing.Size(46, 14)), _
                             New System.Drawing.Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(46, 14)), _
                             System.Drawing.GraphicsUnit.Pixel)
+                        gr.Dispose()
+                        matrix.Dispose()
 
                     End If
                 Next
@@ -233,7 +239,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub SetTeki1_1_V18_108_En_T_Val0_0_0(ByVal Kazu0 As Integer)
 
-        If m_Back_No = 1 And m_Back_No <= 7 Then
+        If m_Back_No >= 1 And m_Back_No <= 7 Then
             ' And binds tighter than Or, so this reads: 28, or 31 to 33, or the last enemy.
             If Kazu0 = 28 Or 31 <= Kazu0 And Kazu0 <= 33 Or Kazu0 = ch_Teki1_1_MAX Then
                 ch_Teki1_1_V18_108_En_T_Val0_0_0_cnt(Kazu0) += 1
@@ -368,6 +374,8 @@ Partial Public Class Form1
                                          New System.Drawing.Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(42, 18)), _
                                          System.Drawing.GraphicsUnit.Pixel)
                         End If
+                        gr.Dispose()
+                        matrix.Dispose()
 
                     End If
                 Next
@@ -389,6 +397,8 @@ Partial Public Class Form1
                                          New System.Drawing.Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(42, 18)), _
                                          System.Drawing.GraphicsUnit.Pixel)
                         End If
+                        gr.Dispose()
+                        matrix.Dispose()
 
                     End If
                 Next
@@ -409,6 +419,8 @@ Partial Public Class Form1
                                      New System.Drawing.Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_V18_108_En_T_Val0_0_0_x(i, j) - 26), CInt(ch_Teki1_1_V18_108_En_T_Val0_0_0_y(i, j) - 10)), New System.Drawing.Size(52, 20)), _
                                      New System.Drawing.Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(52, 20)), _
                                      System.Drawing.GraphicsUnit.Pixel)
+                        gr.Dispose()
+                        matrix.Dispose()
 
                     End If
                 Next

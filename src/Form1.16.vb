@@ -71,9 +71,9 @@ Partial Public Class Form1
     End Sub
     Private Sub SetTeki1_1_V18_108_En_T_Val1_0_0(ByVal Kazu0 As Integer)
 
-        ' Firing runs only when m_Back_No is exactly 1 and Kazu0 is ch_Teki1_1_MAX. Any other
+        ' Firing runs only when m_Back_No is 1 to 7 and Kazu0 is ch_Teki1_1_MAX. Any other
         ' enemy index or background leaves the counter unchanged.
-        If m_Back_No = 1 And m_Back_No <= 7 And Kazu0 = ch_Teki1_1_MAX Then
+        If m_Back_No >= 1 And m_Back_No <= 7 And Kazu0 = ch_Teki1_1_MAX Then
 
             ch_Teki1_1_V18_108_En_T_Val1_0_0_cnt(Kazu0) += 1
 
@@ -266,7 +266,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub SetTeki1_1_V18_108_En_T_Val2_0_0(ByVal Kazu0 As Integer)
 
-        If m_Back_No = 1 And m_Back_No <= 7 And Kazu0 = ch_Teki1_1_MAX Then
+        If m_Back_No >= 1 And m_Back_No <= 7 And Kazu0 = ch_Teki1_1_MAX Then
 
             ch_Teki1_1_V18_108_En_T_Val2_0_0_cnt(Kazu0) += 1
 
@@ -425,7 +425,7 @@ Partial Public Class Form1
     End Sub
     Private Sub SetTeki1_1_V18_108_En_T_Val3_0_0(ByVal Kazu0 As Integer)
 
-        If m_Back_No = 1 And m_Back_No <= 7 And Kazu0 = ch_Teki1_1_MAX Then
+        If m_Back_No >= 1 And m_Back_No <= 7 And Kazu0 = ch_Teki1_1_MAX Then
 
             ch_Teki1_1_V18_108_En_T_Val3_0_0_cnt(Kazu0) += 1
 
