@@ -191,6 +191,8 @@ Partial Public Class Form1
                         ' Subtracting half the 54×20 size centres the sprite on the bullet's
                         ' position, so the rotation pivot is the sprite's middle.
                         G.DrawImage(PicSt3_Fbs0_4_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V18_108_En_T_Val1_0_0_x(I, J) - 54 / 2, ch_Teki1_1_V18_108_En_T_Val1_0_0_y(I, J) - 20 / 2), New Size(54, 20)), New Rectangle(0, 0, 54, 20), GraphicsUnit.Pixel)
+                        G.Dispose()
+                        Ijk.Dispose()
                     End If
                 Next
             Next
@@ -358,6 +360,8 @@ Partial Public Class Form1
                         G.Transform = Ijk
                         ' The second emitter uses a 52×18 sprite, again centred on the bullet.
                         G.DrawImage(PicSt3_J03_Robo00_Val08.Image, New Rectangle(New Point(ch_Teki1_1_V18_108_En_T_Val2_0_0_x(I, J) - 52 / 2, ch_Teki1_1_V18_108_En_T_Val2_0_0_y(I, J) - 18 / 2), New Size(52, 18)), New Rectangle(0, 0, 52, 18), GraphicsUnit.Pixel)
+                        G.Dispose()
+                        Ijk.Dispose()
                     End If
                 Next
             Next
