@@ -60,6 +60,8 @@ Partial Public Class Form1
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = tf
                         g.DrawImage(PicSt3_J03_Robo00_Val11.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V18_108_En_T_Val3_0_0_x(Kazu_No, i) - 48 / 2), CInt(ch_Teki1_1_V18_108_En_T_Val3_0_0_y(Kazu_No, i) - 16 / 2)), New Size(48, 16)), New Rectangle(New Point(0, 0), New Size(48, 16)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        tf.Dispose()
                     End If
                 Next i
             Next Kazu_No
@@ -289,6 +291,8 @@ Partial Public Class Form1
                         If Kazu_No = 20 Or Kazu_No = 21 Then
                             g.DrawImage(PicSt3_Sfs0_0_Op0_0_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i) - 46 / 2), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i) - 16 / 2)), New Size(46, 16)), New Rectangle(New Point(0, 0), New Size(46, 16)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        tf.Dispose()
                     End If
                 Next i
             Next Kazu_No
@@ -305,6 +309,8 @@ Partial Public Class Form1
                         If Kazu_No = 29 Or Kazu_No = 30 Then
                             g.DrawImage(PicSt3_Sfs1_0_Op1_0_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i) - 54 / 2), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i) - 20 / 2)), New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        tf.Dispose()
                     End If
                 Next i
             Next Kazu_No
@@ -324,6 +330,8 @@ Partial Public Class Form1
                         If Kazu_No >= 43 And Kazu_No <= 45 Then
                             g.DrawImage(PicSt3_Sfs2_1_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i) - 54 / 2), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i) - 16 / 2)), New Size(54, 16)), New Rectangle(New Point(0, 0), New Size(54, 16)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        tf.Dispose()
                     End If
                 Next i
             Next Kazu_No
