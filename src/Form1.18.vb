@@ -91,6 +91,8 @@ Partial Public Class Form1
                         ' The 50 by 20 source area is centered on x, y by offsets of 25 and 10,
                         ' matching the rotation pivot.
                         If i = 28 Then g.DrawImage(PicSt3_Sfs1_4_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val3_0_0_x(i, j) - 50 / 2), CInt(ch_Teki1_1_Bw_U_V1_Val3_0_0_y(i, j) - 20 / 2)), New Size(50, 20)), New Rectangle(New Point(0, 0), New Size(50, 20)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        ag11.Dispose()
 
                     End If
                 Next
@@ -316,6 +318,8 @@ Partial Public Class Form1
                             ' places the rotation pivot near the sprite's middle.
                             g.DrawImage(PicSt3_J03_Robo01_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_x(i, j) - 28), CInt(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(i, j) - 22 / 2)), New Size(ch_Teki1_1_MAX, 22)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        ag11.Dispose()
 
                     End If
                 Next
@@ -497,6 +501,8 @@ Partial Public Class Form1
                         If i >= 34 And i <= 38 Then
                             g.DrawImage(PicSt3_J03_Robo01_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j) - 28), CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j) - 22 / 2)), New Size(ch_Teki1_1_MAX, 22)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        ag11.Dispose()
 
                     End If
                 Next
