@@ -200,6 +200,8 @@ Partial Public Class Form1
                               CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(Kazu0, Kazu1) - 18 / 2)), New Size(42, 18)), _
                              New Rectangle(New Point(0, 0), New Size(42, 18)), GraphicsUnit.Pixel)
                         End If
+                        myGraphics.Dispose()
+                        myMatrix0.Dispose()
                     End If
                 Next Kazu1
             Next Kazu0
@@ -220,6 +222,8 @@ Partial Public Class Form1
                               CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(Kazu0, Kazu1) - 22 / 2)), New Size(ch_Teki1_1_MAX, 22)), _
                              New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), GraphicsUnit.Pixel)
                         End If
+                        myGraphics.Dispose()
+                        myMatrix3.Dispose()
                     End If
                 Next Kazu1
             Next Kazu0
@@ -246,6 +250,8 @@ Partial Public Class Form1
                               CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(Kazu0, Kazu1) - 22 / 2)), New Size(58, 22)), _
                              New Rectangle(New Point(0, 0), New Size(58, 22)), GraphicsUnit.Pixel)
                         End If
+                        myGraphics.Dispose()
+                        myMatrix7.Dispose()
                     End If
                 Next Kazu1
             Next Kazu0
@@ -405,6 +411,8 @@ Partial Public Class Form1
                               CInt(ch_Teki1_1_Bw_D_V1_Val1_0_0_y(Kazu0, Kazu1) - 22 / 2)), New Size(54, 22)), _
                              New Rectangle(New Point(0, 0), New Size(54, 22)), GraphicsUnit.Pixel)
                         End If
+                        myGraphics.Dispose()
+                        myMatrix3.Dispose()
                     End If
                 Next Kazu1
             Next Kazu0
@@ -425,6 +433,8 @@ Partial Public Class Form1
                               CInt(ch_Teki1_1_Bw_D_V1_Val1_0_0_y(Kazu0, Kazu1) - 20 / 2)), New Size(50, 20)), _
                              New Rectangle(New Point(0, 0), New Size(50, 20)), GraphicsUnit.Pixel)
                         End If
+                        myGraphics.Dispose()
+                        myMatrix8.Dispose()
                     End If
                 Next Kazu1
             Next Kazu0
