@@ -167,6 +167,8 @@ Partial Public Class Form1
                             GraphicsgWork.DrawImage(PicSt3_Sfs1_0_Val05.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_Bw_D_V1_Val2_0_0_x(chara_Kazu0, chara_Kazu1) - 25, Integer), CType(ch_Teki1_1_Bw_D_V1_Val2_0_0_y(chara_Kazu0, chara_Kazu1) - 9, Integer)), New Size(50, 18)), New System.Drawing.Rectangle(New Point(0, 0), New Size(50, 18)), GraphicsUnit.Pixel)
 
                         End If
+                        GraphicsgWork.Dispose()
+                        RotateImage1.Dispose()
                     End If
                 Next chara_Kazu1
             Next chara_Kazu0
@@ -324,6 +326,8 @@ Partial Public Class Form1
                         ' copied 1:1.
                         If chara_Kazu0 >= 3 And chara_Kazu0 <= 18 Then GraphicsgWork.DrawImage(PicZak3y_Val02.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 40, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 70, Integer)), New Size(80, 140)), New System.Drawing.Rectangle(New Point(0, 0), New Size(80, 140)), GraphicsUnit.Pixel)
                         If chara_Kazu0 >= 22 And chara_Kazu0 <= 27 Then GraphicsgWork.DrawImage(PicZak3y_Val01.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 18, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 6, Integer)), New Size(36, ch_Back4_0_0_O_B00_MAX)), New System.Drawing.Rectangle(New Point(0, 0), New Size(36, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                        GraphicsgWork.Dispose()
+                        RotateImage1.Dispose()
                     End If
                 Next chara_Kazu1
             Next chara_Kazu0
