@@ -197,6 +197,8 @@ Partial Public Class Form1
                             '半回転
                             GR0.DrawImage(PicSt3_Sfs0_0_Op0_2_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_U_V1_Val0_0_0_x(j, k) - 22), CInt(ch_Teki1_1_U_V1_Val0_0_0_y(j, k) - 7)), New Size(44, 14)), New Rectangle(New Point(0, 0), New Size(44, 14)), GraphicsUnit.Pixel)
                         End If
+                        GR0.Dispose()
+                        MD0.Dispose()
 
                     End If
                 Next
@@ -220,6 +222,8 @@ Partial Public Class Form1
                             '半回転
                             GR0.DrawImage(PicSt3_Sfs1_0_Op1_0_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_U_V1_Val0_0_0_x(j, k) - 24), CInt(ch_Teki1_1_U_V1_Val0_0_0_y(j, k) - 10)), New Size(48, 20)), New Rectangle(New Point(0, 0), New Size(48, 20)), GraphicsUnit.Pixel)
                         End If
+                        GR0.Dispose()
+                        MD0.Dispose()
 
                     End If
                 Next
@@ -245,6 +249,8 @@ Partial Public Class Form1
                         If j >= 43 And j <= 45 Then
                             GR0.DrawImage(PicSt3_Sfs2_6_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_U_V1_Val0_0_0_x(j, k) - 25), CInt(ch_Teki1_1_U_V1_Val0_0_0_y(j, k) - 9)), New Size(50, 18)), New Rectangle(New Point(0, 0), New Size(50, 18)), GraphicsUnit.Pixel)
                         End If
+                        GR0.Dispose()
+                        MD0.Dispose()
 
                     End If
                 Next
