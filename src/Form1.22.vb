@@ -25,6 +25,8 @@ Partial Public Class Form1
                             g.DrawImage(Me.PicSt3_Sfs0_0_Op0_0_Val03.Image, New Rectangle(New Point(CType(Me.ch_Teki1_1_U_V1_Val1_0_0_x(i, t) - 21, Integer), CType(Me.ch_Teki1_1_U_V1_Val1_0_0_y(i, t) - 8, Integer)), New Size(42, 16)), New Rectangle(New Point(0, 0), New Size(42, 16)), GraphicsUnit.Pixel)
 
                         End If
+                        g.Dispose()
+                        MyMatrix.Dispose()
 
 
                     End If
@@ -46,6 +48,8 @@ Partial Public Class Form1
                             g.DrawImage(Me.PicSt3_Sfs1_0_Val02.Image, New Rectangle(New Point(CType(Me.ch_Teki1_1_U_V1_Val1_0_0_x(i, t) - 27, Integer), CType(Me.ch_Teki1_1_U_V1_Val1_0_0_y(i, t) - 11, Integer)), New Size(54, 22)), New Rectangle(New Point(0, 0), New Size(54, 22)), GraphicsUnit.Pixel)
 
                         End If
+                        g.Dispose()
+                        MyMatrix.Dispose()
 
 
                     End If
@@ -67,6 +71,8 @@ Partial Public Class Form1
                             g.DrawImage(Me.PicSt3_S03_Robo0_3_Val01.Image, New Rectangle(New Point(CType(Me.ch_Teki1_1_U_V1_Val1_0_0_x(i, t) - 22, Integer), CType(Me.ch_Teki1_1_U_V1_Val1_0_0_y(i, t) - 10, Integer)), New Size(44, 20)), New Rectangle(New Point(0, 0), New Size(44, 20)), GraphicsUnit.Pixel)
 
                         End If
+                        g.Dispose()
+                        MyMatrix.Dispose()
 
 
                     End If
@@ -88,6 +94,8 @@ Partial Public Class Form1
                             g.DrawImage(Me.PicSt3_Sfs2_4_Val00.Image, New Rectangle(New Point(CType(Me.ch_Teki1_1_U_V1_Val1_0_0_x(i, t) - 24, Integer), CType(Me.ch_Teki1_1_U_V1_Val1_0_0_y(i, t) - 11, Integer)), New Size(48, 22)), New Rectangle(New Point(0, 0), New Size(48, 22)), GraphicsUnit.Pixel)
 
                         End If
+                        g.Dispose()
+                        MyMatrix.Dispose()
 
 
                     End If
@@ -386,6 +394,8 @@ Partial Public Class Form1
                             g.DrawImage(Me.PicSt3_Sfs1_4_Val02.Image, New Rectangle(New Point(CType(Me.ch_Teki1_1_U_V1_Val2_0_0_x(i, t) - 23, Integer), CType(Me.ch_Teki1_1_U_V1_Val2_0_0_y(i, t) - 8, Integer)), New Size(46, 16)), New Rectangle(New Point(0, 0), New Size(46, 16)), GraphicsUnit.Pixel)
 
                         End If
+                        g.Dispose()
+                        MyMatrix.Dispose()
 
 
                     End If
@@ -408,6 +418,8 @@ Partial Public Class Form1
                             g.DrawImage(Me.PicSt3_S03_Robo0_2_Val00.Image, New Rectangle(New Point(CType(Me.ch_Teki1_1_U_V1_Val2_0_0_x(i, t) - 23, Integer), CType(Me.ch_Teki1_1_U_V1_Val2_0_0_y(i, t) - 10, Integer)), New Size(46, 20)), New Rectangle(New Point(0, 0), New Size(46, 20)), GraphicsUnit.Pixel)
 
                         End If
+                        g.Dispose()
+                        MyMatrix.Dispose()
 
 
                     End If
