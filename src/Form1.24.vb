@@ -220,6 +220,8 @@ Partial Public Class Form1
                                     New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1) - 22), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1) - 8)), New Size(44, 16)), _
                                     New Rectangle(New Point(0, 0), New Size(44, 16)), _
                                     GraphicsUnit.Pixel)
+                        e.Dispose()
+                        m.Dispose()
                     End If
                 Next
             Next
@@ -235,6 +237,8 @@ Partial Public Class Form1
                                     New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1) - 28), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1) - 11)), New Size(ch_Teki1_1_MAX, 22)), _
                                     New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), _
                                     GraphicsUnit.Pixel)
+                        e.Dispose()
+                        m.Dispose()
                     End If
                 Next
             Next
@@ -252,6 +256,8 @@ Partial Public Class Form1
                                     New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1) - 29), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1) - 9)), New Size(29 * 2, 9 * 2)), _
                                     New Rectangle(New Point(0, 0), New Size(29 * 2, 9 * 2)), _
                                     GraphicsUnit.Pixel)
+                        e.Dispose()
+                        m.Dispose()
                     End If
                 Next
             Next
@@ -407,6 +413,8 @@ Partial Public Class Form1
                                     New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val2_0_0_x(Kazu_0, Kazu_1) - 28), CInt(ch_Teki1_1_D_V1_Val2_0_0_y(Kazu_0, Kazu_1) - 11)), New Size(ch_Teki1_1_MAX, 22)), _
                                     New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), _
                                     GraphicsUnit.Pixel)
+                        e.Dispose()
+                        m.Dispose()
                     End If
                 Next
             Next
@@ -424,6 +432,8 @@ Partial Public Class Form1
                                     New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val2_0_0_x(Kazu_0, Kazu_1) - 23), CInt(ch_Teki1_1_D_V1_Val2_0_0_y(Kazu_0, Kazu_1) - 10)), New Size(23 * 2, 10 * 2)), _
                                     New Rectangle(New Point(0, 0), New Size(23 * 2, 10 * 2)), _
                                     GraphicsUnit.Pixel)
+                        e.Dispose()
+                        m.Dispose()
                     End If
                 Next
             Next
