@@ -152,6 +152,8 @@ Partial Public Class Form1
                         ' The 54 by 24 source is drawn centred on x, y (offsets 27 and 12), so the
                         ' rotation point above is its centre.
                         g.DrawImage(PicSt3_Sfs2_3_Val01.Image, New Drawing.Rectangle(New Drawing.Point(ch_Teki1_1_D_V1_Val3_0_0_x(i, j) - 27, ch_Teki1_1_D_V1_Val3_0_0_y(i, j) - 12), New Drawing.Size(54, 24)), New Drawing.Rectangle(New Drawing.Point(0, 0), New Drawing.Size(54, 24)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        matrix.Dispose()
                     End If
                 Next
             Next
