@@ -37,6 +37,8 @@ Partial Public Class Form1
                         If i = 20 Or i = 21 Then
                             graph.DrawImage(PicSt3_Sfs0_0_Op0_1_Val01.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val0_0_0_x(i, j) - 25, ch_Teki1_1_V3_Val0_0_0_y(i, j) - 8), New Size(50, 16)), New Rectangle(New Point(0, 0), New System.Drawing.Size(50, 16)), GraphicsUnit.Pixel)
                         End If
+                        graph.Dispose()
+                        mat.Dispose()
                     End If
                     j = j + 1
                 Loop Until j = 60
@@ -65,6 +67,8 @@ Partial Public Class Form1
                         If i >= 43 And i <= 45 Then
                             graph.DrawImage(PicSt3_Sfs2_6_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val0_0_0_x(i, j) - 24, ch_Teki1_1_V3_Val0_0_0_y(i, j) - 11), New Size(48, 22)), New Rectangle(New Point(0, 0), New System.Drawing.Size(48, 22)), GraphicsUnit.Pixel)
                         End If
+                        graph.Dispose()
+                        mat.Dispose()
                     End If
                     j = j + 1
                 Loop Until j = 60
@@ -83,6 +87,8 @@ Partial Public Class Form1
                         graph3 = Graphics.FromImage(CanvasWork)
                         graph3.Transform = mat3
                         graph3.DrawImage(PicSt3_J03_Robo00_Val09.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val0_0_0_x(ii, jj) - 29, ch_Teki1_1_V3_Val0_0_0_y(ii, jj) - 10), New Size(58, 20)), New Rectangle(New Point(0, 0), New System.Drawing.Size(58, 20)), GraphicsUnit.Pixel)
+                        graph3.Dispose()
+                        mat3.Dispose()
                     End If
                     jj = jj + 1
                 Loop Until jj = 60
@@ -315,6 +321,8 @@ Partial Public Class Form1
                         If i >= 34 And i <= 38 Then
                             graph.DrawImage(PicSt3_S03_Robo0_3_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val1_0_0_x(i, j) - 24, ch_Teki1_1_V3_Val1_0_0_y(i, j) - 10), New Size(48, 20)), New Rectangle(New Point(0, 0), New System.Drawing.Size(48, 20)), GraphicsUnit.Pixel)
                         End If
+                        graph.Dispose()
+                        mat.Dispose()
                     End If
                     j = j + 1
                 Loop Until j = 60
@@ -332,6 +340,8 @@ Partial Public Class Form1
                         If i >= 43 And i <= 45 Then
                             graph.DrawImage(PicSt3_Sfs2_2_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val1_0_0_x(i, j) - 25, ch_Teki1_1_V3_Val1_0_0_y(i, j) - 10), New Size(50, 20)), New Rectangle(New Point(0, 0), New System.Drawing.Size(50, 20)), GraphicsUnit.Pixel)
                         End If
+                        graph.Dispose()
+                        mat.Dispose()
                     End If
                     j = j + 1
                 Loop Until j = 60
@@ -348,6 +358,8 @@ Partial Public Class Form1
                         graph3 = Graphics.FromImage(CanvasWork)
                         graph3.Transform = mat3
                         graph3.DrawImage(PicSt3_Fbs0_1_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val1_0_0_x(ii, jj) - 24, ch_Teki1_1_V3_Val1_0_0_y(ii, jj) - 9), New Size(48, 18)), New Rectangle(New Point(0, 0), New System.Drawing.Size(48, 18)), GraphicsUnit.Pixel)
+                        graph3.Dispose()
+                        mat3.Dispose()
                     End If
                     jj = jj + 1
                 Loop Until jj = 60
