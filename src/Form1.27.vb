@@ -103,6 +103,8 @@ Partial Public Class Form1
                             ' sprite is centred on the bullet position and on the rotation point.
                             g.DrawImage(PicSt3_J03_Robo00_Val04.Image, New Rectangle(New Point(CInt(ch_Teki1_1_MJ_V3_Val0_0_0_x(ie0, ie1) - 22), CInt(ch_Teki1_1_MJ_V3_Val0_0_0_y(ie0, ie1) - 7)), New Size(44, 14)), New Rectangle(New Point(0, 0), New Size(44, 14)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mat.Dispose()
                     End If
                 Next
             Next
@@ -340,6 +342,8 @@ Partial Public Class Form1
                         If (ie0 >= 34 And ie0 <= 38) Then
                             g.DrawImage(PicSt3_J03_Robo00_Val05.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(ie0, ie1) - 20), CInt(ch_Teki1_1_V5_Val0_0_0_y(ie0, ie1) - 6)), New Size(40, ch_Back4_0_0_O_B00_MAX)), New Rectangle(New Point(0, 0), New Size(40, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mat.Dispose()
                     End If
                 Next
             Next
@@ -354,6 +358,8 @@ Partial Public Class Form1
                     g = Graphics.FromImage(CanvasWork)
                     g.Transform = mat
                     g.DrawImage(PicSt3_J03_Robo00_Val10.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(ie0, ie1) - 27), CInt(ch_Teki1_1_V5_Val0_0_0_y(ie0, ie1) - 8)), New Size(54, 16)), New Rectangle(New Point(0, 0), New Size(54, 16)), GraphicsUnit.Pixel)
+                    g.Dispose()
+                    mat.Dispose()
                 End If
             Next
         Next
