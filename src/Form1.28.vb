@@ -236,6 +236,8 @@ Partial Public Class Form1
                         'HiDeflicker
                         'Koutai TaikiRoboS Hyouzi
                         g.DrawImage(PicSt3_Fbs0_4_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val1_0_0_x(Kazu0, ie1) - 31), CInt(ch_Teki1_1_V5_Val1_0_0_y(Kazu0, ie1) - 9)), New Size(62, 18)), New Rectangle(New Point(0, 0), New Size(62, 18)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        m.Dispose()
 
                     Else
 
@@ -660,6 +662,9 @@ Partial Public Class Form1
                         Else
 
                         End If
+
+                        g.Dispose()
+                        m.Dispose()
 
                     Else
 
