@@ -12,13 +12,13 @@ Partial Public Class Form1
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
                         If ie0 = 19 Then
                             ch_Teki1_1_V7_Val0_0_0_drt(ie0, ie1) += 1
-                            If ie1 >= 0 And ie1 <= 19 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(180 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0)) * Math.PI / 180))
-                            If ie1 >= 20 And ie1 <= 39 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(188 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0)) * Math.PI / 180))
-                            If ie1 >= 40 And ie1 <= 59 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(172 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0)) * Math.PI / 180))
-                            If ie1 >= 60 And ie1 <= 79 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(196 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0)) * Math.PI / 180))
-                            If ie1 >= 80 And ie1 <= 99 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(164 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0)) * Math.PI / 180))
-                            If ie1 >= 100 And ie1 <= 119 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(204 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0)) * Math.PI / 180))
-                            If ie1 >= 120 And ie1 <= ch_Teki1_1_V7_Val0_0_0_MAX Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(156 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0)) * Math.PI / 180))
+                            If ie1 >= 0 And ie1 <= 19 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(180 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0))))
+                            If ie1 >= 20 And ie1 <= 39 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(188 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0))))
+                            If ie1 >= 40 And ie1 <= 59 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(172 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0))))
+                            If ie1 >= 60 And ie1 <= 79 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(196 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0))))
+                            If ie1 >= 80 And ie1 <= 99 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(164 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0))))
+                            If ie1 >= 100 And ie1 <= 119 Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(204 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0))))
+                            If ie1 >= 120 And ie1 <= ch_Teki1_1_V7_Val0_0_0_MAX Then Call MovePtnTeki1_1_V7_Val0_0_0_n28_32(ie0, ie1, CInt(156 + (-150 + 11 * ch_Teki1_1_Rt1_2(ie0) + 4 * ch_Teki1_1_Rt1_3(ie0))))
                         End If
                         ' Same fan as row 19, but with fixed headings 180, 188, 172, 196, 164, 204
                         ' and 156.
@@ -94,6 +94,8 @@ Partial Public Class Form1
                                     New Rectangle(New Point(0, 0),
                                                   New Size(58, 18)),
                                     GraphicsUnit.Pixel)
+                        g.Dispose()
+                        Mtx1.Dispose()
                     End If
                 Next ie1
             Next ie0
@@ -113,6 +115,8 @@ Partial Public Class Form1
                                     New Rectangle(New Point(0, 0),
                                                   New Size(ch_Teki1_1_MAX, 18)),
                                     GraphicsUnit.Pixel)
+                        g.Dispose()
+                        Mtx1.Dispose()
                     End If
                 Next ie1
             Next ie0
@@ -144,6 +148,8 @@ Partial Public Class Form1
                                                       New Size(ch_Teki1_1_MAX, 16)),
                                         GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        Mtx1.Dispose()
                     End If
                 Next ie1
             Next ie0
@@ -165,6 +171,8 @@ Partial Public Class Form1
                                                       New Size(48, 18)),
                                         GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        Mtx1.Dispose()
                     End If
                 Next ie1
             Next ie0
@@ -382,6 +390,8 @@ Partial Public Class Form1
                                     New Rectangle(New Point(0, 0),
                                                   New Size(58, 18)),
                                     GraphicsUnit.Pixel)
+                        g.Dispose()
+                        Mtx1.Dispose()
                     End If
                 Next ie1
             Next ie0
