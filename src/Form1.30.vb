@@ -162,6 +162,9 @@ Partial Public Class Form1
                                                       New Size(ch_Teki1_1_Bakuhatuen1_1_0_MAX, 16)),
                                                       GraphicsUnit.Pixel)
 
+                        GraTeki1_1.Dispose()
+                        m.Dispose()
+
                     End If
                 Next
             Next
