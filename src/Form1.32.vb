@@ -141,10 +141,13 @@ Partial Public Class Form1
             ' frame (step 35) draws 388x192 at (446,264), and the next frame snaps to 400x200 at
             ' (440,260).
             g.DrawImage(ImageCg, CInt(640 - 5.55 * (m_GameTime - (1 + Suu200))), CInt(360 - 2.75 * (m_GameTime - (1 + Suu200))), CInt(11.1 * (m_GameTime - (1 + Suu200))), CInt(5.5 * (m_GameTime - (1 + Suu200))))
+            g.Dispose()
+            matrix.Dispose()
         End If
         If (m_GameTime >= 37 + Suu200 And m_GameTime <= 163 + Suu200) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(ImageCg, 440, 260, 400, 200)
+            g.Dispose()
         End If
         If (m_GameTime >= 164 + Suu200 And m_GameTime <= 200 + Suu200) Then
             Dim matrix As New System.Drawing.Drawing2D.Matrix()
@@ -153,6 +156,8 @@ Partial Public Class Form1
             g.Transform = matrix
             ' On the last frame (step 36) the size rounds to 0x2, so the banner vanishes.
             g.DrawImage(ImageCg, CInt(440 + 5.55 * (m_GameTime - (164 + Suu200))), CInt(260 + 2.75 * (m_GameTime - (164 + Suu200))), CInt(400 - 11.1 * (m_GameTime - (164 + Suu200))), CInt(200 - 5.5 * (m_GameTime - (164 + Suu200))))
+            g.Dispose()
+            matrix.Dispose()
         End If
 
     End Sub
@@ -166,10 +171,13 @@ Partial Public Class Form1
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.Transform = matrix
             g.DrawImage(ImageCg, CInt(640 - 5.55 * (m_GameTime - (1 + Suu200))), CInt(360 - 2.75 * (m_GameTime - (1 + Suu200))), CInt(11.1 * (m_GameTime - (1 + Suu200))), CInt(5.5 * (m_GameTime - (1 + Suu200))))
+            g.Dispose()
+            matrix.Dispose()
         End If
         If (m_GameTime >= 37 + Suu200 And m_GameTime <= 163 + Suu200) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(ImageCg, 440, 260, 400, 200)
+            g.Dispose()
         End If
         If (m_GameTime >= 164 + Suu200 And m_GameTime <= 200 + Suu200) Then
             Dim matrix As New System.Drawing.Drawing2D.Matrix()
@@ -178,6 +186,8 @@ Partial Public Class Form1
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.Transform = matrix
             g.DrawImage(ImageCg, CInt(440 + 5.55 * (m_GameTime - (164 + Suu200))), CInt(260 + 2.75 * (m_GameTime - (164 + Suu200))), CInt(400 - 11.1 * (m_GameTime - (164 + Suu200))), CInt(200 - 5.5 * (m_GameTime - (164 + Suu200))))
+            g.Dispose()
+            matrix.Dispose()
         End If
 
     End Sub
@@ -234,6 +244,7 @@ Partial Public Class Form1
                 ' At -1200 the canvas is cleared to black before the select sequence draws over
                 ' it.
                 g.FillRectangle(Brushes.Black, 0, 0, B1280, B720)
+                g.Dispose()
             End If
             ' These draws run before the position updates below, so each frame shows the ship
             ' where the previous frame left it.
@@ -288,14 +299,17 @@ Partial Public Class Form1
                 If (m_Jiki_No = 1) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
                     g.DrawImage(PicJikiSelect01.Image, 0, 0, 0, 0)
+                    g.Dispose()
                 End If
                 If (m_Jiki_No = 2) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
                     g.DrawImage(PicJikiSelect02.Image, 0, 0, 0, 0)
+                    g.Dispose()
                 End If
                 If (m_Jiki_No = 3) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
                     g.DrawImage(PicJikiSelect03.Image, 0, 0, 0, 0)
+                    g.Dispose()
                 End If
             End If
 
@@ -308,28 +322,34 @@ Partial Public Class Form1
                     ' (step 19) the image is 1216x684 at (32,18). Full size is only reached by the
                     ' hold below.
                     g.DrawImage(PicJikiSelect01.Image, 640 - 32 * (m_GameTime + 1199), 360 - 18 * (m_GameTime + 1199), ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 1199), 36 * (m_GameTime + 1199))
+                    g.Dispose()
                 End If
                 If (m_Jiki_No = 2) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
                     g.DrawImage(PicJikiSelect02.Image, 640 - 32 * (m_GameTime + 1199), 360 - 18 * (m_GameTime + 1199), ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 1199), 36 * (m_GameTime + 1199))
+                    g.Dispose()
                 End If
                 If (m_Jiki_No = 3) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
                     g.DrawImage(PicJikiSelect03.Image, 640 - 32 * (m_GameTime + 1199), 360 - 18 * (m_GameTime + 1199), ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 1199), 36 * (m_GameTime + 1199))
+                    g.Dispose()
                 End If
             End If
             If (m_GameTime >= -1179 And m_GameTime <= -820) Then
                 If (m_Jiki_No = 1) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
                     g.DrawImage(PicJikiSelect01.Image, 0, 0, B1280, B720)
+                    g.Dispose()
                 End If
                 If (m_Jiki_No = 2) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
                     g.DrawImage(PicJikiSelect02.Image, 0, 0, B1280, B720)
+                    g.Dispose()
                 End If
                 If (m_Jiki_No = 3) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
                     g.DrawImage(PicJikiSelect03.Image, 0, 0, B1280, B720)
+                    g.Dispose()
                 End If
             End If
 
@@ -339,14 +359,17 @@ Partial Public Class Form1
                     ' Steps 0..19 pull every edge toward the center by 32/18 per frame. At -800
                     ' the image is 64x36 at (608,342).
                     g.DrawImage(PicJikiSelect01.Image, 32 * (m_GameTime + 819), 18 * (m_GameTime + 819), B1280 - ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 819), B720 - 36 * (m_GameTime + 819))
+                    g.Dispose()
                 End If
                 If (m_Jiki_No = 2) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
                     g.DrawImage(PicJikiSelect02.Image, 32 * (m_GameTime + 819), 18 * (m_GameTime + 819), B1280 - ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 819), B720 - 36 * (m_GameTime + 819))
+                    g.Dispose()
                 End If
                 If (m_Jiki_No = 3) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
                     g.DrawImage(PicJikiSelect03.Image, 32 * (m_GameTime + 819), 18 * (m_GameTime + 819), B1280 - ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 819), B720 - 36 * (m_GameTime + 819))
+                    g.Dispose()
                 End If
             End If
         End If
@@ -361,6 +384,7 @@ Partial Public Class Form1
         If (m_GameTime >= -1600 And m_GameTime <= -1201) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.FillRectangle(Brushes.Black, 0, 0, B1280, B720)
+            g.Dispose()
         End If
 
         If (m_GameTime >= -1600 And m_GameTime <= -1564) Then
@@ -371,11 +395,14 @@ Partial Public Class Form1
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.Transform = matrix
             g.DrawImage(Img00_00, CInt(640 - 17.7 * (m_GameTime + 1600)), CInt(360 - 10 * (m_GameTime + 1600)), CInt(35.4 * (m_GameTime + 1600)), 20 * (m_GameTime + 1600))
+            g.Dispose()
+            matrix.Dispose()
         End If
 
         If (m_GameTime >= -1563 And m_GameTime <= -1364) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(Img00_00, 0, 0, B1280, B720)
+            g.Dispose()
         End If
 
         ' Img00_01 spins in over Img00_00, which is still held full screen until -1364.
@@ -385,11 +412,14 @@ Partial Public Class Form1
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.Transform = matrix
             g.DrawImage(Img00_01, CInt(640 - 17.7 * (m_GameTime + 1400)), CInt(360 - 10 * (m_GameTime + 1400)), CInt(35.4 * (m_GameTime + 1400)), 20 * (m_GameTime + 1400))
+            g.Dispose()
+            matrix.Dispose()
         End If
         ' This hold runs to -1200, one frame past the black fill above.
         If (m_GameTime >= -1363 And m_GameTime <= -1200) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(Img00_01, 0, 0, B1280, B720)
+            g.Dispose()
         End If
 
         If (m_GameTime >= -1500 And m_GameTime <= -1464) Then
@@ -400,11 +430,14 @@ Partial Public Class Form1
             ' At step 36 this rounds to 660x274 at (310,223), close to the 660x280 at (310,220)
             ' that the next frame holds.
             g.DrawImage(Img03, CInt(640 - 9.16 * (m_GameTime + 1500)), CInt(360 - 3.8 * (m_GameTime + 1500)), CInt(18.32 * (m_GameTime + 1500)), CInt(7.6 * (m_GameTime + 1500)))
+            g.Dispose()
+            matrix.Dispose()
         End If
 
         If (m_GameTime >= -1463 And m_GameTime <= -1421) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(Img03, 310, 220, 660, 280)
+            g.Dispose()
         End If
 
         If (m_GameTime >= -1420 And m_GameTime <= -1410) Then
@@ -412,11 +445,13 @@ Partial Public Class Form1
             ' 10 frames of -31 move x from 310 to 0. The frame at -1410 also matches the hold
             ' below, which draws the same spot.
             g.DrawImage(Img03, 310 - 31 * (m_GameTime + 1420), 220, 660, 280)
+            g.Dispose()
         End If
 
         If (m_GameTime >= -1410 And m_GameTime <= -1321) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(Img03, 0, 220, 660, 280)
+            g.Dispose()
         End If
 
         If (m_GameTime >= -1322 And m_GameTime <= -1301) Then
@@ -424,10 +459,12 @@ Partial Public Class Form1
             ' 21 frames of +10 take y from 220 to 430, the value held from -1300. Img02 moves up
             ' by the same amount to 0, splitting the pair to the top and bottom.
             g.DrawImage(Img03, 0, 220 + 10 * (m_GameTime + 1322), 660, 280)
+            g.Dispose()
         End If
         If (m_GameTime >= -1300 And m_GameTime <= -1201) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(Img03, 0, 430, 660, 280)
+            g.Dispose()
         End If
 
         If (m_GameTime >= -1500 And m_GameTime <= -1464) Then
@@ -438,31 +475,38 @@ Partial Public Class Form1
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.Transform = matrix
             g.DrawImage(Img02, CInt(640 - 9.16 * (m_GameTime + 1500)), CInt(360 - 4.16 * (m_GameTime + 1500)), CInt(18.32 * (m_GameTime + 1500)), CInt(8.32 * (m_GameTime + 1500)))
+            g.Dispose()
+            matrix.Dispose()
         End If
 
         If (m_GameTime >= -1463 And m_GameTime <= -1431) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(Img02, 310, 210, 660, 300)
+            g.Dispose()
         End If
 
         If (m_GameTime >= -1430 And m_GameTime <= -1420) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             ' Starts 10 frames before Img03's slide, so the two leave the center staggered.
             g.DrawImage(Img02, 310 - 31 * (m_GameTime + 1430), 210, 660, 300)
+            g.Dispose()
         End If
 
         If (m_GameTime >= -1420 And m_GameTime <= -1321) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(Img02, 0, 210, 660, 300)
+            g.Dispose()
         End If
 
         If (m_GameTime >= -1322 And m_GameTime <= -1301) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(Img02, 0, 210 - 10 * (m_GameTime + 1322), 660, 300)
+            g.Dispose()
         End If
         If (m_GameTime >= -1300 And m_GameTime <= -1201) Then
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.DrawImage(Img02, 0, 0, 660, 300)
+            g.Dispose()
         End If
 
     End Sub
