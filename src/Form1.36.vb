@@ -52,6 +52,12 @@ Partial Public Class Form1
                         New Rectangle(New Point(200 + Suu600, 22), New Size(16, 16)), _
                         New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                         GraphicsUnit.Pixel)
+                        g1.Dispose()
+                        g2.Dispose()
+                        g3.Dispose()
+                        g4.Dispose()
+                        g5.Dispose()
+                        g6.Dispose()
                     End If
                     If (m_Jiki_Suu = 5) Then
                         Dim g1 As Graphics
@@ -84,6 +90,11 @@ Partial Public Class Form1
                         New Rectangle(New Point(180 + Suu600, 22), New Size(16, 16)), _
                         New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                         GraphicsUnit.Pixel)
+                        g1.Dispose()
+                        g2.Dispose()
+                        g3.Dispose()
+                        g4.Dispose()
+                        g5.Dispose()
                     End If
                     If (m_Jiki_Suu = 4) Then
                         Dim g1 As Graphics
@@ -110,6 +121,10 @@ Partial Public Class Form1
                         New Rectangle(New Point(160 + Suu600, 22), New Size(16, 16)), _
                         New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                         GraphicsUnit.Pixel)
+                        g1.Dispose()
+                        g2.Dispose()
+                        g3.Dispose()
+                        g4.Dispose()
                     End If
                     If (m_Jiki_Suu = 3) Then
                         Dim g1 As Graphics
@@ -130,6 +145,9 @@ Partial Public Class Form1
                         New Rectangle(New Point(140 + Suu600, 22), New Size(16, 16)), _
                         New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                         GraphicsUnit.Pixel)
+                        g1.Dispose()
+                        g2.Dispose()
+                        g3.Dispose()
                     End If
                     If (m_Jiki_Suu = 2) Then
                         Dim g1 As Graphics
@@ -144,6 +162,8 @@ Partial Public Class Form1
                         New Rectangle(New Point(120 + Suu600, 22), New Size(16, 16)), _
                         New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                         GraphicsUnit.Pixel)
+                        g1.Dispose()
+                        g2.Dispose()
                     End If
                     If (m_Jiki_Suu = 1) Then
                         Dim g1 As Graphics
@@ -152,6 +172,7 @@ Partial Public Class Form1
                         New Rectangle(New Point(100 + Suu600, 22), New Size(16, 16)), _
                         New Rectangle(New Point(16 * (m_Jiki_No - 1), 0), New Size(16, 16)), _
                         GraphicsUnit.Pixel)
+                        g1.Dispose()
                     End If
                     ' The label colour per player matches that player's score colour in
                     ' DisplayScore1_1_1. The label shows only for counts 0 to 6, so it is hidden
@@ -166,6 +187,9 @@ Partial Public Class Form1
                         If (m_Jiki_Suu >= 0 And m_Jiki_Suu <= 6) Then
                             g.DrawString("JIKI SUU : ", font, brushA, cg1)
                         End If
+                        g.Dispose()
+                        brushA.Dispose()
+                        font.Dispose()
                     End If
                     If (m_Jiki_No = 2) Then
                         Dim font As New Font("Geneva", 6, FontStyle.Bold)
@@ -176,6 +200,9 @@ Partial Public Class Form1
                         If (m_Jiki_Suu >= 0 And m_Jiki_Suu <= 6) Then
                             g.DrawString("JIKI SUU : ", font, brushA, cg1)
                         End If
+                        g.Dispose()
+                        brushA.Dispose()
+                        font.Dispose()
                     End If
                     If (m_Jiki_No = 3) Then
                         Dim font As New Font("Geneva", 6, FontStyle.Bold)
@@ -186,6 +213,9 @@ Partial Public Class Form1
                         If (m_Jiki_Suu >= 0 And m_Jiki_Suu <= 6) Then
                             g.DrawString("JIKI SUU : ", font, brushA, cg1)
                         End If
+                        g.Dispose()
+                        brushA.Dispose()
+                        font.Dispose()
                     End If
 
                 End If
@@ -267,6 +297,21 @@ Partial Public Class Form1
                     Dim g6 As Graphics
                     g6 = Graphics.FromImage(CanvasWork)
                     g6.DrawString("3P HISCORE : " & Str(m_HiScore_p3), font3, brushA6, cg6)
+                    g1.Dispose()
+                    g2.Dispose()
+                    g3.Dispose()
+                    g4.Dispose()
+                    g5.Dispose()
+                    g6.Dispose()
+                    brushA1.Dispose()
+                    brushA2.Dispose()
+                    brushA3.Dispose()
+                    brushA4.Dispose()
+                    brushA5.Dispose()
+                    brushA6.Dispose()
+                    font.Dispose()
+                    font2.Dispose()
+                    font3.Dispose()
                 End If
             End If
         End If
