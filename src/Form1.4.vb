@@ -219,6 +219,7 @@ Partial Public Class Form1
         g.DrawImage(Img, New Rectangle(New Point(ch_JS_Back0_0_0_Px + 640, ch_JS_Back0_0_0_Py + 540), New Size(320, 180)), New Rectangle(New Point(640, 540), New Size(320, 180)), GraphicsUnit.Pixel)
         g.DrawImage(Img, New Rectangle(New Point(ch_JS_Back0_0_0_Px + 640 + 320, ch_JS_Back0_0_0_Py + 360), New Size(320, 180)), New Rectangle(New Point(960, 360), New Size(320, 180)), GraphicsUnit.Pixel)
         g.DrawImage(Img, New Rectangle(New Point(ch_JS_Back0_0_0_Px + 640 + 320, ch_JS_Back0_0_0_Py + 540), New Size(320, 180)), New Rectangle(New Point(960, 540), New Size(320, 180)), GraphicsUnit.Pixel)
+        g.Dispose()
     End Sub
     ''' <summary>
     ''' Draws a 1280x70 strip as four 320-wide pieces at Px, then again at Px + B1280 so the strip
@@ -238,6 +239,7 @@ Partial Public Class Form1
         g.DrawImage(Img, New Rectangle(New Point(ch_JS_Back3_0_0_Bou00_Px + 1600, ch_JS_Back3_0_0_Bou00_Py), New Size(320, 70)), New Rectangle(New Point(320, 0), New Size(320, 70)), GraphicsUnit.Pixel)
         g.DrawImage(Img, New Rectangle(New Point(ch_JS_Back3_0_0_Bou00_Px + 1920, ch_JS_Back3_0_0_Bou00_Py), New Size(320, 70)), New Rectangle(New Point(640, 0), New Size(320, 70)), GraphicsUnit.Pixel)
         g.DrawImage(Img, New Rectangle(New Point(ch_JS_Back3_0_0_Bou00_Px + 2240, ch_JS_Back3_0_0_Bou00_Py), New Size(320, 70)), New Rectangle(New Point(960, 0), New Size(320, 70)), GraphicsUnit.Pixel)
+        g.Dispose()
     End Sub
     ''' <summary>
     ''' Draws the same 182x236 sprite every 320 pixels, eight times, across two screen widths. This
@@ -259,5 +261,6 @@ Partial Public Class Form1
         g.DrawImage(Img, New Rectangle(New Point(ch_JS_Back3_0_0_Wdu00_Px + 1600, ch_JS_Back3_0_0_Wdu00_Py - 81), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
         g.DrawImage(Img, New Rectangle(New Point(ch_JS_Back3_0_0_Wdu00_Px + 1920, ch_JS_Back3_0_0_Wdu00_Py - 81), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
         g.DrawImage(Img, New Rectangle(New Point(ch_JS_Back3_0_0_Wdu00_Px + 2240, ch_JS_Back3_0_0_Wdu00_Py - 81), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        g.Dispose()
     End Sub
 End Class
