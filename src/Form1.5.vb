@@ -23,6 +23,7 @@ Partial Public Class Form1
         gra.DrawImage(Img, New Rectangle(New Point(ch_JS_Back3_0_0_Wdu00_Px + 70 + 1600, ch_JS_Back3_0_0_Wdu00_Py - 81), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
         gra.DrawImage(Img, New Rectangle(New Point(ch_JS_Back3_0_0_Wdu00_Px + 70 + 1920, ch_JS_Back3_0_0_Wdu00_Py - 81), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
         gra.DrawImage(Img, New Rectangle(New Point(ch_JS_Back3_0_0_Wdu00_Px + 70 + 2240, ch_JS_Back3_0_0_Wdu00_Py - 81), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        gra.Dispose()
 
     End Sub
 
@@ -113,6 +114,7 @@ Partial Public Class Form1
             gra.DrawImage(Img, New Rectangle(New Point(ch_Back4_0_0_O_B00_Px(i), ch_Back4_0_0_O_B00_Py(i)), New Size(B1280, 60)), New Rectangle(New Point(0, 0), New Size(B1280, 60)), GraphicsUnit.Pixel)
             gra.DrawImage(Img, New Rectangle(New Point(ch_Back4_0_0_O_B00_Px(i) + B1280, ch_Back4_0_0_O_B00_Py(i)), New Size(B1280, 60)), New Rectangle(New Point(0, 0), New Size(B1280, 60)), GraphicsUnit.Pixel)
         Next
+        gra.Dispose()
 
     End Sub
 
@@ -156,7 +158,7 @@ Partial Public Class Form1
         'ビルの動き
         If m_Back_No >= 1 And m_Back_No <= 7 Then
 
-            If m_GameTime >= 201 And m_GameTime <= 20000 Then
+            If m_GameTime >= 201 And m_GameTime <= 20000 And Not (m_GameTime >= 10601 And m_GameTime <= 18230) Then
 
                 ' Speed grows with time. At time 1000 the speed is -(1+5) = -6.
                 If m_Back_No >= 1 And m_Back_No <= 7 Then ch_Back0_0_0_Dx = -(1 + 0.005 * m_GameTime)
@@ -181,8 +183,8 @@ Partial Public Class Form1
                 ch_Back0_0_0_Dy = 0
             End If
 
-            ' This window lies inside 201..20000, so during it both blocks move the layer in the
-            ' same frame.
+            ' This window lies inside 201..20000; the first block skips it, so only this block
+            ' moves the layer here.
             If m_GameTime >= 10601 And m_GameTime <= 18230 Then
 
                 ' At time 10601 the speed is -1, and at 18230 it is -(1+38.15), which rounds to
