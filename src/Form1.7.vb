@@ -50,10 +50,12 @@ Partial Public Class Form1
     Private Sub DisplayBack2_0_0_Wu01_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
         ' The image is drawn at its own size, so there is no scaling. The four copies at 0, 640,
         ' 1280 and 1920 tile 2560 px of scrolling.
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 640, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + B1280, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 1920, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        Using g As Graphics = Graphics.FromImage(CanvasWork)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 640, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + B1280, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+            g.DrawImage(Img, New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 1920, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)), New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
+        End Using
 
     End Sub
 
@@ -267,10 +269,10 @@ Partial Public Class Form1
                         ' The angle is frozen and the radius drops to 10. Each wingman closes 1 px
                         ' per frame, back to the +15 line after 100 frames.
                         If m_GameTime >= 5201 And m_GameTime <= 5300 Then
-                            ch_Jiki1_1_Op1_1_Px(0) = ch_Jiki1_1_Px + 30 + (10) * Cos(6 * (5201 - 501) * 2 * PI / 360)
-                            ch_Jiki1_1_Op1_1_Py(0) = ch_Jiki1_1_Py + 15 - 100 + (m_GameTime - 5201) + (10) * Sin(6 * (5201 - 501) * 2 * PI / 360)
-                            ch_Jiki1_1_Op1_1_Px(1) = ch_Jiki1_1_Px + 30 + (10) * Cos(-6 * (5201 - 501) * 2 * PI / 360)
-                            ch_Jiki1_1_Op1_1_Py(1) = ch_Jiki1_1_Py + 15 + 100 - (m_GameTime - 5201) + (10) * Sin(-6 * (5201 - 501) * 2 * PI / 360)
+                            ch_Jiki1_1_Op1_1_Px(0) = ch_Jiki1_1_Px + 30 + (10) * Cos(3 * (5201 - 501) * 2 * PI / 360)
+                            ch_Jiki1_1_Op1_1_Py(0) = ch_Jiki1_1_Py + 15 - 100 + (m_GameTime - 5201) + (10) * Sin(3 * (5201 - 501) * 2 * PI / 360)
+                            ch_Jiki1_1_Op1_1_Px(1) = ch_Jiki1_1_Px + 30 + (10) * Cos(-3 * (5201 - 501) * 2 * PI / 360)
+                            ch_Jiki1_1_Op1_1_Py(1) = ch_Jiki1_1_Py + 15 + 100 - (m_GameTime - 5201) + (10) * Sin(-3 * (5201 - 501) * 2 * PI / 360)
                         End If
 
                         ' After 6800 nothing here updates the wingman positions, so they keep
