@@ -18,6 +18,7 @@ Partial Public Class Form1
                 ' The width grows by 8 pixels per BkfCnt step while the right edge stays at Px +
                 ' 13, so the flame extends leftward behind the ship.
                 .DrawImage(Me.PicJiki01_Bkf01.Image, ch_Jiki1_1_Px - (8 * ch_Jiki1_1_BkfCnt1_1) + 13, ch_Jiki1_1_Py + 16, (8 * ch_Jiki1_1_BkfCnt1_1), 38)
+                .Dispose()
             End With
             If Tenmetu = 1 Then
                 With Graphics.FromImage(CanvasWork)
@@ -28,10 +29,12 @@ Partial Public Class Form1
                            New Rectangle(New Point(ch_Jiki1_1_Px, ch_Jiki1_1_Py), New Size(120, 60)),
                            New Rectangle(New Point(0, 60 * ch_Jiki1_1_Acn), New Size(120, 60)),
                            GraphicsUnit.Pixel)
+                    .Dispose()
                 End With
             Else
                 With Graphics.FromImage(CanvasWork)
                     .DrawImage(Me.PicJiki01.Image, ch_Jiki1_1_Px, ch_Jiki1_1_Py, 120, 60)
+                    .Dispose()
                 End With
             End If
         End If
@@ -40,6 +43,7 @@ Partial Public Class Form1
             With Graphics.FromImage(CanvasWork)
                 ' The flame's y offset and height differ per ship; only the x rule is shared.
                 .DrawImage(Me.PicJiki02_Bkf01.Image, ch_Jiki1_1_Px - (8 * ch_Jiki1_1_BkfCnt1_1) + 13, ch_Jiki1_1_Py + 6, (8 * ch_Jiki1_1_BkfCnt1_1), 40)
+                .Dispose()
             End With
             If Tenmetu = 1 Then
                 With Graphics.FromImage(CanvasWork)
@@ -47,10 +51,12 @@ Partial Public Class Form1
                            New Rectangle(New Point(ch_Jiki1_1_Px, ch_Jiki1_1_Py), New Size(120, 60)),
                            New Rectangle(New Point(0, 60 * ch_Jiki1_1_Acn), New Size(120, 60)),
                            GraphicsUnit.Pixel)
+                    .Dispose()
                 End With
             Else
                 With Graphics.FromImage(CanvasWork)
                     .DrawImage(Me.PicJiki02.Image, ch_Jiki1_1_Px, ch_Jiki1_1_Py, 120, 60)
+                    .Dispose()
                 End With
             End If
         End If
@@ -58,6 +64,7 @@ Partial Public Class Form1
             'バックファイア表示////////////////////////////////////////////////////////////////////////////////
             With Graphics.FromImage(CanvasWork)
                 .DrawImage(Me.PicJiki03_Bkf01.Image, ch_Jiki1_1_Px - (8 * ch_Jiki1_1_BkfCnt1_1) + 13, ch_Jiki1_1_Py + 6, (8 * ch_Jiki1_1_BkfCnt1_1), 50)
+                .Dispose()
             End With
             If Tenmetu = 1 Then
                 With Graphics.FromImage(CanvasWork)
@@ -65,10 +72,12 @@ Partial Public Class Form1
                            New Rectangle(New Point(ch_Jiki1_1_Px, ch_Jiki1_1_Py), New Size(120, 60)),
                            New Rectangle(New Point(0, 60 * ch_Jiki1_1_Acn), New Size(120, 60)),
                            GraphicsUnit.Pixel)
+                    .Dispose()
                 End With
             Else
                 With Graphics.FromImage(CanvasWork)
                     .DrawImage(Me.PicJiki03.Image, ch_Jiki1_1_Px, ch_Jiki1_1_Py, 120, 60)
+                    .Dispose()
                 End With
             End If
         End If
