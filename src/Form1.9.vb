@@ -43,31 +43,33 @@ Partial Public Class Form1
                             If ch_Jiki1_1_Shot1_1_No >= 0 And ch_Jiki1_1_Shot1_1_No <= 11 Then
                                 ' Stages 0 and 1 share one art set. An m_Back_No outside 0 to 7
                                 ' draws no flash, yet Stf is still cleared below.
+                                Using gStf As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 If m_Back_No = 0 Or m_Back_No = 1 Then
                                     ' The flash is placed from the fighter's position, at a fixed
                                     ' offset of 120 right and 2 down. It is not placed from the
                                     ' shot's own position, so it appears at the same spot relative
                                     ' to the fighter wherever the shot is.
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 2 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 3 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 4 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 5 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 6 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 7 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki01_Shot1_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
+                                End Using
                                 ' Clearing Stf here limits the flash to the first frame the shot
                                 ' is seen with Stf at 1.
                                 ch_Jiki1_1_Shot1_1_Stf(obj_No) = 0
@@ -169,6 +171,8 @@ Partial Public Class Form1
                             Next sentaku_No_H
 
                             'c_情報_自機基_発射1_1_装備1_1_発射1_1-オブジェクトMAX-1_1_4
+                            g.Dispose()
+                            myMatrix.Dispose()
 
                         End If
 
@@ -185,27 +189,29 @@ Partial Public Class Form1
                             ' Fighter 2 follows the same rules as fighter 1 above, using the
                             ' PicJiki02 art.
                             If ch_Jiki1_1_Shot1_1_No >= 0 And ch_Jiki1_1_Shot1_1_No <= 11 Then
+                                Using gStf As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 If m_Back_No = 0 Or m_Back_No = 1 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 2 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 3 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 4 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 5 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 6 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 7 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki02_Shot2_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
+                                End Using
                                 ch_Jiki1_1_Shot1_1_Stf(obj_No) = 0
                             End If
                         End If
@@ -278,6 +284,8 @@ Partial Public Class Form1
                             Next sentaku_No_H
 
                             'c_情報_自機基_発射1_1_装備1_1_発射1_1-オブジェクトMAX-2_1_4
+                            g.Dispose()
+                            myMatrix.Dispose()
 
                         End If
 
@@ -294,27 +302,29 @@ Partial Public Class Form1
                             ' Fighter 3 follows the same rules and tables as fighter 1, using the
                             ' PicJiki03 art.
                             If ch_Jiki1_1_Shot1_1_No >= 0 And ch_Jiki1_1_Shot1_1_No <= 11 Then
+                                Using gStf As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 If m_Back_No = 0 Or m_Back_No = 1 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 2 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 3 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 4 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 5 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 6 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
                                 If m_Back_No = 7 Then
-                                    System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(PicJiki03_Shot3_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
                                 End If
+                                End Using
                                 ch_Jiki1_1_Shot1_1_Stf(obj_No) = 0
                             End If
                         End If
@@ -382,6 +392,8 @@ Partial Public Class Form1
                             Next sentaku_No_H
 
                             'c_情報_自機基_発射1_1_装備1_1_発射1_1-オブジェクトMAX-3_1_4
+                            g.Dispose()
+                            myMatrix.Dispose()
 
                         End If
 
