@@ -139,6 +139,8 @@ Partial Public Class Form1
                             ' -8) so the rotation pivot sits at the sprite's centre.
                             g.DrawImage(PicSt3_Sfs0_4_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1) - 27), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1) - 8)), New Size(54, 16)), New Rectangle(New Point(0, 0), New Size(54, 16)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mtx.Dispose()
                     End If
                 Next ie1
             Next Kazu0
@@ -155,6 +157,8 @@ Partial Public Class Form1
                             ' Changing that enemy count also resizes this sprite.
                             g.DrawImage(PicSt3_Sfs1_2_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1) - 28), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1) - 10)), New Size(ch_Teki1_1_MAX, 20)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 20)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mtx.Dispose()
                     End If
                 Next ie1
             Next Kazu0
@@ -169,6 +173,8 @@ Partial Public Class Form1
                         If Kazu0 >= 34 And Kazu0 <= 38 Then
                             g.DrawImage(PicSt3_S03_Robo0_7_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1) - 26), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1) - 9)), New Size(52, 18)), New Rectangle(New Point(0, 0), New Size(52, 18)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mtx.Dispose()
                     End If
                 Next ie1
             Next Kazu0
@@ -183,6 +189,8 @@ Partial Public Class Form1
                         If Kazu0 >= 43 And Kazu0 <= 45 Then
                             g.DrawImage(PicSt3_Sfs2_2_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1) - 27), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1) - 10)), New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mtx.Dispose()
                     End If
                 Next ie1
             Next Kazu0
@@ -327,6 +335,8 @@ Partial Public Class Form1
                             ' its centre.
                             g.DrawImage(PicSt3_Sfs1_6_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_x(Kazu0, ie1) - 31), CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_y(Kazu0, ie1) - 10)), New Size(62, 20)), New Rectangle(New Point(0, 0), New Size(62, 20)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        mtx.Dispose()
                     End If
                 Next ie1
             Next Kazu0
