@@ -18,62 +18,63 @@ Partial Public Class Form1
     ''' span 2560 px, so a 1280-wide view from x=0 stays filled while Px is between -1280 and 0.
     ''' </summary>
     Private Sub DisplayOkunoBack0_0_0_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
+        Dim g As Graphics = Graphics.FromImage(CanvasWork)
 
         ' This first block draws the right-hand copy, shifted by B1280. The two copies touch but
         ' do not overlap, so drawing them in either order gives the same result.
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + B1280, ch_Back0_0_0_Py), New Size(320, 180)),
         New Rectangle(New Point(0, 0), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + B1280, ch_Back0_0_0_Py + 180), New Size(320, 180)),
         New Rectangle(New Point(0, 180), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 320 + B1280, ch_Back0_0_0_Py), New Size(320, 180)),
         New Rectangle(New Point(320, 0), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 320 + B1280, ch_Back0_0_0_Py + 180), New Size(320, 180)),
         New Rectangle(New Point(320, 180), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + B1280, ch_Back0_0_0_Py + 360), New Size(320, 180)),
         New Rectangle(New Point(0, 360), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + B1280, ch_Back0_0_0_Py + 540), New Size(320, 180)),
         New Rectangle(New Point(0, 540), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 320 + B1280, ch_Back0_0_0_Py + 360), New Size(320, 180)),
         New Rectangle(New Point(320, 360), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 320 + B1280, ch_Back0_0_0_Py + 540), New Size(320, 180)),
         New Rectangle(New Point(320, 540), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640 + B1280, ch_Back0_0_0_Py), New Size(320, 180)),
         New Rectangle(New Point(640, 0), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640 + B1280, ch_Back0_0_0_Py + 180), New Size(320, 180)),
         New Rectangle(New Point(640, 180), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640 + 320 + B1280, ch_Back0_0_0_Py), New Size(320, 180)),
         New Rectangle(New Point(960, 0), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640 + 320 + B1280, ch_Back0_0_0_Py + 180), New Size(320, 180)),
         New Rectangle(New Point(960, 180), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640 + B1280, ch_Back0_0_0_Py + 360), New Size(320, 180)),
         New Rectangle(New Point(640, 360), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640 + B1280, ch_Back0_0_0_Py + 540), New Size(320, 180)),
         New Rectangle(New Point(640, 540), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640 + 320 + B1280, ch_Back0_0_0_Py + 360), New Size(320, 180)),
         New Rectangle(New Point(960, 360), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640 + 320 + B1280, ch_Back0_0_0_Py + 540), New Size(320, 180)),
         New Rectangle(New Point(960, 540), New Size(320, 180)), GraphicsUnit.Pixel)
 
@@ -81,61 +82,62 @@ Partial Public Class Form1
         ' The left-hand copy draws the same 16 source tiles at the same offsets, minus B1280. Any
         ' tile changed in one block must be changed in the other, or the seam shows while
         ' scrolling.
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px, ch_Back0_0_0_Py), New Size(320, 180)),
         New Rectangle(New Point(0, 0), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px, ch_Back0_0_0_Py + 180), New Size(320, 180)),
         New Rectangle(New Point(0, 180), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 320, ch_Back0_0_0_Py), New Size(320, 180)),
         New Rectangle(New Point(320, 0), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 320, ch_Back0_0_0_Py + 180), New Size(320, 180)),
         New Rectangle(New Point(320, 180), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px, ch_Back0_0_0_Py + 360), New Size(320, 180)),
         New Rectangle(New Point(0, 360), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
              New Rectangle(New Point(ch_Back0_0_0_Px, ch_Back0_0_0_Py + 540), New Size(320, 180)),
          New Rectangle(New Point(0, 540), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 320, ch_Back0_0_0_Py + 360), New Size(320, 180)),
         New Rectangle(New Point(320, 360), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 320, ch_Back0_0_0_Py + 540), New Size(320, 180)),
         New Rectangle(New Point(320, 540), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640, ch_Back0_0_0_Py), New Size(320, 180)),
         New Rectangle(New Point(640, 0), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640, ch_Back0_0_0_Py + 180), New Size(320, 180)),
         New Rectangle(New Point(640, 180), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640 + 320, ch_Back0_0_0_Py), New Size(320, 180)),
         New Rectangle(New Point(960, 0), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640 + 320, ch_Back0_0_0_Py + 180), New Size(320, 180)),
         New Rectangle(New Point(960, 180), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
         New Rectangle(New Point(ch_Back0_0_0_Px + 640, ch_Back0_0_0_Py + 360), New Size(320, 180)),
     New Rectangle(New Point(640, 360), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640, ch_Back0_0_0_Py + 540), New Size(320, 180)),
         New Rectangle(New Point(640, 540), New Size(320, 180)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
         New Rectangle(New Point(ch_Back0_0_0_Px + 640 + 320, ch_Back0_0_0_Py + 360), New Size(320, 180)),
     New Rectangle(New Point(960, 360), New Size(320, 180)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
             New Rectangle(New Point(ch_Back0_0_0_Px + 640 + 320, ch_Back0_0_0_Py + 540), New Size(320, 180)),
         New Rectangle(New Point(960, 540), New Size(320, 180)), GraphicsUnit.Pixel)
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -143,36 +145,38 @@ Partial Public Class Form1
     ''' further right. The offsets 1600, 1920 and 2240 are 1280 + 320, 640 and 960.
     ''' </summary>
     Private Sub DisplayBack2_0_0_Bou01_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
+        Dim g As Graphics = Graphics.FromImage(CanvasWork)
 
         ' With Py = 0 the strip covers y 650 to 720, the bottom 70 rows of the layer.
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                                     New Rectangle(New Point(ch_Back2_0_0_Bou00_Px, ch_Back2_0_0_Bou00_Py + B720 - 70), New Size(320, 70)),
                                 New Rectangle(New Point(0, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                                     New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 320, ch_Back2_0_0_Bou00_Py + B720 - 70), New Size(320, 70)),
                                 New Rectangle(New Point(320, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                                     New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 640, ch_Back2_0_0_Bou00_Py + B720 - 70), New Size(320, 70)),
                                 New Rectangle(New Point(640, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
         New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 960, ch_Back2_0_0_Bou00_Py + B720 - 70), New Size(320, 70)),
     New Rectangle(New Point(960, 0), New Size(320, 70)), GraphicsUnit.Pixel)
 
         ' This second copy must start exactly at B1280. Any other offset leaves a gap or an
         ' overlap at the seam.
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + B1280, ch_Back2_0_0_Bou00_Py + B720 - 70), New Size(320, 70)),
                     New Rectangle(New Point(0, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 1600, ch_Back2_0_0_Bou00_Py + B720 - 70), New Size(320, 70)),
                     New Rectangle(New Point(320, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 1920, ch_Back2_0_0_Bou00_Py + B720 - 70), New Size(320, 70)),
                     New Rectangle(New Point(640, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
     New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 2240, ch_Back2_0_0_Bou00_Py + B720 - 70), New Size(320, 70)),
 New Rectangle(New Point(960, 0), New Size(320, 70)), GraphicsUnit.Pixel)
 
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -181,22 +185,24 @@ New Rectangle(New Point(960, 0), New Size(320, 70)), GraphicsUnit.Pixel)
     ''' shift of B1280.
     ''' </summary>
     Private Sub DisplayBack2_0_0_Wd00_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
+        Dim g As Graphics = Graphics.FromImage(CanvasWork)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                                     New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)),
                                 New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 640, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)),
                     New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + B1280, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)),
                     New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
     New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 1920, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)),
 New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
 
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -205,24 +211,26 @@ New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
     ''' is called later ends up on top.
     ''' </summary>
     Private Sub DisplayBack2_0_0_Wu00_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
+        Dim g As Graphics = Graphics.FromImage(CanvasWork)
 
         ' The +70 is added to every stamp, not only the first, so the pair keeps the same relative
         ' position in both repeats.
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                                     New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)),
                                 New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 640, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)),
                     New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + B1280, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)),
                     New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
     New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 70 + 1920, ch_Back3_0_0_Wdu00_Py + B720 - 236), New Size(182, 236)),
 New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
 
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -231,35 +239,37 @@ New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
     ''' is not flipped.
     ''' </summary>
     Private Sub DisplayBack2_0_0_Bou02_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
+        Dim g As Graphics = Graphics.FromImage(CanvasWork)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                                     New Rectangle(New Point(ch_Back2_0_0_Bou00_Px, ch_Back2_0_0_Bou00_Py), New Size(320, 70)),
                                 New Rectangle(New Point(0, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                                     New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 320, ch_Back2_0_0_Bou00_Py), New Size(320, 70)),
                                 New Rectangle(New Point(320, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                                     New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 640, ch_Back2_0_0_Bou00_Py), New Size(320, 70)),
                                 New Rectangle(New Point(640, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                                     New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 960, ch_Back2_0_0_Bou00_Py), New Size(320, 70)),
                                 New Rectangle(New Point(960, 0), New Size(320, 70)), GraphicsUnit.Pixel)
 
         ' Second repeat, starting at B1280, matching the bottom strip so both strips seam at the
         ' same x.
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + B1280, ch_Back2_0_0_Bou00_Py), New Size(320, 70)),
                     New Rectangle(New Point(0, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 1600, ch_Back2_0_0_Bou00_Py), New Size(320, 70)),
                     New Rectangle(New Point(320, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 1920, ch_Back2_0_0_Bou00_Py), New Size(320, 70)),
                     New Rectangle(New Point(640, 0), New Size(320, 70)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
     New Rectangle(New Point(ch_Back2_0_0_Bou00_Px + 2240, ch_Back2_0_0_Bou00_Py), New Size(320, 70)),
 New Rectangle(New Point(960, 0), New Size(320, 70)), GraphicsUnit.Pixel)
 
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -268,23 +278,25 @@ New Rectangle(New Point(960, 0), New Size(320, 70)), GraphicsUnit.Pixel)
     ''' vertically in line.
     ''' </summary>
     Private Sub DisplayBack2_0_0_Wd01_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
+        Dim g As Graphics = Graphics.FromImage(CanvasWork)
 
         ' No height is subtracted here, so with Py = 0 the stamp covers y 0 to 236.
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                                     New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)),
                                 New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 640, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)),
                     New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
 
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
                         New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + B1280, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)),
                     New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
-        Graphics.FromImage(CanvasWork).DrawImage(Img,
+        g.DrawImage(Img,
     New Rectangle(New Point(ch_Back3_0_0_Wdu00_Px + 1920, ch_Back3_0_0_Wdu00_Py), New Size(182, 236)),
 New Rectangle(New Point(0, 0), New Size(182, 236)), GraphicsUnit.Pixel)
 
+        g.Dispose()
     End Sub
 
 End Class
