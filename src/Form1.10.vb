@@ -71,6 +71,7 @@ Partial Public Class Form1
                                     New Rectangle(New Point(ch_Jiki1_1_Stb1_1_Shot1_1_Px(no0, no1, no2) - 8 + no2, ch_Jiki1_1_Stb1_1_Shot1_1_Py(no0, no1, no2) - 8 + no2), New Size(16 - 2 * no2, 16 - 2 * no2)), _
                                     New Rectangle(New Point(8 * no2, 0), New Size(8, 8)), _
                                     GraphicsUnit.Pixel)
+                                .Dispose()
                             End With
                         End If
                     Next no2
@@ -171,6 +172,7 @@ Partial Public Class Form1
                                     New Rectangle(New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(no) - 10, ch_Jiki1_1_Bakuhatuen1_1_0_y(no) - 10), New Size(20, 20)), _
                                     New Rectangle(New Point(80, 0), New Size(80, 80)), _
                                     GraphicsUnit.Pixel)
+                                .Dispose()
                             End With
                         End If
                         If no >= 16 And no <= 31 Then
@@ -179,6 +181,7 @@ Partial Public Class Form1
                                     New Rectangle(New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(no) - 20, ch_Jiki1_1_Bakuhatuen1_1_0_y(no) - 20), New Size(40, 40)), _
                                     New Rectangle(New Point(160, 0), New Size(80, 80)), _
                                     GraphicsUnit.Pixel)
+                                .Dispose()
                             End With
                         End If
                         If no >= 32 And no <= 47 Then
@@ -187,6 +190,7 @@ Partial Public Class Form1
                                     New Rectangle(New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(no) - 30, ch_Jiki1_1_Bakuhatuen1_1_0_y(no) - 30), New Size(60, 60)), _
                                     New Rectangle(New Point(240, 0), New Size(80, 80)), _
                                     GraphicsUnit.Pixel)
+                                .Dispose()
                             End With
                         End If
                         If no >= 48 And no <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
@@ -195,6 +199,7 @@ Partial Public Class Form1
                                     New Rectangle(New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(no) - 40, ch_Jiki1_1_Bakuhatuen1_1_0_y(no) - 40), New Size(80, 80)), _
                                     New Rectangle(New Point(400, 0), New Size(80, 80)), _
                                     GraphicsUnit.Pixel)
+                                .Dispose()
                             End With
                         End If
 
@@ -204,6 +209,7 @@ Partial Public Class Form1
                                     New Rectangle(New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(no) - 10, ch_Jiki1_1_Bakuhatuen1_1_0_y(no) - 10), New Size(20, 20)), _
                                     New Rectangle(New Point(80, 0), New Size(80, 80)), _
                                     GraphicsUnit.Pixel)
+                                .Dispose()
                             End With
                         End If
 
@@ -213,6 +219,7 @@ Partial Public Class Form1
                                     New Rectangle(New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(no) - 20, ch_Jiki1_1_Bakuhatuen1_1_0_y(no) - 20), New Size(40, 40)), _
                                     New Rectangle(New Point(160, 0), New Size(80, 80)), _
                                     GraphicsUnit.Pixel)
+                                .Dispose()
                             End With
                         End If
                         If no >= 97 And no <= 109 Then
@@ -221,6 +228,7 @@ Partial Public Class Form1
                                     New Rectangle(New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(no) - 30, ch_Jiki1_1_Bakuhatuen1_1_0_y(no) - 30), New Size(60, 60)), _
                                     New Rectangle(New Point(240, 0), New Size(80, 80)), _
                                     GraphicsUnit.Pixel)
+                                .Dispose()
                             End With
                         End If
                         If no >= 110 And no <= ch_Jiki1_1_Bakuhatuen1_1_0_MAX Then
@@ -229,6 +237,7 @@ Partial Public Class Form1
                                     New Rectangle(New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(no) - 40, ch_Jiki1_1_Bakuhatuen1_1_0_y(no) - 40), New Size(80, 80)), _
                                     New Rectangle(New Point(400, 0), New Size(80, 80)), _
                                     GraphicsUnit.Pixel)
+                                .Dispose()
                             End With
                         End If
                     End If
@@ -249,6 +258,7 @@ Partial Public Class Form1
                     New Rectangle(New Point(ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 30 - 5 * (ch_Jiki1_1_BonBon_Cnt - 1)), New Size(42 * (ch_Jiki1_1_BonBon_Cnt - 1), 10 * (ch_Jiki1_1_BonBon_Cnt - 1))), _
                     New Rectangle(New Point(0, 0), New Size(420, 100)), _
                     GraphicsUnit.Pixel)
+                .Dispose()
             End With
         End If
         If ch_Jiki1_1_BonBon_Cnt >= 11 And ch_Jiki1_1_BonBon_Cnt <= 31 Then
@@ -262,6 +272,8 @@ Partial Public Class Form1
                     New Rectangle(New Point(ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 30 - 50), New Size(420, 100)), _
                     New Rectangle(New Point(0, 0), New Size(420, 100)), _
                     GraphicsUnit.Pixel)
+                .Dispose()
+                mx.Dispose()
             End With
         End If
         ' The range shares frame 31 with the spin range. There the spin angle is a whole number of
@@ -272,6 +284,7 @@ Partial Public Class Form1
                     New Rectangle(New Point(ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 30 - 50 + 5 * (ch_Jiki1_1_BonBon_Cnt - 31)), New Size(420 - 42 * (ch_Jiki1_1_BonBon_Cnt - 31), 100 - 10 * (ch_Jiki1_1_BonBon_Cnt - 31))), _
                     New Rectangle(New Point(0, 0), New Size(420, 100)), _
                     GraphicsUnit.Pixel)
+                .Dispose()
             End With
         End If
 
@@ -528,6 +541,8 @@ Partial Public Class Form1
                                             New Rectangle(New Point(ch_Item1_1_x(no0, no1), ch_Item1_1_y(no0, no1)), New Size(32, 16)), _
                                             New Rectangle(New Point(0, 0), New Size(32, 16)), _
                                             GraphicsUnit.Pixel)
+                                        mx.Dispose()
+                                        .Dispose()
                                     End With
                                 End If
                             End If
