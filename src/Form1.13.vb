@@ -32,6 +32,8 @@ Partial Public Class Form1
                             ' grows with ch_Teki1_1_BkfCnt1_1 and is 0 when that count is 0.
                             g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 46)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15, 60, 60)
+                            g.Dispose()
+                            matrix.Dispose()
                         End If
                         If b >= 3 And b <= 5 Then
                             matrix = New System.Drawing.Drawing2D.Matrix()
@@ -40,6 +42,8 @@ Partial Public Class Form1
                             g.Transform = matrix
                             g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 46)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15, 60, 60)
+                            g.Dispose()
+                            matrix.Dispose()
                         End If
 
                         If b >= 6 And b <= 8 Then
@@ -49,6 +53,8 @@ Partial Public Class Form1
                             g.Transform = matrix
                             g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 46)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15, 60, 60)
+                            g.Dispose()
+                            matrix.Dispose()
                         End If
 
                         If b >= 9 And b <= 18 Then
@@ -60,6 +66,8 @@ Partial Public Class Form1
                             g.Transform = matrix
                             g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 46)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15, 60, 60)
+                            g.Dispose()
+                            matrix.Dispose()
                         End If
 
                         If b = 19 Then
@@ -78,21 +86,27 @@ Partial Public Class Form1
                             g = Graphics.FromImage(CanvasWork)
                             g.Transform = matrix
                             g.DrawImage(PicSt3_Sfs0_7.Image, ch_Teki1_1_Px(b) - 51 - 101 + 29 - 120 - 75 - 258 + 130 - 13 * ch_Teki1_1_Rt1_2(b), ch_Teki1_1_Py(b) - 54 - 21 + 45 + 37 + 24 + 10, 380, 50)
+                            g.Dispose()
+                            matrix.Dispose()
 
                             ' A new Graphics starts with an identity transform, so the parts from
                             ' here to the next matrix are not rotated.
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 51 - 101 + 29, ch_Teki1_1_Py(b) - 54 - 21 + 45, 60, 60)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs0_5.Image, ch_Teki1_1_Px(b) - 51 - 101 + 29 - 120 + 80 - 8 * ch_Teki1_1_Rt1_2(b), ch_Teki1_1_Py(b) - 54 - 21 + 45 + 37, 160, 60)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs0_6.Image, ch_Teki1_1_Px(b) - 51 - 101 + 29 - 120 - 75 + 100 - 10 * ch_Teki1_1_Rt1_2(b), ch_Teki1_1_Py(b) - 54 - 21 + 45 + 37 + 24, 160, 80)
+                            g.Dispose()
 
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs0_0.Image, ch_Teki1_1_Px(b) - 51, ch_Teki1_1_Py(b) - 54, 132, 138)
+                            g.Dispose()
 
 
 
@@ -110,6 +124,8 @@ Partial Public Class Form1
                             g.DrawImage(PicSt3_Sfs0_4_Bkf00.Image, ch_Teki1_1_Px(b) - 51 - 101 + 110 + 121, ch_Teki1_1_Py(b) - 54 - 21 - 75 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 17 * ch_Teki1_1_BkfCnt1_1(b), 92)
 
                             g.DrawImage(PicSt3_Sfs0_4.Image, ch_Teki1_1_Px(b) - 51 - 101 + 110, ch_Teki1_1_Py(b) - 54 - 21 - 75, 160, 130)
+                            g.Dispose()
+                            matrix.Dispose()
 
                             matrix = New System.Drawing.Drawing2D.Matrix()
                             ' The pivot is the left edge, vertical middle, of the 260x160
@@ -124,6 +140,8 @@ Partial Public Class Form1
                             g.DrawImage(PicSt3_Sfs0_2_Bkf00.Image, ch_Teki1_1_Px(b) - 51 + ch_Teki1_1_Bakuhatuen1_1_0_MAX + 194, ch_Teki1_1_Py(b) - 54 + 62 - 29 + 31, 28 * ch_Teki1_1_BkfCnt1_1(b), 114)
 
                             g.DrawImage(PicSt3_Sfs0_2.Image, ch_Teki1_1_Px(b) - 51 + ch_Teki1_1_Bakuhatuen1_1_0_MAX, ch_Teki1_1_Py(b) - 54 + 62 - 29, 260, 160)
+                            g.Dispose()
+                            matrix.Dispose()
                         End If
 
                         If b = 20 Or b = 21 Then
@@ -138,19 +156,24 @@ Partial Public Class Form1
                             g = Graphics.FromImage(CanvasWork)
                             g.Transform = matrix
                             g.DrawImage(PicSt3_Sfs0_0_Op0_1.Image, ch_Teki1_1_Px(b) - 15 - 147, ch_Teki1_1_Py(b) - 15 + 35, 200, 44)
+                            g.Dispose()
+                            matrix.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             ' The vertical bob of ±4 per step of Rt1_6 and Rt1_7 applies only to
                             ' the body. The arm below moves with Rt1_4 and Rt1_5 instead.
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15 + 4 * ch_Teki1_1_Rt1_6(b) - 4 * ch_Teki1_1_Rt1_7(b), 60, 60)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             ' The strip and the arm image share the term -4 * Rt1_4 + 4 * Rt1_5.
                             ' Change it in both places, or the strip will come apart from the arm.
                             g.DrawImage(PicSt3_Sfs0_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 41 + 59, ch_Teki1_1_Py(b) - 15 - 24 + 29 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 84)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs0_0_Op0_0.Image, ch_Teki1_1_Px(b) - 15 + 41, ch_Teki1_1_Py(b) - 15 - 24 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), 80, 120)
+                            g.Dispose()
                         End If
 
                         If b >= 22 And b <= 24 Then
@@ -169,6 +192,8 @@ Partial Public Class Form1
                             g.DrawImage(PicSt3_Sfs0_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 41 + 59, ch_Teki1_1_Py(b) - 15 - 24 + 29 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 84)
 
                             g.DrawImage(PicSt3_Sfs0_0_Op0_0.Image, ch_Teki1_1_Px(b) - 15 + 41, ch_Teki1_1_Py(b) - 15 - 24 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), 80, 120)
+                            g.Dispose()
+                            matrix.Dispose()
                         End If
 
                         If b >= 25 And b <= 27 Then
@@ -185,6 +210,8 @@ Partial Public Class Form1
                             g.DrawImage(PicSt3_Sfs0_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 41 + 59, ch_Teki1_1_Py(b) - 15 - 24 + 29 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 84)
 
                             g.DrawImage(PicSt3_Sfs0_0_Op0_0.Image, ch_Teki1_1_Px(b) - 15 + 41, ch_Teki1_1_Py(b) - 15 - 24 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), 80, 120)
+                            g.Dispose()
+                            matrix.Dispose()
                         End If
 
                         If b = 28 Then
@@ -193,39 +220,50 @@ Partial Public Class Form1
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_6.Image, ch_Teki1_1_Px(b) - 115 + 28 + 17 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 - 110 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 440, 184)
+                            g.Dispose()
 
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 60, 60)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_3.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 120, 60)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_2.Image, ch_Teki1_1_Px(b) - 115 + 28 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 80, 130)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_4.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 133 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 - ch_Teki1_1_MAX + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 200, 90)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_3.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 - 44 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + 51 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 120, 60)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_5.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 - 44 - 189 - 298 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(b), ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 72 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 460, 54)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_0.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 - 44 - 189 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(b), ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 260, 160)
+                            g.Dispose()
 
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_0.Image, ch_Teki1_1_Px(b) - 115 - 50 + 5 * ch_Teki1_1_Rt1_2(b), ch_Teki1_1_Py(b) - 65 - 120 + ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_Rt1_3(b), 260, 160)
+                            g.Dispose()
 
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_1_Bkf00.Image, ch_Teki1_1_Px(b) - 115 + 196 + 115 - 50 + 5 * ch_Teki1_1_Rt1_2(b), ch_Teki1_1_Py(b) - 65 - 26 + 48 - 250 + 25 * ch_Teki1_1_Rt1_3(b), 25 * ch_Teki1_1_BkfCnt1_1(b), 192)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_1.Image, ch_Teki1_1_Px(b) - 115 + 196 - 50 + 5 * ch_Teki1_1_Rt1_2(b), ch_Teki1_1_Py(b) - 65 - 26 - 250 + 25 * ch_Teki1_1_Rt1_3(b), 160, 260)
+                            g.Dispose()
                         End If
 
                         If b = 29 Or b = 30 Then
@@ -233,17 +271,22 @@ Partial Public Class Form1
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 3 * ch_Teki1_1_Rt1_5(b) + 46, ch_Teki1_1_Py(b) - 15 + 10, ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 46)
+                            g.Dispose()
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15 + 3 * ch_Teki1_1_Rt1_5(b), ch_Teki1_1_Py(b) - 15, 60, 60)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_1_Op1_1.Image, ch_Teki1_1_Px(b) - 15 - 69 + 20 - 2 * ch_Teki1_1_Rt1_3(b), ch_Teki1_1_Py(b) - 15 - 41 + 1 * ch_Teki1_1_Rt1_4(b), 140, 60)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_0_Op1_0_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46 + 58, ch_Teki1_1_Py(b) - 15 - 71 + 21 - 4 * ch_Teki1_1_Rt1_2(b), 17 * ch_Teki1_1_BkfCnt1_1(b), 90)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs1_0_Op1_0.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 - 71 - 4 * ch_Teki1_1_Rt1_2(b), 80, 120)
+                            g.Dispose()
                         End If
 
 
@@ -264,11 +307,14 @@ Partial Public Class Form1
                             g.DrawImage(PicSt3_J03_Robo01_Bkf00.Image, ch_Teki1_1_Px(b) - 230 + 362 + 310, ch_Teki1_1_Py(b) - 118 + 112 + 49, 170 - 17 * ch_Teki1_1_BkfCnt1_1(b), 38)
 
                             g.DrawImage(PicSt3_J03_Robo01.Image, ch_Teki1_1_Px(b) - 230 + 362, ch_Teki1_1_Py(b) - 118 + 112, 336, 148)
+                            g.Dispose()
+                            matrix.Dispose()
 
                             ' The body is drawn between the two arm copies, so the +angle arm
                             ' stays behind it and the -angle arm in front.
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_J03_Robo00.Image, ch_Teki1_1_Px(b) - 230, ch_Teki1_1_Py(b) - 118, 490, 266)
+                            g.Dispose()
 
                             matrix = New System.Drawing.Drawing2D.Matrix()
                             matrix.RotateAt(CSng(0 - ch_Teki1_1_Rtk1_2(b)), New Point(ch_Teki1_1_Px(b) - 230 + 362, ch_Teki1_1_Py(b) - 118 + 112 + 45))
@@ -277,6 +323,8 @@ Partial Public Class Form1
                             g.DrawImage(PicSt3_J03_Robo01_Bkf00.Image, ch_Teki1_1_Px(b) - 230 + 362 + 310, ch_Teki1_1_Py(b) - 118 + 112 + 49, 170 - 17 * ch_Teki1_1_BkfCnt1_1(b), 38)
 
                             g.DrawImage(PicSt3_J03_Robo01.Image, ch_Teki1_1_Px(b) - 230 + 362, ch_Teki1_1_Py(b) - 118 + 112, 336, 148)
+                            g.Dispose()
+                            matrix.Dispose()
                         End If
 
 
@@ -291,9 +339,12 @@ Partial Public Class Form1
                             g.DrawImage(PicSt3_J03_Robo01_Bkf00.Image, ch_Teki1_1_Px(b) - 230 + 362 + 310, ch_Teki1_1_Py(b) - 118 + 112 + 49, 170 - 17 * ch_Teki1_1_BkfCnt1_1(b), 38)
 
                             g.DrawImage(PicSt3_J03_Robo01.Image, ch_Teki1_1_Px(b) - 230 + 362, ch_Teki1_1_Py(b) - 118 + 112, 336, 148)
+                            g.Dispose()
+                            matrix.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_J03_Robo00.Image, ch_Teki1_1_Px(b) - 230, ch_Teki1_1_Py(b) - 118, 490, 266)
+                            g.Dispose()
 
                             matrix = New System.Drawing.Drawing2D.Matrix()
                             matrix.RotateAt(CSng(0 - ch_Teki1_1_Rtk1_2(b)), New Point(ch_Teki1_1_Px(b) - 230 + 362, ch_Teki1_1_Py(b) - 118 + 112 + 45))
@@ -302,47 +353,59 @@ Partial Public Class Form1
                             g.DrawImage(PicSt3_J03_Robo01_Bkf00.Image, ch_Teki1_1_Px(b) - 230 + 362 + 310, ch_Teki1_1_Py(b) - 118 + 112 + 49, 170 - 17 * ch_Teki1_1_BkfCnt1_1(b), 38)
 
                             g.DrawImage(PicSt3_J03_Robo01.Image, ch_Teki1_1_Px(b) - 230 + 362, ch_Teki1_1_Py(b) - 118 + 112, 336, 148)
+                            g.Dispose()
+                            matrix.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 230 + 216, ch_Teki1_1_Py(b) - 118 + 8, 60, 60)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_S03_Robo0_4.Image, ch_Teki1_1_Px(b) - 230 + 216 - 36 - 97 - 21, ch_Teki1_1_Py(b) - 118 + 8 - 33 - 53 + 22, 122, 122)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             ' The three parts below shift by 2, 1 and 0.5 times ch_Teki1_1_Rtk1_2.
                             ' With Rtk1_2 = 10 that is 20, 10 and 5 pixels, which spreads them
                             ' apart as the arms swing.
                             g.DrawImage(PicSt3_S03_Robo0_6.Image, ch_Teki1_1_Px(b) - 230 + 216 - 36 - 97 - 21 - 129 - 274 + 2 * ch_Teki1_1_Rtk1_2(b), ch_Teki1_1_Py(b) - 118 + 8 - 33 - 53 + 22 + 45 + 21 - 2 * ch_Teki1_1_Rtk1_2(b), 360, 52)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_S03_Robo0_5.Image, ch_Teki1_1_Px(b) - 230 + 216 - 36 - 97 - 21 - 129 + ch_Teki1_1_Rtk1_2(b), ch_Teki1_1_Py(b) - 118 + 8 - 33 - 53 + 22 + 45 - ch_Teki1_1_Rtk1_2(b), 220, 100)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             ' 0.5 * Rtk1_2 is a Double, so both coordinates are converted with
                             ' CInt. CInt rounds halves to even, so 2.5 becomes 2 and 3.5 becomes
                             ' 4. The part can therefore hold still for one step.
                             g.DrawImage(PicSt3_S03_Robo0_3.Image, CInt(ch_Teki1_1_Px(b) - 230 + 216 - 36 - 97 + 0.5 * ch_Teki1_1_Rtk1_2(b)), CInt(ch_Teki1_1_Py(b) - 118 + 8 - 33 - 53 + 11 + 0.5 * ch_Teki1_1_Rtk1_2(b)), 160, 70)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_S03_Robo0_0.Image, ch_Teki1_1_Px(b) - 230 + 216 - 36, ch_Teki1_1_Py(b) - 118 + 8 - 33, 130, 70)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_S03_Robo0_1.Image, ch_Teki1_1_Px(b) - 230 + 216 - 36 + 42, ch_Teki1_1_Py(b) - 118 + 8 - 33 - 29, 160, 70)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             ' The same Rt1_2 to Rt1_7 terms appear in these three draws, which
                             ' keeps the parts moving as one unit. Any change must be copied to all
                             ' three.
                             g.DrawImage(PicSt3_S03_Robo0_7.Image, ch_Teki1_1_Px(b) - 230 + 216 - 36 + 42 + 81 + 49 - 3 * ch_Teki1_1_Rt1_6(b) + 3 * ch_Teki1_1_Rt1_7(b), ch_Teki1_1_Py(b) - 118 + 8 - 33 - 29 - 80 - 10 - 55 - 3 * ch_Teki1_1_Rt1_2(b) + 3 * ch_Teki1_1_Rt1_3(b) + 3 * ch_Teki1_1_Rt1_4(b) - 3 * ch_Teki1_1_Rt1_5(b), 346, 148)
+                            g.Dispose()
 
 
                             g = Graphics.FromImage(CanvasWork)
                             ' The strip width falls by 11 per count, from 110 at 0 to 0 at 10.
                             g.DrawImage(PicSt3_S03_Robo0_2_Bkf00.Image, ch_Teki1_1_Px(b) - 230 + 216 - 36 + 42 + 81 + ch_Teki1_1_Bakuhatuen1_1_0_MAX - 3 * ch_Teki1_1_Rt1_6(b) + 3 * ch_Teki1_1_Rt1_7(b), ch_Teki1_1_Py(b) - 118 + 8 - 33 - 29 - 80 - 10 + 104 - 3 * ch_Teki1_1_Rt1_2(b) + 3 * ch_Teki1_1_Rt1_3(b) + 3 * ch_Teki1_1_Rt1_4(b) - 3 * ch_Teki1_1_Rt1_5(b), 110 - 11 * ch_Teki1_1_BkfCnt1_1(b), 52)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_S03_Robo0_2.Image, ch_Teki1_1_Px(b) - 230 + 216 - 36 + 42 + 81 - 3 * ch_Teki1_1_Rt1_6(b) + 3 * ch_Teki1_1_Rt1_7(b), ch_Teki1_1_Py(b) - 118 + 8 - 33 - 29 - 80 - 10 - 3 * ch_Teki1_1_Rt1_2(b) + 3 * ch_Teki1_1_Rt1_3(b) + 3 * ch_Teki1_1_Rt1_4(b) - 3 * ch_Teki1_1_Rt1_5(b), 90, 180)
+                            g.Dispose()
                         End If
 
                         If b >= 39 And b <= 42 Then
@@ -350,14 +413,17 @@ Partial Public Class Form1
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs2_0_Op2_0.Image, ch_Teki1_1_Px(b) - 15 - 99 + 5 * ch_Teki1_1_Rt1_6(b) - 5 * ch_Teki1_1_Rt1_7(b), ch_Teki1_1_Py(b) - 15 + 37 - 4 * ch_Teki1_1_Rt1_2(b) + 4 * ch_Teki1_1_Rt1_3(b) + 4 * ch_Teki1_1_Rt1_4(b) - 4 * ch_Teki1_1_Rt1_5(b), 130, 60)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             ' The width is 100 - 10 * BkfCnt1_1, which is 0 at count 10.
                             g.DrawImage(PicSt3_Sfs2_0_Op2_0_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 42, ch_Teki1_1_Py(b) - 15 + 11, 100 - 10 * ch_Teki1_1_BkfCnt1_1(b), 46)
+                            g.Dispose()
 
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15, 60, 60)
+                            g.Dispose()
                         End If
 
                         If b >= 43 And b <= 45 Then
@@ -365,37 +431,47 @@ Partial Public Class Form1
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs2_7.Image, ch_Teki1_1_Px(b) - 45 - 129 - 39 - 31 - 85 - 88 - 207, ch_Teki1_1_Py(b) - 115 + 59 - 29 + 45 + 35 - 46 + 84 - 8 * ch_Teki1_1_Rt1_5(b), 360, 44)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 45 - 129 - 39 - 31, ch_Teki1_1_Py(b) - 115 + 59 - 29 + 45, 60, 60)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs2_5.Image, ch_Teki1_1_Px(b) - 45 - 129 - 39 - 31 - 85, ch_Teki1_1_Py(b) - 115 + 59 - 29 + 45 + 35, 120, 70)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs2_6.Image, ch_Teki1_1_Px(b) - 45 - 129 - 39 - 31 - 85 - 88, ch_Teki1_1_Py(b) - 115 + 59 - 29 + 45 + 35 - 46, 160, 90)
+                            g.Dispose()
 
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs2_4.Image, ch_Teki1_1_Px(b) - 45 - 129 - 39, ch_Teki1_1_Py(b) - 115 + 59 - 29, 120, 70)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs2_3.Image, ch_Teki1_1_Px(b) - 45 - 129, ch_Teki1_1_Py(b) - 115 + 59, 170, 120)
+                            g.Dispose()
 
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs2_2.Image, ch_Teki1_1_Px(b) - 45 - 91, ch_Teki1_1_Py(b) - 115 - 26, 300, 44)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs2_0.Image, ch_Teki1_1_Px(b) - 45, ch_Teki1_1_Py(b) - 115, 120, 260)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             ' The strip and the image below share the -15 * Rt1_4 - 15 * Rt1_6 and
                             ' 13 * Rt1_3 terms, so they move together.
                             g.DrawImage(PicSt3_Sfs2_1_Bkf00.Image, ch_Teki1_1_Px(b) - 45 + 40 + 231 - 15 * ch_Teki1_1_Rt1_4(b) - 15 * ch_Teki1_1_Rt1_6(b), ch_Teki1_1_Py(b) - 115 + 22 + 29 + 13 * ch_Teki1_1_Rt1_3(b), 21 * ch_Teki1_1_BkfCnt1_1(b), 104)
+                            g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicSt3_Sfs2_1.Image, ch_Teki1_1_Px(b) - 45 + 40 - 15 * ch_Teki1_1_Rt1_4(b) - 15 * ch_Teki1_1_Rt1_6(b), ch_Teki1_1_Py(b) - 115 + 22 + 13 * ch_Teki1_1_Rt1_3(b), 300, 150)
+                            g.Dispose()
                         End If
 
 
