@@ -122,6 +122,8 @@ Partial Public Class Form1
                             ' The box is centred on the shot's point (x-25, y-9).
                             g.DrawImage(PicSt3_Sfs1_4_Val03.Image, New Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_U_V1_Val3_0_0_x(i, j) - 25), CInt(ch_Teki1_1_U_V1_Val3_0_0_y(i, j) - 9)), New System.Drawing.Size(50, 18)), New Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(50, 18)), GraphicsUnit.Pixel)
                         End If
+                        g.Dispose()
+                        matrix1.Dispose()
                     End If
                     j += 1
                 Loop
@@ -139,6 +141,8 @@ Partial Public Class Form1
                         If i >= 34 And i <= 38 Then
                             g2.DrawImage(PicSt3_S03_Robo0_2_Val01.Image, New Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_U_V1_Val3_0_0_x(i, j) - 23), CInt(ch_Teki1_1_U_V1_Val3_0_0_y(i, j) - 9)), New System.Drawing.Size(46, 18)), New Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(46, 18)), GraphicsUnit.Pixel)
                         End If
+                        g2.Dispose()
+                        matrix2.Dispose()
                     End If
                     j += 1
                 Loop
@@ -382,6 +386,8 @@ Partial Public Class Form1
                         ' The height comes from ch_Back4_0_0_O_B00_MAX for both the source and the
                         ' destination rectangles, so the sprite is not scaled.
                         g.DrawImage(PicZak3y_Val06.Image, New Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_D_V1_Val0_0_0_x(i, j) - 19), CInt(ch_Teki1_1_D_V1_Val0_0_0_y(i, j) - 6)), New System.Drawing.Size(38, ch_Back4_0_0_O_B00_MAX)), New Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(38, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        matrix1.Dispose()
                     End If
                     j += 1
                 Loop
@@ -402,6 +408,8 @@ Partial Public Class Form1
                         If i = 29 Or i = 30 Then
                             g2.DrawImage(PicSt3_Sfs1_2_Op1_2_Val00.Image, New Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_D_V1_Val0_0_0_x(i, j) - 23), CInt(ch_Teki1_1_D_V1_Val0_0_0_y(i, j) - 9)), New System.Drawing.Size(46, 18)), New Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(46, 18)), GraphicsUnit.Pixel)
                         End If
+                        g2.Dispose()
+                        matrix2.Dispose()
                     End If
                     j += 1
                 Loop
@@ -425,6 +433,8 @@ Partial Public Class Form1
                         If i >= 43 And i <= 45 Then
                             g2.DrawImage(PicSt3_Sfs2_7_Val02.Image, New Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_D_V1_Val0_0_0_x(i, j) - 25), CInt(ch_Teki1_1_D_V1_Val0_0_0_y(i, j) - 10)), New System.Drawing.Size(50, 20)), New Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(50, 20)), GraphicsUnit.Pixel)
                         End If
+                        g2.Dispose()
+                        matrix2.Dispose()
                     End If
                     j += 1
                 Loop
