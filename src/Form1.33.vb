@@ -20,6 +20,7 @@ Partial Public Class Form1
         If m_GameTime >= 37 + Suu200 And m_GameTime <= 164 + Suu200 Then
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawImage(ImageCg2, 340, 60, 600, 600)
+            grap.Dispose()
         End If
         ' Relative ticks 164 to 200 shrink ImageCg2 back into the centre while spinning the other
         ' way. Example: tick 182 gives t = 18, a turn of -180 degrees and a 301 px square at (489,
@@ -33,6 +34,8 @@ Partial Public Class Form1
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.Transform = mat
             g.DrawImage(ImageCg2, CInt(340 + 8.3 * (m_GameTime - (164 + Suu200))), CInt(60 + 8.3 * (m_GameTime - (164 + Suu200))), CInt(600 - 16.6 * (m_GameTime - (164 + Suu200))), CInt(600 - 16.6 * (m_GameTime - (164 + Suu200))))
+            g.Dispose()
+            mat.Dispose()
 
         End If
         ' Relative ticks 1 to 36 grow ImageCg1 out of the point (640, 360) by 16.6 px per tick,
@@ -46,11 +49,14 @@ Partial Public Class Form1
             Dim g As Graphics = Graphics.FromImage(CanvasWork)
             g.Transform = mat
             g.DrawImage(ImageCg1, CInt(640 - 8.3 * (m_GameTime - (1 + Suu200))), CInt(360 - 8.3 * (m_GameTime - (1 + Suu200))), CInt(16.6 * (m_GameTime - (1 + Suu200))), CInt(16.6 * (m_GameTime - (1 + Suu200))))
+            g.Dispose()
+            mat.Dispose()
 
         End If
         If m_GameTime >= 37 + Suu200 And m_GameTime <= 50 + Suu200 Then
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawImage(ImageCg1, 340, 60, 600, 600)
+            grap.Dispose()
         End If
         ' Relative ticks 51 to 70 slide ImageCg1 out by M_St: 0 left and 2 right at 70 px per
         ' tick, 1 up and 3 down at 50 px per tick. By tick 70 it has moved 1330 or 950 px. Any
@@ -60,21 +66,25 @@ Partial Public Class Form1
             If M_St = 0 Then
                 grap = Graphics.FromImage(CanvasWork)
                 grap.DrawImage(ImageCg1, 340 - 70 * (m_GameTime - (51 + Suu200)), 60, 600, 600)
+                grap.Dispose()
             End If
 
             If M_St = 1 Then
                 grap = Graphics.FromImage(CanvasWork)
                 grap.DrawImage(ImageCg1, 340, 60 - 50 * (m_GameTime - (51 + Suu200)), 600, 600)
+                grap.Dispose()
             End If
 
             If M_St = 2 Then
                 grap = Graphics.FromImage(CanvasWork)
                 grap.DrawImage(ImageCg1, 340 + 70 * (m_GameTime - (51 + Suu200)), 60, 600, 600)
+                grap.Dispose()
             End If
 
             If M_St = 3 Then
                 grap = Graphics.FromImage(CanvasWork)
                 grap.DrawImage(ImageCg1, 340, 60 + 50 * (m_GameTime - (51 + Suu200)), 600, 600)
+                grap.Dispose()
             End If
 
         End If
@@ -144,11 +154,13 @@ Partial Public Class Form1
                     ' Ship 1 sits at Px - 174 and Py + 160*i - 45 and jitters by -19 to +19 px. It
                     ' is drawn 360 by 120.
                     grap.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 31 + 34 + Rnd.Next(20) - Rnd.Next(20), ch_StaffRoll1_1_Py + (160 * i) - 54 + 6 + 3 + Rnd.Next(20) - Rnd.Next(20), 360, 120)
+                    grap.Dispose()
 
                 Else
                     Dim grap As Graphics
                     grap = Graphics.FromImage(CanvasWork)
                     grap.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 31 + 34, ch_StaffRoll1_1_Py + (160 * i) - 54 + 6 + 3, 360, 120)
+                    grap.Dispose()
                 End If
             Next
         End If
@@ -165,11 +177,13 @@ Partial Public Class Form1
                     grap = Graphics.FromImage(CanvasWork)
                     ' Ship 2 sits at Px - 177 and Py + 160*i - 48.
                     grap.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 + Rnd.Next(20) - Rnd.Next(20), ch_StaffRoll1_1_Py + (160 * i) - 54 + 6 + Rnd.Next(20) - Rnd.Next(20), 360, 120)
+                    grap.Dispose()
 
                 Else
                     Dim grap As Graphics
                     grap = Graphics.FromImage(CanvasWork)
                     grap.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177, ch_StaffRoll1_1_Py + (160 * i) - 54 + 6, 360, 120)
+                    grap.Dispose()
                 End If
             Next
         End If
@@ -186,11 +200,13 @@ Partial Public Class Form1
                     grap = Graphics.FromImage(CanvasWork)
                     ' Ship 3 sits 8 px further left than ship 2.
                     grap.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 8 + Rnd.Next(20) - Rnd.Next(20), ch_StaffRoll1_1_Py + (160 * i) - 54 + 6 + Rnd.Next(20) - Rnd.Next(20), 360, 120)
+                    grap.Dispose()
 
                 Else
                     Dim grap As Graphics
                     grap = Graphics.FromImage(CanvasWork)
                     grap.DrawImage(ImageCg1, ch_StaffRoll1_1_Px - 177 - 8, ch_StaffRoll1_1_Py + (160 * i) - 54 + 6, 360, 120)
+                    grap.Dispose()
                 End If
             Next
         End If
@@ -213,11 +229,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("STAFF ROLL", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("STAFF ROLL", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= 0) And (ch_StaffRoll1_1_Py <= 160) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 160 + Rnd.Next(10) - Rnd.Next(10))
@@ -225,11 +243,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("Programing   T. Norsatix", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 160)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("Programing   T. Norsatix", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= -160) And (ch_StaffRoll1_1_Py <= 0) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 320 + Rnd.Next(10) - Rnd.Next(10))
@@ -237,11 +257,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("CG   Weltevik Norsatix", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 320)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("CG   Weltevik Norsatix", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= -320) And (ch_StaffRoll1_1_Py <= -160) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 480 + Rnd.Next(10) - Rnd.Next(10))
@@ -249,11 +271,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("BGM  Obrerel Vale", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 480)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("BGM  Obrerel Vale", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= -480) And (ch_StaffRoll1_1_Py <= -320) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 640 + Rnd.Next(10) - Rnd.Next(10))
@@ -261,11 +285,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("Produce  Talsarix Quill", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 640)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("Produce  Talsarix Quill", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= -640) And (ch_StaffRoll1_1_Py <= -480) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 800 + Rnd.Next(10) - Rnd.Next(10))
@@ -273,11 +299,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("Text  Zalnetor", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 800)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("Text  Zalnetor", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= -800) And (ch_StaffRoll1_1_Py <= -640) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 960 + Rnd.Next(10) - Rnd.Next(10))
@@ -285,11 +313,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("Test Play   Sample Tester", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 960)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("Test Play   Sample Tester", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= -960) And (ch_StaffRoll1_1_Py <= -800) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 1120 + Rnd.Next(10) - Rnd.Next(10))
@@ -297,11 +327,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("Hp  FENNEFEN GAME WORLD", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1120)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("Hp  FENNEFEN GAME WORLD", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= -1120) And (ch_StaffRoll1_1_Py <= -960) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + B1280 + Rnd.Next(10) - Rnd.Next(10))
@@ -309,11 +341,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("Hp  FENNEFEN STG COM", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + B1280)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("Hp  FENNEFEN STG COM", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= -1280) And (ch_StaffRoll1_1_Py <= -1120) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 1440 + Rnd.Next(10) - Rnd.Next(10))
@@ -321,11 +355,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("Hp  ONLINE PIXEL BEAT", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1440)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("Hp  ONLINE PIXEL BEAT", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= -1440) And (ch_StaffRoll1_1_Py <= -1280) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 1600 + Rnd.Next(10) - Rnd.Next(10))
@@ -333,11 +369,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("Blog  FENNEFEN BLOG", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1600)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("Blog  FENNEFEN BLOG", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= -1600) And (ch_StaffRoll1_1_Py <= -1440) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 1760 + Rnd.Next(10) - Rnd.Next(10))
@@ -345,11 +383,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("Ci-en  FENNEFEN", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1760)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("Ci-en  FENNEFEN", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
         If (ch_StaffRoll1_1_Py >= -1760) And (ch_StaffRoll1_1_Py <= -1600) Then
             Dim Pos As New Point(ch_StaffRoll1_1_Px + Rnd.Next(10) - Rnd.Next(10), ch_StaffRoll1_1_Py + 1920 + Rnd.Next(10) - Rnd.Next(10))
@@ -357,11 +397,13 @@ Partial Public Class Form1
             grap = Graphics.FromImage(CanvasWork)
 
             grap.DrawString("(c)2025  FENNEFEN", Fnt, Br_m, Pos)
+            grap.Dispose()
         Else
             Dim Pos As New Point(ch_StaffRoll1_1_Px, ch_StaffRoll1_1_Py + 1920)
 
             grap = Graphics.FromImage(CanvasWork)
             grap.DrawString("(c)2025  FENNEFEN", Fnt, Br_m, Pos)
+            grap.Dispose()
         End If
     End Sub
 
