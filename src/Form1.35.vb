@@ -31,6 +31,7 @@ Partial Public Class Form1
     ''' ship number.
     ''' </summary>
     Private Sub Draw_Gage1_1_1(ByVal CanvasWork As Bitmap)
+        Dim g As Graphics = Graphics.FromImage(CanvasWork)
         '   ==================================================================================================
 
         If (m_GameTime >= 101 + 100) Then
@@ -51,41 +52,44 @@ Partial Public Class Form1
                     Dim DrawPen2 As Pen
 
                     DrawPen = New Pen(Color.Yellow, 2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawEllipse(DrawPen, 15, 25 + Offset_2, 110, 110)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawEllipse(DrawPen, 20, 30 + Offset_2, 100, 100)
+                    g.DrawEllipse(DrawPen, 15, 25 + Offset_2, 110, 110)
+                    g.DrawEllipse(DrawPen, 20, 30 + Offset_2, 100, 100)
                     DrawPen2 = New Pen(Color.Yellow, 10)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawEllipse(DrawPen2, 30, 40 + Offset_2, 80, 80)
+                    g.DrawEllipse(DrawPen2, 30, 40 + Offset_2, 80, 80)
                     ' The needle is 50 px long and turns around (70, 80 + Offset_2).
                     ' 4.7123889803846897 is 3π/2, so at count 0 it points straight up, because y
                     ' grows downward. Each count turns it 18°, so 20 counts make a full turn.
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(DrawPen, 70, 80 + Offset_2, CInt(70 + 50 * Cos(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))), CInt(80 + Offset_2 + 50 * Sin(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))))
+                    g.DrawLine(DrawPen, 70, 80 + Offset_2, CInt(70 + 50 * Cos(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))), CInt(80 + Offset_2 + 50 * Sin(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))))
                     Poi1 = New Font("Geneva", 12, FontStyle.Bold)
                     Poi2 = New SolidBrush(Color.Yellow)
                     Poi3 = New Point(130, 50 + Offset_2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawString("JIKI LIFE", Poi1, Poi2, Poi3)
+                    g.DrawString("JIKI LIFE", Poi1, Poi2, Poi3)
                     Poi4 = New Pen(Color.DarkOrange, 16)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi4, 130, 80 + Offset_2, 250, 80 + Offset_2)
+                    g.DrawLine(Poi4, 130, 80 + Offset_2, 250, 80 + Offset_2)
                     Poi5 = New Pen(Color.Yellow, 16)
                     ' The fill shrinks 1.5 px per count from the right end at 250. For example, a
                     ' count of 20 ends the fill at 220.
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi5, 130, 80 + Offset_2, CInt(250 - 1.5 * ch_Jiki1_1_BonBon_Cnt), 80 + Offset_2)
+                    g.DrawLine(Poi5, 130, 80 + Offset_2, CInt(250 - 1.5 * ch_Jiki1_1_BonBon_Cnt), 80 + Offset_2)
 
 
+                    Poi1.Dispose() : Poi2.Dispose() : Poi4.Dispose() : Poi5.Dispose()
                     Poi1 = New Font("Geneva", 12, FontStyle.Bold)
                     Poi2 = New SolidBrush(Color.Yellow)
                     Poi3 = New Point(330, 50 + Offset_2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawString("GAME TIME", Poi1, Poi2, Poi3)
+                    g.DrawString("GAME TIME", Poi1, Poi2, Poi3)
                     Poi4 = New Pen(Color.DarkOrange, 12)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi4, 320, 80 + Offset_2, 650, 80 + Offset_2)
+                    g.DrawLine(Poi4, 320, 80 + Offset_2, 650, 80 + Offset_2)
                     Poi5 = New Pen(Color.Yellow, 4)
                     ' Grows 1 px per 100 ticks from 330. For example, 10000 ticks reach 430, and
                     ' the 650 end of the track is reached at 32000.
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi5, 330, 80 + Offset_2, CInt(330 + 0.01 * (m_GameTime)), 80 + Offset_2)
+                    g.DrawLine(Poi5, 330, 80 + Offset_2, CInt(330 + 0.01 * (m_GameTime)), 80 + Offset_2)
 
+                    Poi1.Dispose() : Poi2.Dispose()
                     Poi1 = New Font("Geneva", 10, FontStyle.Bold)
                     Poi2 = New SolidBrush(Color.Yellow)
                     Poi3 = New Point(330, 90 + Offset_2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawString("PROCESS", Poi1, Poi2, Poi3)
+                    g.DrawString("PROCESS", Poi1, Poi2, Poi3)
+                    Poi1.Dispose() : Poi2.Dispose() : Poi4.Dispose() : Poi5.Dispose() : DrawPen.Dispose() : DrawPen2.Dispose()
 
                 End If
 
@@ -96,35 +100,38 @@ Partial Public Class Form1
                     Dim DrawPen2 As Pen
 
                     DrawPen = New Pen(Color.OrangeRed, 2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawEllipse(DrawPen, 15, 25 + Offset_2, 110, 110)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawEllipse(DrawPen, 20, 30 + Offset_2, 100, 100)
+                    g.DrawEllipse(DrawPen, 15, 25 + Offset_2, 110, 110)
+                    g.DrawEllipse(DrawPen, 20, 30 + Offset_2, 100, 100)
                     DrawPen2 = New Pen(Color.OrangeRed, 10)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawEllipse(DrawPen2, 30, 40 + Offset_2, 80, 80)
+                    g.DrawEllipse(DrawPen2, 30, 40 + Offset_2, 80, 80)
                     ' Same layout as ship 1, only recoloured.
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(DrawPen, 70, 80 + Offset_2, CInt(70 + 50 * Cos(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))), CInt(80 + Offset_2 + 50 * Sin(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))))
+                    g.DrawLine(DrawPen, 70, 80 + Offset_2, CInt(70 + 50 * Cos(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))), CInt(80 + Offset_2 + 50 * Sin(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))))
                     Poi1 = New Font("Geneva", 12, FontStyle.Bold)
                     Poi2 = New SolidBrush(Color.OrangeRed)
                     Poi3 = New Point(130, 50 + Offset_2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawString("JIKI LIFE", Poi1, Poi2, Poi3)
+                    g.DrawString("JIKI LIFE", Poi1, Poi2, Poi3)
                     Poi4 = New Pen(Color.DarkOrange, 16)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi4, 130, 80 + Offset_2, 250, 80 + Offset_2)
+                    g.DrawLine(Poi4, 130, 80 + Offset_2, 250, 80 + Offset_2)
                     Poi5 = New Pen(Color.OrangeRed, 16)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi5, 130, 80 + Offset_2, CInt(250 - 1.5 * ch_Jiki1_1_BonBon_Cnt), 80 + Offset_2)
+                    g.DrawLine(Poi5, 130, 80 + Offset_2, CInt(250 - 1.5 * ch_Jiki1_1_BonBon_Cnt), 80 + Offset_2)
 
 
+                    Poi1.Dispose() : Poi2.Dispose() : Poi4.Dispose() : Poi5.Dispose()
                     Poi1 = New Font("Geneva", 12, FontStyle.Bold)
                     Poi2 = New SolidBrush(Color.OrangeRed)
                     Poi3 = New Point(330, 50 + Offset_2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawString("GAME TIME", Poi1, Poi2, Poi3)
+                    g.DrawString("GAME TIME", Poi1, Poi2, Poi3)
                     Poi4 = New Pen(Color.OrangeRed, 12)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi4, 320, 80 + Offset_2, 650, 80 + Offset_2)
+                    g.DrawLine(Poi4, 320, 80 + Offset_2, 650, 80 + Offset_2)
                     Poi5 = New Pen(Color.Yellow, 4)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi5, 330, 80 + Offset_2, CInt(330 + 0.01 * (m_GameTime)), 80 + Offset_2)
+                    g.DrawLine(Poi5, 330, 80 + Offset_2, CInt(330 + 0.01 * (m_GameTime)), 80 + Offset_2)
 
+                    Poi1.Dispose() : Poi2.Dispose()
                     Poi1 = New Font("Geneva", 10, FontStyle.Bold)
                     Poi2 = New SolidBrush(Color.OrangeRed)
                     Poi3 = New Point(330, 90 + Offset_2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawString("PROCESS", Poi1, Poi2, Poi3)
+                    g.DrawString("PROCESS", Poi1, Poi2, Poi3)
+                    Poi1.Dispose() : Poi2.Dispose() : Poi4.Dispose() : Poi5.Dispose() : DrawPen.Dispose() : DrawPen2.Dispose()
 
                 End If
 
@@ -135,35 +142,38 @@ Partial Public Class Form1
                     Dim DrawPen2 As Pen
 
                     DrawPen = New Pen(Color.Cyan, 2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawEllipse(DrawPen, 15, 25 + Offset_2, 110, 110)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawEllipse(DrawPen, 20, 30 + Offset_2, 100, 100)
+                    g.DrawEllipse(DrawPen, 15, 25 + Offset_2, 110, 110)
+                    g.DrawEllipse(DrawPen, 20, 30 + Offset_2, 100, 100)
                     DrawPen2 = New Pen(Color.Cyan, 10)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawEllipse(DrawPen2, 30, 40 + Offset_2, 80, 80)
+                    g.DrawEllipse(DrawPen2, 30, 40 + Offset_2, 80, 80)
                     ' Same layout as ship 1, only recoloured.
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(DrawPen, 70, 80 + Offset_2, CInt(70 + 50 * Cos(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))), CInt(80 + Offset_2 + 50 * Sin(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))))
+                    g.DrawLine(DrawPen, 70, 80 + Offset_2, CInt(70 + 50 * Cos(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))), CInt(80 + Offset_2 + 50 * Sin(4.7123889803846897 + (18 * ch_Jiki1_1_BonBon_Cnt) * (PI / 180))))
                     Poi1 = New Font("Geneva", 12, FontStyle.Bold)
                     Poi2 = New SolidBrush(Color.Cyan)
                     Poi3 = New Point(130, 50 + Offset_2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawString("JIKI LIFE", Poi1, Poi2, Poi3)
+                    g.DrawString("JIKI LIFE", Poi1, Poi2, Poi3)
                     Poi4 = New Pen(Color.Blue, 16)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi4, 130, 80 + Offset_2, 250, 80 + Offset_2)
+                    g.DrawLine(Poi4, 130, 80 + Offset_2, 250, 80 + Offset_2)
                     Poi5 = New Pen(Color.Cyan, 16)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi5, 130, 80 + Offset_2, CInt(250 - 1.5 * ch_Jiki1_1_BonBon_Cnt), 80 + Offset_2)
+                    g.DrawLine(Poi5, 130, 80 + Offset_2, CInt(250 - 1.5 * ch_Jiki1_1_BonBon_Cnt), 80 + Offset_2)
 
 
+                    Poi1.Dispose() : Poi2.Dispose() : Poi4.Dispose() : Poi5.Dispose()
                     Poi1 = New Font("Geneva", 12, FontStyle.Bold)
                     Poi2 = New SolidBrush(Color.Cyan)
                     Poi3 = New Point(330, 50 + Offset_2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawString("GAME TIME", Poi1, Poi2, Poi3)
+                    g.DrawString("GAME TIME", Poi1, Poi2, Poi3)
                     Poi4 = New Pen(Color.Violet, 12)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi4, 320, 80 + Offset_2, 650, 80 + Offset_2)
+                    g.DrawLine(Poi4, 320, 80 + Offset_2, 650, 80 + Offset_2)
                     Poi5 = New Pen(Color.Cyan, 4)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi5, 330, 80 + Offset_2, CInt(330 + 0.01 * (m_GameTime)), 80 + Offset_2)
+                    g.DrawLine(Poi5, 330, 80 + Offset_2, CInt(330 + 0.01 * (m_GameTime)), 80 + Offset_2)
 
+                    Poi1.Dispose() : Poi2.Dispose()
                     Poi1 = New Font("Geneva", 10, FontStyle.Bold)
                     Poi2 = New SolidBrush(Color.Cyan)
                     Poi3 = New Point(330, 90 + Offset_2)
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawString("PROCESS", Poi1, Poi2, Poi3)
+                    g.DrawString("PROCESS", Poi1, Poi2, Poi3)
+                    Poi1.Dispose() : Poi2.Dispose() : Poi4.Dispose() : Poi5.Dispose() : DrawPen.Dispose() : DrawPen2.Dispose()
 
                 End If
 
@@ -172,30 +182,30 @@ Partial Public Class Form1
                 Dim Poi5_3 As Point = New Point(200, 650)
                 ' Str puts a leading space before a non-negative number, so the text reads "SHOT :
                 ' n".
-                System.Drawing.Graphics.FromImage(CanvasWork).DrawString("SHOT : " + Str(ch_Jiki1_1_Shot1_1_Py_St), Poi5_1, Poi5_2, Poi5_3)
+                g.DrawString("SHOT : " + Str(ch_Jiki1_1_Shot1_1_Py_St), Poi5_1, Poi5_2, Poi5_3)
                 Dim Poi5_4 As Pen = New Pen(Color.Red, 16)
                 ' The red track ends at 396, which is where a supply of 98 at 2 px each would
                 ' reach.
-                System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi5_4, 200, 680, 200 + 2 * 98, 680)
+                g.DrawLine(Poi5_4, 200, 680, 200 + 2 * 98, 680)
                 Dim Poi5_5 As Pen = New Pen(Color.Yellow, 16)
-                System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi5_5, 200, 680, 200 + 2 * ch_Jiki1_1_Shot1_1_Py_St, 680)
+                g.DrawLine(Poi5_5, 200, 680, 200 + 2 * ch_Jiki1_1_Shot1_1_Py_St, 680)
 
                 Dim Poi5_6 As Font = New Font("Geneva", 10, FontStyle.Bold)
                 Dim Poi5_7 As SolidBrush = New SolidBrush(Color.Yellow)
                 Dim Poi5_8 As Point = New Point(470, 650)
-                System.Drawing.Graphics.FromImage(CanvasWork).DrawString("BladeCircle : " + Str(ch_Jiki1_1_BonBon_Cnt), Poi5_6, Poi5_7, Poi5_8)
+                g.DrawString("BladeCircle : " + Str(ch_Jiki1_1_BonBon_Cnt), Poi5_6, Poi5_7, Poi5_8)
                 Dim Poi5_9 As Pen = New Pen(Color.Magenta, 16)
-                System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi5_9, 470, 680, 590, 680)
+                g.DrawLine(Poi5_9, 470, 680, 590, 680)
                 Dim Poi5A1 As Pen = New Pen(Color.Yellow, 16)
                 ' Counts 0 to 10 grow the bar by 12 px each, reaching 590 at 10. Counts outside 0
                 ' to 20 draw no fill.
                 If (ch_Jiki1_1_BonBon_Cnt >= 0) And (ch_Jiki1_1_BonBon_Cnt <= 10) Then
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi5A1, 470, 680, 470 + ch_Back4_0_0_O_B00_MAX * ch_Jiki1_1_BonBon_Cnt, 680)
+                    g.DrawLine(Poi5A1, 470, 680, 470 + ch_Back4_0_0_O_B00_MAX * ch_Jiki1_1_BonBon_Cnt, 680)
                 End If
                 ' From count 11 the bar shrinks back from 590 by 12 px per count, reaching 482 at
                 ' 20. Because 10 and 11 both end at 590, the bar does not jump.
                 If (ch_Jiki1_1_BonBon_Cnt >= 11) And (ch_Jiki1_1_BonBon_Cnt <= 20) Then
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi5A1, 470, 680, 590 - ch_Back4_0_0_O_B00_MAX * (ch_Jiki1_1_BonBon_Cnt - 11), 680)
+                    g.DrawLine(Poi5A1, 470, 680, 590 - ch_Back4_0_0_O_B00_MAX * (ch_Jiki1_1_BonBon_Cnt - 11), 680)
                 End If
 
                 Dim Poi6 As Font = New Font("Geneva", 12, FontStyle.Bold)
@@ -203,26 +213,29 @@ Partial Public Class Form1
                 Dim Poi8 As Point = New Point(1000, 650)
 
                 Dim Poi9 As Pen = New Pen(Color.Red, 24)
-                System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi9, 980 + 10, 680, 1190, 680)
+                g.DrawLine(Poi9, 980 + 10, 680, 1190, 680)
 
                 Dim Poi10 As Pen = New Pen(Color.Magenta, 16)
 
                 ' The loop runs from 0 to ch_Teki1_1_MAX inclusive, so ch_Teki1_1_BonBon_Cnt needs
                 ' at least 57 elements. All bars share one line, so the widest one is what shows.
                 For Dim1 As Integer = 0 To ch_Teki1_1_MAX
-                    System.Drawing.Graphics.FromImage(CanvasWork).DrawString("BAKUHATU", Poi6, Poi7, Poi8)
+                    g.DrawString("BAKUHATU", Poi6, Poi7, Poi8)
 
                     ' Each count from 0 to 10 adds 18 px, reaching 1180 at 10.
                     If (ch_Teki1_1_BonBon_Cnt(Dim1) >= 0) And (ch_Teki1_1_BonBon_Cnt(Dim1) <= 10) Then
-                        System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi10, 1000, 680, 1000 + 18 * ch_Teki1_1_BonBon_Cnt(Dim1), 680)
+                        g.DrawLine(Poi10, 1000, 680, 1000 + 18 * ch_Teki1_1_BonBon_Cnt(Dim1), 680)
                     End If
                     ' From 11 the bar shrinks from 1180, reaching 1018 at 20.
                     If (ch_Teki1_1_BonBon_Cnt(Dim1) >= 11) And (ch_Teki1_1_BonBon_Cnt(Dim1) <= 20) Then
-                        System.Drawing.Graphics.FromImage(CanvasWork).DrawLine(Poi10, 1000, 680, 1180 - 18 * (ch_Teki1_1_BonBon_Cnt(Dim1) - 11), 680)
+                        g.DrawLine(Poi10, 1000, 680, 1180 - 18 * (ch_Teki1_1_BonBon_Cnt(Dim1) - 11), 680)
                     End If
                 Next
+                Poi5_1.Dispose() : Poi5_2.Dispose() : Poi5_4.Dispose() : Poi5_5.Dispose() : Poi5_6.Dispose() : Poi5_7.Dispose()
+                Poi5_9.Dispose() : Poi5A1.Dispose() : Poi6.Dispose() : Poi7.Dispose() : Poi9.Dispose() : Poi10.Dispose()
             End If
         End If
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -230,24 +243,26 @@ Partial Public Class Form1
     ''' values outside 41 to 180 draw nothing.
     ''' </summary>
     Private Sub DisplayGameOverCG_Ptn1_1_1(ByVal CanvasWork As Bitmap, ByVal Img As Image)
+        Dim g As Graphics = Graphics.FromImage(CanvasWork)
         '   ==================================================================================================
 
         If (ch_GameOver_Scnt >= 41) And (ch_GameOver_Scnt <= 70) Then
             ' Frame 41 has size 0. At frame 70 the size is 386 x 191 at about (447, 264), which is
             ' close to the 400 x 200 hold size.
-            System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(Img, CInt(640.0 - 6.65 * (ch_GameOver_Scnt - 41)), CInt(360.0 - 3.3 * (ch_GameOver_Scnt - 41)), CInt(13.3 * (ch_GameOver_Scnt - 41)), CInt(6.6 * (ch_GameOver_Scnt - 41)))
+            g.DrawImage(Img, CInt(640.0 - 6.65 * (ch_GameOver_Scnt - 41)), CInt(360.0 - 3.3 * (ch_GameOver_Scnt - 41)), CInt(13.3 * (ch_GameOver_Scnt - 41)), CInt(6.6 * (ch_GameOver_Scnt - 41)))
         End If
         If (ch_GameOver_Scnt >= 71) And (ch_GameOver_Scnt <= 150) Then
             ' 440 + 200 and 260 + 100 put the held picture's centre at (640, 360), which matches
             ' the zoom centre.
-            System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(Img, 440, 260, 400, 200)
+            g.DrawImage(Img, 440, 260, 400, 200)
         End If
         If (ch_GameOver_Scnt >= 151) And (ch_GameOver_Scnt <= 180) Then
             ' This mirrors the zoom-in. At frame 180 the picture is 14 x 7, and it vanishes from
             ' frame 181.
-            System.Drawing.Graphics.FromImage(CanvasWork).DrawImage(Img, CInt(440 + 6.65 * (ch_GameOver_Scnt - 151)), CInt(260 + 3.3 * (ch_GameOver_Scnt - 151)), CInt(400 - 13.3 * (ch_GameOver_Scnt - 151)), CInt(200 - 6.6 * (ch_GameOver_Scnt - 151)))
+            g.DrawImage(Img, CInt(440 + 6.65 * (ch_GameOver_Scnt - 151)), CInt(260 + 3.3 * (ch_GameOver_Scnt - 151)), CInt(400 - 13.3 * (ch_GameOver_Scnt - 151)), CInt(200 - 6.6 * (ch_GameOver_Scnt - 151)))
         End If
 
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -255,6 +270,7 @@ Partial Public Class Form1
     ''' then restores the ship with 10 lives once frame 181 is reached.
     ''' </summary>
     Private Sub DisplayGameOver1_1_1(ByVal CanvasWork As Bitmap)
+        Dim g As Graphics = Graphics.FromImage(CanvasWork)
         '   ==================================================================================================
         Dim Moji1 As String
         Dim Poi1 As Font
@@ -273,7 +289,8 @@ Partial Public Class Form1
                 ' Each Next(10) returns 0 to 9, so the text shakes up to 9 px either way around
                 ' (530, 300).
                 Poi3 = New Point(530 + Rnd.Next(10) - Rnd.Next(10), 300 + Rnd.Next(10) - Rnd.Next(10))
-                System.Drawing.Graphics.FromImage(CanvasWork).DrawString(Moji1, Poi1, Poi2, Poi3)
+                g.DrawString(Moji1, Poi1, Poi2, Poi3)
+                Poi1.Dispose() : Poi2.Dispose()
             End If
 
             ' A ship number outside 1 to 3 shows the text but no picture.
@@ -302,6 +319,7 @@ Partial Public Class Form1
             End If
         End If
 
+        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -309,6 +327,7 @@ Partial Public Class Form1
     ''' nothing.
     ''' </summary>
     Private Sub Draw_Ptn_JikiSuu1_1_1(ByVal CanvasWork As Bitmap, ByVal Suu600 As Integer)
+        Dim g As Graphics = Graphics.FromImage(CanvasWork)
         '   ==================================================================================================
         Dim Moji1 As String
         Dim Poi1 As Font
@@ -322,7 +341,8 @@ Partial Public Class Form1
             Poi1 = New Font("Geneva", 6, FontStyle.Bold)
             Poi2 = New SolidBrush(Color.Yellow)
             Poi3 = New Point(52 + Suu600, 26)
-            System.Drawing.Graphics.FromImage(CanvasWork).DrawString(Moji1, Poi1, Poi2, Poi3)
+            g.DrawString(Moji1, Poi1, Poi2, Poi3)
+            Poi1.Dispose() : Poi2.Dispose()
         End If
 
         '残機数値指定
@@ -331,7 +351,8 @@ Partial Public Class Form1
             Poi1 = New Font("Geneva", 6, FontStyle.Bold)
             Poi2 = New SolidBrush(Color.OrangeRed)
             Poi3 = New Point(52 + Suu600, 26)
-            System.Drawing.Graphics.FromImage(CanvasWork).DrawString(Moji1, Poi1, Poi2, Poi3)
+            g.DrawString(Moji1, Poi1, Poi2, Poi3)
+            Poi1.Dispose() : Poi2.Dispose()
         End If
 
         '残機数値指定
@@ -340,9 +361,11 @@ Partial Public Class Form1
             Poi1 = New Font("Geneva", 6, FontStyle.Bold)
             Poi2 = New SolidBrush(Color.Cyan)
             Poi3 = New Point(52 + Suu600, 26)
-            System.Drawing.Graphics.FromImage(CanvasWork).DrawString(Moji1, Poi1, Poi2, Poi3)
+            g.DrawString(Moji1, Poi1, Poi2, Poi3)
+            Poi1.Dispose() : Poi2.Dispose()
         End If
 
+        g.Dispose()
     End Sub
 
 
