@@ -80,6 +80,40 @@ Public Class StageTests
     End Sub
 
     <Fact>
+    Public Sub EnemyRingsFireOnLaterStagesToo()
+        Using g As New Game()
+            g.StartRun(3000)
+            g.SetValue("m_Back_No", 2)
+            g.Call("PutTeki1_1p", 28, 500, 300, 0, 0)
+            Dim active = DirectCast(g.GetValue("ch_Teki1_1_V18_108_En_T_Val0_0_0_active"), Integer(,))
+            g.TickUntil(Function() active(28, 0) = 1, 30)
+            Assert.Equal(1, active(28, 0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ArmShotsOfEnemy19KeepTheHeadingTheyAreFiredWith()
+        Using g As New Game()
+            g.StartRun(3000)
+            g.Call("PutTeki1_1_V7_Val0_0_0", 19, 0)
+            Dim heading = DirectCast(g.GetValue("ch_Teki1_1_V7_Val0_0_0_dr"), Double(,))
+            Dim fired As Double = heading(19, 0)
+            g.Tick()
+            Assert.InRange(heading(19, 0), fired - 0.3, fired + 0.3)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FarBackgroundRestartsSlowAfterTime10600()
+        Using g As New Game()
+            g.StartRun(10700)
+            g.SetValue("ch_Back0_0_0_Px", -100)
+            g.Tick()
+            Assert.InRange(g.Int("ch_Back0_0_0_Px"), -105, -100)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RunStartsUpdatesHighScoresAndReturnsToTitle()
         Using g As New Game()
             g.SetValue("m_GameTime", -802)
