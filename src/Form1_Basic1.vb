@@ -131,7 +131,7 @@ Partial Public Class Form1
                         Dim mtx As New System.Drawing.Drawing2D.Matrix
                         ' CInt rounds the angle to whole degrees, so the sprite turns in 1° steps
                         ' while the motion uses the exact heading.
-                        mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) * 180 / Math.PI), CType(New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1))), System.Drawing.PointF))
+                        mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) * 180 / Math.PI), New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1))))
                         Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                         g.Transform = mtx
                         If Kazu0 = 19 Then
@@ -149,7 +149,7 @@ Partial Public Class Form1
                 For ie1 As Integer = 0 To 19
                     If ch_Teki1_1_Bw_U_V1_Val1_0_0_active(Kazu0, ie1) = 1 Then
                         Dim mtx As New System.Drawing.Drawing2D.Matrix
-                        mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) * 180 / Math.PI), CType(New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1))), System.Drawing.PointF))
+                        mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) * 180 / Math.PI), New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1))))
                         Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                         g.Transform = mtx
                         If Kazu0 = 28 Then
@@ -167,7 +167,7 @@ Partial Public Class Form1
                 For ie1 As Integer = 0 To 19
                     If ch_Teki1_1_Bw_U_V1_Val1_0_0_active(Kazu0, ie1) = 1 Then
                         Dim mtx As New System.Drawing.Drawing2D.Matrix
-                        mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) * 180 / Math.PI), CType(New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1))), System.Drawing.PointF))
+                        mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) * 180 / Math.PI), New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1))))
                         Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                         g.Transform = mtx
                         If Kazu0 >= 34 And Kazu0 <= 38 Then
@@ -183,7 +183,7 @@ Partial Public Class Form1
                 For ie1 As Integer = 0 To 19
                     If ch_Teki1_1_Bw_U_V1_Val1_0_0_active(Kazu0, ie1) = 1 Then
                         Dim mtx As New System.Drawing.Drawing2D.Matrix
-                        mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) * 180 / Math.PI), CType(New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1))), System.Drawing.PointF))
+                        mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) * 180 / Math.PI), New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1))))
                         Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                         g.Transform = mtx
                         If Kazu0 >= 43 And Kazu0 <= 45 Then
@@ -327,7 +327,7 @@ Partial Public Class Form1
                 For ie1 As Integer = 0 To 19
                     If ch_Teki1_1_Bw_U_V1_Val2_0_0_active(Kazu0, ie1) = 1 Then
                         Dim mtx As New System.Drawing.Drawing2D.Matrix
-                        mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val2_0_0_dr(Kazu0, ie1) * 180 / Math.PI), CType(New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_y(Kazu0, ie1))), System.Drawing.PointF))
+                        mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val2_0_0_dr(Kazu0, ie1) * 180 / Math.PI), New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_y(Kazu0, ie1))))
                         Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                         g.Transform = mtx
                         If Kazu0 = 28 Then
