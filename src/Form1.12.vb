@@ -199,29 +199,29 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub DisplayTeki1_1_Fbs56_No3(ByVal CanvasWork As System.Drawing.Bitmap, ByVal ti1_1 As Integer)
 
-        Dim i As System.Drawing.Graphics
+        Dim g1 As System.Drawing.Graphics
         Dim mtx As New System.Drawing.Drawing2D.Matrix
         ' Pivot is the leg image's left edge, 45 px down, so the leg swings about its hip joint.
         mtx.RotateAt(ch_Teki1_1_Rtk1_2(ti1_1), New Point(ch_Teki1_1_Px(ti1_1) - 230 + 362, ch_Teki1_1_Py(ti1_1) - 118 + 112 + 45))
         ' Each rotated part gets its own Graphics from FromImage, so a rotation set here applies
         ' only to the draws on this object.
-        i = System.Drawing.Graphics.FromImage(CanvasWork)
-        i.Transform = mtx
+        g1 = System.Drawing.Graphics.FromImage(CanvasWork)
+        g1.Transform = mtx
         ' The flame is drawn before its leg so the leg covers the flame's root. Width shrinks 17
         ' px per BkfCnt1_1 step, e.g. 2 gives 136 px, and reaches zero at 10.
-        i.DrawImage(PicSt3_J03_Robo01_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 230 + 362 + 310, ch_Teki1_1_Py(ti1_1) - 118 + 112 + 49, (170 - 17 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (38))
-        i.DrawImage(PicSt3_J03_Robo01.Image, ch_Teki1_1_Px(ti1_1) - 230 + 362, ch_Teki1_1_Py(ti1_1) - 118 + 112, (336), (148))
+        g1.DrawImage(PicSt3_J03_Robo01_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 230 + 362 + 310, ch_Teki1_1_Py(ti1_1) - 118 + 112 + 49, (170 - 17 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (38))
+        g1.DrawImage(PicSt3_J03_Robo01.Image, ch_Teki1_1_Px(ti1_1) - 230 + 362, ch_Teki1_1_Py(ti1_1) - 118 + 112, (336), (148))
         ' The body goes between the two legs: the first leg sits behind it, the second in front.
         Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
         g.DrawImage(PicSt3_J03_Robo00.Image, ch_Teki1_1_Px(ti1_1) - 230, ch_Teki1_1_Py(ti1_1) - 118, (490), (266))
-        Dim i2 As System.Drawing.Graphics
+        Dim g2 As System.Drawing.Graphics
         Dim mtx2 As New System.Drawing.Drawing2D.Matrix
         ' Negated angle makes the front leg swing opposite to the rear one.
         mtx2.RotateAt((0 - ch_Teki1_1_Rtk1_2(ti1_1)), New Point(ch_Teki1_1_Px(ti1_1) - 230 + 362, ch_Teki1_1_Py(ti1_1) - 118 + 112 + 45))
-        i2 = System.Drawing.Graphics.FromImage(CanvasWork)
-        i2.Transform = mtx2
-        i2.DrawImage(PicSt3_J03_Robo01_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 230 + 362 + 310, ch_Teki1_1_Py(ti1_1) - 118 + 112 + 49, (170 - 17 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (38))
-        i2.DrawImage(PicSt3_J03_Robo01.Image, ch_Teki1_1_Px(ti1_1) - 230 + 362, ch_Teki1_1_Py(ti1_1) - 118 + 112, (336), (148))
+        g2 = System.Drawing.Graphics.FromImage(CanvasWork)
+        g2.Transform = mtx2
+        g2.DrawImage(PicSt3_J03_Robo01_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 230 + 362 + 310, ch_Teki1_1_Py(ti1_1) - 118 + 112 + 49, (170 - 17 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (38))
+        g2.DrawImage(PicSt3_J03_Robo01.Image, ch_Teki1_1_Px(ti1_1) - 230 + 362, ch_Teki1_1_Py(ti1_1) - 118 + 112, (336), (148))
         ' This part sits at Px+73, Py-159 and does not move with Rt1_10. Later offsets are written
         ' relative to this point.
         g.DrawImage(PicSt3_Fbs0_6.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136, (188), (286))
@@ -230,20 +230,20 @@ Partial Public Class Form1
         g.DrawImage(PicSt3_Fbs0_2.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242 + 15 - 159, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136 + 204 + 34 - 3 * ch_Teki1_1_Rt1_10(ti1_1), (226), (168))
         g.DrawImage(PicSt3_Fbs0_8.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242 + 15 - 438, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136 + 204 + 67 - 4 * ch_Teki1_1_Rt1_10(ti1_1), (360), (200))
         g.DrawImage(PicSt3_Fbs0_7.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242 + 15, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136 + 204 - 2 * ch_Teki1_1_Rt1_10(ti1_1), (520), (260))
-        Dim i3 As System.Drawing.Graphics
+        Dim g3 As System.Drawing.Graphics
         Dim mtx3 As New System.Drawing.Drawing2D.Matrix
         ' Pivot is 18 px below the flame's top, the centre of its 36 px high left edge. Drawing
         ' the flame at +20, -20 and unrotated gives a three-way fan.
         mtx3.RotateAt((20), New Point(ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242 + 15 + 296 + 229, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136 + 204 - 65 - 3 * ch_Teki1_1_Rt1_10(ti1_1) + 82 + 18))
-        i3 = System.Drawing.Graphics.FromImage(CanvasWork)
-        i3.Transform = mtx3
-        i3.DrawImage(PicSt3_Fbs0_5_Bkf01.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242 + 15 + 296 + 229, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136 + 204 - 65 - 3 * ch_Teki1_1_Rt1_10(ti1_1) + 82, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
-        Dim i4 As System.Drawing.Graphics
+        g3 = System.Drawing.Graphics.FromImage(CanvasWork)
+        g3.Transform = mtx3
+        g3.DrawImage(PicSt3_Fbs0_5_Bkf01.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242 + 15 + 296 + 229, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136 + 204 - 65 - 3 * ch_Teki1_1_Rt1_10(ti1_1) + 82, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
+        Dim g4 As System.Drawing.Graphics
         Dim mtx4 As New System.Drawing.Drawing2D.Matrix
         mtx4.RotateAt((-20), New Point(ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242 + 15 + 296 + 229, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136 + 204 - 65 - 3 * ch_Teki1_1_Rt1_10(ti1_1) + 82 + 18))
-        i4 = System.Drawing.Graphics.FromImage(CanvasWork)
-        i4.Transform = mtx4
-        i4.DrawImage(PicSt3_Fbs0_5_Bkf01.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242 + 15 + 296 + 229, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136 + 204 - 65 - 3 * ch_Teki1_1_Rt1_10(ti1_1) + 82, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
+        g4 = System.Drawing.Graphics.FromImage(CanvasWork)
+        g4.Transform = mtx4
+        g4.DrawImage(PicSt3_Fbs0_5_Bkf01.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242 + 15 + 296 + 229, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136 + 204 - 65 - 3 * ch_Teki1_1_Rt1_10(ti1_1) + 82, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
         g.DrawImage(PicSt3_Fbs0_5_Bkf01.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242 + 15 + 296 + 229, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136 + 204 - 65 - 3 * ch_Teki1_1_Rt1_10(ti1_1) + 82, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
         ' A single extra flame 165 px lower, placed 3 px left.
         g.DrawImage(PicSt3_Fbs0_5_Bkf01.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 242 + 15 + 296 + 226, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 136 + 204 - 65 - 3 * ch_Teki1_1_Rt1_10(ti1_1) + 82 + 165, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
@@ -257,26 +257,26 @@ Partial Public Class Form1
         g.DrawImage(PicSt3_Fbs0_1.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 181 + 2 * ch_Teki1_1_Rt1_10(ti1_1) - 256 + 186, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 47 + 93 - 35, (120), (60))
         g.DrawImage(PicSt3_Fbs0_3.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 181 + 4 * ch_Teki1_1_Rt1_10(ti1_1) - 256, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 47 + 93, (320), (60))
         g.DrawImage(PicSt3_Fbs0_2.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 181 + 2 * ch_Teki1_1_Rt1_10(ti1_1), ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 47, (226), (168))
-        Dim i5 As System.Drawing.Graphics
+        Dim g5 As System.Drawing.Graphics
         Dim mtx5 As New System.Drawing.Drawing2D.Matrix
         ' Uses +3·Rt1_10 where the lower pod uses -3·Rt1_10, so the two pods bob in opposite
         ' directions.
         mtx5.RotateAt((20), New Point(ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 273 + 227, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 - 37 + 3 * ch_Teki1_1_Rt1_10(ti1_1) + 81 + 18))
-        i5 = System.Drawing.Graphics.FromImage(CanvasWork)
-        i5.Transform = mtx5
-        i5.DrawImage(PicSt3_Fbs0_5_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 273 + 227, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 - 37 + 3 * ch_Teki1_1_Rt1_10(ti1_1) + 81, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
-        Dim i6 As System.Drawing.Graphics
+        g5 = System.Drawing.Graphics.FromImage(CanvasWork)
+        g5.Transform = mtx5
+        g5.DrawImage(PicSt3_Fbs0_5_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 273 + 227, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 - 37 + 3 * ch_Teki1_1_Rt1_10(ti1_1) + 81, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
+        Dim g6 As System.Drawing.Graphics
         Dim mtx6 As New System.Drawing.Drawing2D.Matrix
         mtx6.RotateAt((-20), New Point(ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 273 + 227, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 - 37 + 3 * ch_Teki1_1_Rt1_10(ti1_1) + 81 + 18))
-        i6 = System.Drawing.Graphics.FromImage(CanvasWork)
-        i6.Transform = mtx6
-        i6.DrawImage(PicSt3_Fbs0_5_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 273 + 227, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 - 37 + 3 * ch_Teki1_1_Rt1_10(ti1_1) + 81, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
+        g6 = System.Drawing.Graphics.FromImage(CanvasWork)
+        g6.Transform = mtx6
+        g6.DrawImage(PicSt3_Fbs0_5_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 273 + 227, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 - 37 + 3 * ch_Teki1_1_Rt1_10(ti1_1) + 81, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
         g.DrawImage(PicSt3_Fbs0_5_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 273 + 227, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 - 37 + 3 * ch_Teki1_1_Rt1_10(ti1_1) + 81, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
         g.DrawImage(PicSt3_Fbs0_5_Bkf00.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 273 + 221, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 - 37 + 3 * ch_Teki1_1_Rt1_10(ti1_1) + 81 + 162, (240 - 24 * ch_Teki1_1_BkfCnt1_1(ti1_1)), (36))
         g.DrawImage(PicSt3_Fbs0_5.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91 + 273, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 - 37 + 3 * ch_Teki1_1_Rt1_10(ti1_1), (240), (360))
         ' Drawn last, so it sits on top of every other part.
         g.DrawImage(PicSt3_Fbs0_4.Image, ch_Teki1_1_Px(ti1_1) - 230 + 225 - 73 - 91, ch_Teki1_1_Py(ti1_1) - 118 + 8 - 36 - 149 + 2 * ch_Teki1_1_Rt1_10(ti1_1), (360), (200))
-        g.Dispose() : i.Dispose() : i2.Dispose() : i3.Dispose() : i4.Dispose() : i5.Dispose() : i6.Dispose()
+        g.Dispose() : g1.Dispose() : g2.Dispose() : g3.Dispose() : g4.Dispose() : g5.Dispose() : g6.Dispose()
         mtx.Dispose() : mtx2.Dispose() : mtx3.Dispose() : mtx4.Dispose() : mtx5.Dispose() : mtx6.Dispose()
 
     End Sub

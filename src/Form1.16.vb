@@ -180,19 +180,19 @@ Partial Public Class Form1
             For I As Integer = ch_Teki1_1_MAX To ch_Teki1_1_MAX
                 For J As Integer = 0 To 107
                     If ch_Teki1_1_V18_108_En_T_Val1_0_0_active(I, J) = 1 Then
-                        Dim G As Graphics, Ijk As New Drawing2D.Matrix
+                        Dim G As Graphics, matrix As New Drawing2D.Matrix
                         ' The sprite is rotated about the bullet's own centre, with the angle
                         ' rounded to whole degrees by CInt.
-                        Ijk.RotateAt(CInt((135 + ch_Teki1_1_V18_108_En_T_Val1_0_0_dr(I, J)) * 180 / Math.PI), New Point(ch_Teki1_1_V18_108_En_T_Val1_0_0_x(I, J), ch_Teki1_1_V18_108_En_T_Val1_0_0_y(I, J)))
+                        matrix.RotateAt(CInt((135 + ch_Teki1_1_V18_108_En_T_Val1_0_0_dr(I, J)) * 180 / Math.PI), New Point(ch_Teki1_1_V18_108_En_T_Val1_0_0_x(I, J), ch_Teki1_1_V18_108_En_T_Val1_0_0_y(I, J)))
                         ' Each bullet gets its own Graphics, so one bullet's transform never
                         ' carries over to the next.
                         G = Graphics.FromImage(CanvasWork)
-                        G.Transform = Ijk
+                        G.Transform = matrix
                         ' Subtracting half the 54×20 size centres the sprite on the bullet's
                         ' position, so the rotation pivot is the sprite's middle.
                         G.DrawImage(PicSt3_Fbs0_4_Val00.Image, New Rectangle(New Point(ch_Teki1_1_V18_108_En_T_Val1_0_0_x(I, J) - 54 / 2, ch_Teki1_1_V18_108_En_T_Val1_0_0_y(I, J) - 20 / 2), New Size(54, 20)), New Rectangle(0, 0, 54, 20), GraphicsUnit.Pixel)
                         G.Dispose()
-                        Ijk.Dispose()
+                        matrix.Dispose()
                     End If
                 Next
             Next
@@ -354,14 +354,14 @@ Partial Public Class Form1
             For I As Integer = ch_Teki1_1_MAX To ch_Teki1_1_MAX
                 For J As Integer = 0 To 107
                     If ch_Teki1_1_V18_108_En_T_Val2_0_0_active(I, J) = 1 Then
-                        Dim G As Graphics, Ijk As New Drawing2D.Matrix
-                        Ijk.RotateAt(CInt((135 + ch_Teki1_1_V18_108_En_T_Val2_0_0_dr(I, J)) * 180 / Math.PI), New Point(ch_Teki1_1_V18_108_En_T_Val2_0_0_x(I, J), ch_Teki1_1_V18_108_En_T_Val2_0_0_y(I, J)))
+                        Dim G As Graphics, matrix As New Drawing2D.Matrix
+                        matrix.RotateAt(CInt((135 + ch_Teki1_1_V18_108_En_T_Val2_0_0_dr(I, J)) * 180 / Math.PI), New Point(ch_Teki1_1_V18_108_En_T_Val2_0_0_x(I, J), ch_Teki1_1_V18_108_En_T_Val2_0_0_y(I, J)))
                         G = Graphics.FromImage(CanvasWork)
-                        G.Transform = Ijk
+                        G.Transform = matrix
                         ' The second emitter uses a 52×18 sprite, again centred on the bullet.
                         G.DrawImage(PicSt3_J03_Robo00_Val08.Image, New Rectangle(New Point(ch_Teki1_1_V18_108_En_T_Val2_0_0_x(I, J) - 52 / 2, ch_Teki1_1_V18_108_En_T_Val2_0_0_y(I, J) - 18 / 2), New Size(52, 18)), New Rectangle(0, 0, 52, 18), GraphicsUnit.Pixel)
                         G.Dispose()
-                        Ijk.Dispose()
+                        matrix.Dispose()
                     End If
                 Next
             Next

@@ -79,20 +79,20 @@ Partial Public Class Form1
 
                         Dim g As System.Drawing.Graphics
 
-                        Dim ag11 As New System.Drawing.Drawing2D.Matrix
-                        ag11.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val3_0_0_dr(i, j) * 180 / Math.PI),
+                        Dim matrix As New System.Drawing.Drawing2D.Matrix
+                        matrix.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val3_0_0_dr(i, j) * 180 / Math.PI),
                                       New Point(CInt(ch_Teki1_1_Bw_U_V1_Val3_0_0_x(i, j)), CInt(ch_Teki1_1_Bw_U_V1_Val3_0_0_y(i, j))))
 
                         g = System.Drawing.Graphics.FromImage(CanvasWork)
 
                         'Graphicsオブジェクトの変換行列に設定
-                        g.Transform = ag11
+                        g.Transform = matrix
 
                         ' The 50 by 20 source area is centered on x, y by offsets of 25 and 10,
                         ' matching the rotation pivot.
                         If i = 28 Then g.DrawImage(PicSt3_Sfs1_4_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val3_0_0_x(i, j) - 50 / 2), CInt(ch_Teki1_1_Bw_U_V1_Val3_0_0_y(i, j) - 20 / 2)), New Size(50, 20)), New Rectangle(New Point(0, 0), New Size(50, 20)), GraphicsUnit.Pixel)
                         g.Dispose()
-                        ag11.Dispose()
+                        matrix.Dispose()
 
                     End If
                 Next
@@ -299,11 +299,11 @@ Partial Public Class Form1
 
                         Dim g As System.Drawing.Graphics
 
-                        Dim ag11 As New System.Drawing.Drawing2D.Matrix
+                        Dim matrix As New System.Drawing.Drawing2D.Matrix
                         ' RotateAt takes degrees, so dr is converted back. Adding 180 turns the
                         ' sprite around, and CInt rounds the angle to whole degrees. The pivot is
                         ' the unit's own position.
-                        ag11.RotateAt(CInt(180 + ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dr(i, j) * 180 / Math.PI),
+                        matrix.RotateAt(CInt(180 + ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dr(i, j) * 180 / Math.PI),
                                       New Point(CInt(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_x(i, j)), CInt(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(i, j))))
 
                         ' Each sprite gets a fresh Graphics, so its rotation matrix does not carry
@@ -311,7 +311,7 @@ Partial Public Class Form1
                         g = System.Drawing.Graphics.FromImage(CanvasWork)
 
                         'Graphicsオブジェクトの変換行列に設定
-                        g.Transform = ag11
+                        g.Transform = matrix
 
                         If i >= 34 And i <= 38 Then
                             ' The image's corner is offset 28 left and 11 up from x, y, which
@@ -319,7 +319,7 @@ Partial Public Class Form1
                             g.DrawImage(PicSt3_J03_Robo01_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_x(i, j) - 28), CInt(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(i, j) - 22 / 2)), New Size(ch_Teki1_1_MAX, 22)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), GraphicsUnit.Pixel)
                         End If
                         g.Dispose()
-                        ag11.Dispose()
+                        matrix.Dispose()
 
                     End If
                 Next
@@ -489,20 +489,20 @@ Partial Public Class Form1
 
                         Dim g As System.Drawing.Graphics
 
-                        Dim ag11 As New System.Drawing.Drawing2D.Matrix
-                        ag11.RotateAt(CInt(180 + ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_dr(i, j) * 180 / Math.PI),
+                        Dim matrix As New System.Drawing.Drawing2D.Matrix
+                        matrix.RotateAt(CInt(180 + ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_dr(i, j) * 180 / Math.PI),
                                       New Point(CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j)), CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j))))
 
                         g = System.Drawing.Graphics.FromImage(CanvasWork)
 
                         'Graphicsオブジェクトの変換行列に設定
-                        g.Transform = ag11
+                        g.Transform = matrix
 
                         If i >= 34 And i <= 38 Then
                             g.DrawImage(PicSt3_J03_Robo01_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j) - 28), CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j) - 22 / 2)), New Size(ch_Teki1_1_MAX, 22)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), GraphicsUnit.Pixel)
                         End If
                         g.Dispose()
-                        ag11.Dispose()
+                        matrix.Dispose()
 
                     End If
                 Next

@@ -152,23 +152,23 @@ Partial Public Class Form1
             For chara_Kazu0 As Integer = 28 To 28
                 For chara_Kazu1 As Integer = 0 To 19
                     If ch_Teki1_1_Bw_D_V1_Val2_0_0_active(chara_Kazu0, chara_Kazu1) = 1 Then
-                        Dim GraphicsgWork As System.Drawing.Graphics
-                        Dim RotateImage1 As New System.Drawing.Drawing2D.Matrix
+                        Dim g As System.Drawing.Graphics
+                        Dim matrix As New System.Drawing.Drawing2D.Matrix
                         ' The angle is 180 plus dr in degrees, rounded to a whole degree by CType.
                         ' A heading of 0 therefore draws the image turned half round, pivoting on
                         ' the shot's own point.
-                        RotateImage1.RotateAt(CType(180 + ch_Teki1_1_Bw_D_V1_Val2_0_0_dr(chara_Kazu0, chara_Kazu1) * 180 / Math.PI, Integer), New Point(CType(ch_Teki1_1_Bw_D_V1_Val2_0_0_x(chara_Kazu0, chara_Kazu1), Integer), CType(ch_Teki1_1_Bw_D_V1_Val2_0_0_y(chara_Kazu0, chara_Kazu1), Integer)))
-                        GraphicsgWork = Graphics.FromImage(CanvasWork)
-                        GraphicsgWork.Transform = RotateImage1
+                        matrix.RotateAt(CType(180 + ch_Teki1_1_Bw_D_V1_Val2_0_0_dr(chara_Kazu0, chara_Kazu1) * 180 / Math.PI, Integer), New Point(CType(ch_Teki1_1_Bw_D_V1_Val2_0_0_x(chara_Kazu0, chara_Kazu1), Integer), CType(ch_Teki1_1_Bw_D_V1_Val2_0_0_y(chara_Kazu0, chara_Kazu1), Integer)))
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = matrix
                         If chara_Kazu0 = 28 Then
                             ' The 50 by 18 destination is centred on the shot (offsets -25, -9)
                             ' and matches the source size, so the image is copied 1:1 from its
                             ' top-left corner.
-                            GraphicsgWork.DrawImage(PicSt3_Sfs1_0_Val05.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_Bw_D_V1_Val2_0_0_x(chara_Kazu0, chara_Kazu1) - 25, Integer), CType(ch_Teki1_1_Bw_D_V1_Val2_0_0_y(chara_Kazu0, chara_Kazu1) - 9, Integer)), New Size(50, 18)), New System.Drawing.Rectangle(New Point(0, 0), New Size(50, 18)), GraphicsUnit.Pixel)
+                            g.DrawImage(PicSt3_Sfs1_0_Val05.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_Bw_D_V1_Val2_0_0_x(chara_Kazu0, chara_Kazu1) - 25, Integer), CType(ch_Teki1_1_Bw_D_V1_Val2_0_0_y(chara_Kazu0, chara_Kazu1) - 9, Integer)), New Size(50, 18)), New System.Drawing.Rectangle(New Point(0, 0), New Size(50, 18)), GraphicsUnit.Pixel)
 
                         End If
-                        GraphicsgWork.Dispose()
-                        RotateImage1.Dispose()
+                        g.Dispose()
+                        matrix.Dispose()
                     End If
                 Next chara_Kazu1
             Next chara_Kazu0
@@ -316,18 +316,18 @@ Partial Public Class Form1
             For chara_Kazu0 As Integer = 0 To 27
                 For chara_Kazu1 As Integer = 0 To 19
                     If ch_Teki1_1_C_V1_Val0_0_0_active(chara_Kazu0, chara_Kazu1) = 1 Then
-                        Dim GraphicsgWork As System.Drawing.Graphics
-                        Dim RotateImage1 As New System.Drawing.Drawing2D.Matrix
-                        RotateImage1.RotateAt(CType(180 + ch_Teki1_1_C_V1_Val0_0_0_dr(chara_Kazu0, chara_Kazu1) * 180 / Math.PI, Integer), New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1), Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1), Integer)))
-                        GraphicsgWork = Graphics.FromImage(CanvasWork)
-                        GraphicsgWork.Transform = RotateImage1
-                        If chara_Kazu0 >= 0 And chara_Kazu0 <= 2 Then GraphicsgWork.DrawImage(PicZak3y_Val01.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 18, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 6, Integer)), New Size(36, ch_Back4_0_0_O_B00_MAX)), New System.Drawing.Rectangle(New Point(0, 0), New Size(36, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                        Dim g As System.Drawing.Graphics
+                        Dim matrix As New System.Drawing.Drawing2D.Matrix
+                        matrix.RotateAt(CType(180 + ch_Teki1_1_C_V1_Val0_0_0_dr(chara_Kazu0, chara_Kazu1) * 180 / Math.PI, Integer), New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1), Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1), Integer)))
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = matrix
+                        If chara_Kazu0 >= 0 And chara_Kazu0 <= 2 Then g.DrawImage(PicZak3y_Val01.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 18, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 6, Integer)), New Size(36, ch_Back4_0_0_O_B00_MAX)), New System.Drawing.Rectangle(New Point(0, 0), New Size(36, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
                         ' The 80 by 140 destination is centred on the shot (offsets -40, -70) and
                         ' copied 1:1.
-                        If chara_Kazu0 >= 3 And chara_Kazu0 <= 18 Then GraphicsgWork.DrawImage(PicZak3y_Val02.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 40, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 70, Integer)), New Size(80, 140)), New System.Drawing.Rectangle(New Point(0, 0), New Size(80, 140)), GraphicsUnit.Pixel)
-                        If chara_Kazu0 >= 22 And chara_Kazu0 <= 27 Then GraphicsgWork.DrawImage(PicZak3y_Val01.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 18, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 6, Integer)), New Size(36, ch_Back4_0_0_O_B00_MAX)), New System.Drawing.Rectangle(New Point(0, 0), New Size(36, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
-                        GraphicsgWork.Dispose()
-                        RotateImage1.Dispose()
+                        If chara_Kazu0 >= 3 And chara_Kazu0 <= 18 Then g.DrawImage(PicZak3y_Val02.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 40, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 70, Integer)), New Size(80, 140)), New System.Drawing.Rectangle(New Point(0, 0), New Size(80, 140)), GraphicsUnit.Pixel)
+                        If chara_Kazu0 >= 22 And chara_Kazu0 <= 27 Then g.DrawImage(PicZak3y_Val01.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 18, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 6, Integer)), New Size(36, ch_Back4_0_0_O_B00_MAX)), New System.Drawing.Rectangle(New Point(0, 0), New Size(36, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                        g.Dispose()
+                        matrix.Dispose()
                     End If
                 Next chara_Kazu1
             Next chara_Kazu0

@@ -198,7 +198,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub DrawTeki1_1_D_V1_Val1_0_0(ByVal CanvasWork As Bitmap)
         Dim Kazu_0, Kazu_1 As Integer
-        Dim e As Graphics
+        Dim g As Graphics
         Dim m As Matrix
 
         If (m_Back_No >= 1 And m_Back_No <= 7) Then
@@ -212,15 +212,15 @@ Partial Public Class Form1
                         m.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val1_0_0_dr(Kazu_0, Kazu_1) * 180 / PI), New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1)), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1))))
                         ' A new Graphics per shot starts with an identity transform, so one shot's
                         ' rotation does not carry into the next.
-                        e = Graphics.FromImage(CanvasWork)
-                        e.Transform = m
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = m
                         ' The -22 and -8 offsets centre the 44 x 16 sprite on the shot, matching
                         ' the rotation point.
-                        e.DrawImage(PicSt3_Sfs0_0_Op0_0_Val02.Image, _
+                        g.DrawImage(PicSt3_Sfs0_0_Op0_0_Val02.Image, _
                                     New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1) - 22), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1) - 8)), New Size(44, 16)), _
                                     New Rectangle(New Point(0, 0), New Size(44, 16)), _
                                     GraphicsUnit.Pixel)
-                        e.Dispose()
+                        g.Dispose()
                         m.Dispose()
                     End If
                 Next
@@ -231,13 +231,13 @@ Partial Public Class Form1
                     If (ch_Teki1_1_D_V1_Val1_0_0_active(Kazu_0, Kazu_1) = 1) Then
                         m = New Matrix
                         m.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val1_0_0_dr(Kazu_0, Kazu_1) * 180 / PI), New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1)), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1))))
-                        e = Graphics.FromImage(CanvasWork)
-                        e.Transform = m
-                        e.DrawImage(PicSt3_Sfs1_1_Val02.Image, _
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = m
+                        g.DrawImage(PicSt3_Sfs1_1_Val02.Image, _
                                     New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1) - 28), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1) - 11)), New Size(ch_Teki1_1_MAX, 22)), _
                                     New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), _
                                     GraphicsUnit.Pixel)
-                        e.Dispose()
+                        g.Dispose()
                         m.Dispose()
                     End If
                 Next
@@ -249,14 +249,14 @@ Partial Public Class Form1
                     If (ch_Teki1_1_D_V1_Val1_0_0_active(Kazu_0, Kazu_1) = 1) Then
                         m = New Matrix
                         m.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val1_0_0_dr(Kazu_0, Kazu_1) * 180 / PI), New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1)), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1))))
-                        e = Graphics.FromImage(CanvasWork)
-                        e.Transform = m
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = m
                         ' The -29 and -9 offsets centre the 58 x 18 sprite on the shot.
-                        e.DrawImage(PicSt3_Sfs2_0_Val02.Image, _
+                        g.DrawImage(PicSt3_Sfs2_0_Val02.Image, _
                                     New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1) - 29), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1) - 9)), New Size(29 * 2, 9 * 2)), _
                                     New Rectangle(New Point(0, 0), New Size(29 * 2, 9 * 2)), _
                                     GraphicsUnit.Pixel)
-                        e.Dispose()
+                        g.Dispose()
                         m.Dispose()
                     End If
                 Next
@@ -398,7 +398,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub DrawTeki1_1_D_V1_Val2_0_0(ByVal CanvasWork As Bitmap)
         Dim Kazu_0, Kazu_1 As Integer
-        Dim e As Graphics
+        Dim g As Graphics
         Dim m As Matrix
 
         If (m_Back_No >= 1 And m_Back_No <= 7) Then
@@ -407,13 +407,13 @@ Partial Public Class Form1
                     If (ch_Teki1_1_D_V1_Val2_0_0_active(Kazu_0, Kazu_1) = 1) Then
                         m = New Matrix
                         m.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val2_0_0_dr(Kazu_0, Kazu_1) * 180 / PI), New Point(CInt(ch_Teki1_1_D_V1_Val2_0_0_x(Kazu_0, Kazu_1)), CInt(ch_Teki1_1_D_V1_Val2_0_0_y(Kazu_0, Kazu_1))))
-                        e = Graphics.FromImage(CanvasWork)
-                        e.Transform = m
-                        e.DrawImage(PicSt3_Sfs1_0_Val04.Image, _
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = m
+                        g.DrawImage(PicSt3_Sfs1_0_Val04.Image, _
                                     New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val2_0_0_x(Kazu_0, Kazu_1) - 28), CInt(ch_Teki1_1_D_V1_Val2_0_0_y(Kazu_0, Kazu_1) - 11)), New Size(ch_Teki1_1_MAX, 22)), _
                                     New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), _
                                     GraphicsUnit.Pixel)
-                        e.Dispose()
+                        g.Dispose()
                         m.Dispose()
                     End If
                 Next
@@ -425,14 +425,14 @@ Partial Public Class Form1
                     If (ch_Teki1_1_D_V1_Val2_0_0_active(Kazu_0, Kazu_1) = 1) Then
                         m = New Matrix
                         m.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val2_0_0_dr(Kazu_0, Kazu_1) * 180 / PI), New Point(CInt(ch_Teki1_1_D_V1_Val2_0_0_x(Kazu_0, Kazu_1)), CInt(ch_Teki1_1_D_V1_Val2_0_0_y(Kazu_0, Kazu_1))))
-                        e = Graphics.FromImage(CanvasWork)
-                        e.Transform = m
+                        g = Graphics.FromImage(CanvasWork)
+                        g.Transform = m
                         ' The -23 and -10 offsets centre the 46 x 20 sprite on the shot.
-                        e.DrawImage(PicSt3_Sfs2_0_Val01.Image, _
+                        g.DrawImage(PicSt3_Sfs2_0_Val01.Image, _
                                     New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val2_0_0_x(Kazu_0, Kazu_1) - 23), CInt(ch_Teki1_1_D_V1_Val2_0_0_y(Kazu_0, Kazu_1) - 10)), New Size(23 * 2, 10 * 2)), _
                                     New Rectangle(New Point(0, 0), New Size(23 * 2, 10 * 2)), _
                                     GraphicsUnit.Pixel)
-                        e.Dispose()
+                        g.Dispose()
                         m.Dispose()
                     End If
                 Next
