@@ -51,7 +51,7 @@ Partial Public Class Form1
         Me.PicSt3_Sfs1_6_Val00.Name = "PicSt3_Sfs1_6_Val00"
         Me.PicSt3_Sfs1_6_Val00.Size = New System.Drawing.Size(14, 17)
         Me.PicSt3_Sfs1_6_Val00.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.PicSt3_Sfs1_6_Val00.TabIndex = ch_Teki1_1_V7_Val0_0_0_MAX
+        Me.PicSt3_Sfs1_6_Val00.TabIndex = 139
         Me.PicSt3_Sfs1_6_Val00.TabStop = False
         Me.PicSt3_Sfs1_6_Val00.Visible = False
         '

@@ -113,7 +113,7 @@ Partial Class Form1
         ' 
         FileToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {GameStartStage3ToolStripMenuItem, ExitToolStripMenuItem})
         FileToolStripMenuItem.Name = "FileToolStripMenuItem"
-        FileToolStripMenuItem.Size = New Size(ch_Teki1_1_V7_Val0_0_0_MAX, 24)
+        FileToolStripMenuItem.Size = New Size(139, 24)
         FileToolStripMenuItem.Text = "File"
         ' 
         ' GameStartStage3ToolStripMenuItem
@@ -133,7 +133,7 @@ Partial Class Form1
         ' 
         FormToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {TitleBarToolStripMenuItem})
         FormToolStripMenuItem.Name = "FormToolStripMenuItem"
-        FormToolStripMenuItem.Size = New Size(ch_Teki1_1_V7_Val0_0_0_MAX, 24)
+        FormToolStripMenuItem.Size = New Size(139, 24)
         FormToolStripMenuItem.Text = "Form"
         ' 
         ' TitleBarToolStripMenuItem
@@ -147,7 +147,7 @@ Partial Class Form1
         ' 
         JikiToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {JikiTYPE1ToolStripMenuItem, JikiTYPE2ToolStripMenuItem, JikiTYPE3ToolStripMenuItem})
         JikiToolStripMenuItem.Name = "JikiToolStripMenuItem"
-        JikiToolStripMenuItem.Size = New Size(ch_Teki1_1_V7_Val0_0_0_MAX, 24)
+        JikiToolStripMenuItem.Size = New Size(139, 24)
         JikiToolStripMenuItem.Text = "Jiki"
         ' 
         ' JikiTYPE1ToolStripMenuItem
@@ -175,7 +175,7 @@ Partial Class Form1
         ' 
         BackShotToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {BackShotNo1ToolStripMenuItem, BackShotNo2ToolStripMenuItem, BackShotNo3ToolStripMenuItem, BackShotNo4ToolStripMenuItem, BackShotNo5ToolStripMenuItem, BackShotNo6ToolStripMenuItem, BackShotNo7ToolStripMenuItem})
         BackShotToolStripMenuItem.Name = "BackShotToolStripMenuItem"
-        BackShotToolStripMenuItem.Size = New Size(ch_Teki1_1_V7_Val0_0_0_MAX, 24)
+        BackShotToolStripMenuItem.Size = New Size(139, 24)
         BackShotToolStripMenuItem.Text = "BackShot"
         ' 
         ' BackShotNo1ToolStripMenuItem
@@ -231,7 +231,7 @@ Partial Class Form1
         ' 
         TimerToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {Timer5ToolStripMenuItem, Timer10ToolStripMenuItem, Timer15ToolStripMenuItem, Timer20ToolStripMenuItem, Timer25ToolStripMenuItem, Timer30ToolStripMenuItem, Timer35ToolStripMenuItem, Timer40ToolStripMenuItem, Timer45ToolStripMenuItem, Timer50ToolStripMenuItem})
         TimerToolStripMenuItem.Name = "TimerToolStripMenuItem"
-        TimerToolStripMenuItem.Size = New Size(ch_Teki1_1_V7_Val0_0_0_MAX, 24)
+        TimerToolStripMenuItem.Size = New Size(139, 24)
         TimerToolStripMenuItem.Text = "Timer"
         ' 
         ' Timer5ToolStripMenuItem
@@ -308,7 +308,7 @@ Partial Class Form1
         ' 
         PlayerToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {JikiSuu0ToolStripMenuItem, JikiSuu1ToolStripMenuItem, JikiSuu2ToolStripMenuItem, JikiSuu3ToolStripMenuItem, JikiSuu4ToolStripMenuItem, JikiSuu5ToolStripMenuItem, JikiSuu10ToolStripMenuItem, JikiSuu100ToolStripMenuItem, JikiSuu1000ToolStripMenuItem})
         PlayerToolStripMenuItem.Name = "PlayerToolStripMenuItem"
-        PlayerToolStripMenuItem.Size = New Size(ch_Teki1_1_V7_Val0_0_0_MAX, 24)
+        PlayerToolStripMenuItem.Size = New Size(139, 24)
         PlayerToolStripMenuItem.Text = "Player"
         ' 
         ' JikiSuu0ToolStripMenuItem
@@ -378,7 +378,7 @@ Partial Class Form1
         ' 
         MouseToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {MousePlayOnToolStripMenuItem, MousePlayOffToolStripMenuItem})
         MouseToolStripMenuItem.Name = "MouseToolStripMenuItem"
-        MouseToolStripMenuItem.Size = New Size(ch_Teki1_1_V7_Val0_0_0_MAX, 24)
+        MouseToolStripMenuItem.Size = New Size(139, 24)
         MouseToolStripMenuItem.Text = "Mouse"
         ' 
         ' MousePlayOnToolStripMenuItem
@@ -399,7 +399,7 @@ Partial Class Form1
         ' 
         OptionToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {JikiTenmetuToolStripMenuItem, GageToolStripMenuItem, ScoreToolStripMenuItem, JikiSuuGageToolStripMenuItem, StaffRollKazarigataToolStripMenuItem1, StopToolStripMenuItem})
         OptionToolStripMenuItem.Name = "OptionToolStripMenuItem"
-        OptionToolStripMenuItem.Size = New Size(ch_Teki1_1_V7_Val0_0_0_MAX, 24)
+        OptionToolStripMenuItem.Size = New Size(139, 24)
         OptionToolStripMenuItem.Text = "Option"
         ' 
         ' JikiTenmetuToolStripMenuItem
@@ -448,7 +448,7 @@ Partial Class Form1
         ' 
         AboutToolStripMenuItem.DropDownItems.AddRange(New ToolStripItem() {VersionNoToolStripMenuItem})
         AboutToolStripMenuItem.Name = "AboutToolStripMenuItem"
-        AboutToolStripMenuItem.Size = New Size(ch_Teki1_1_V7_Val0_0_0_MAX, 24)
+        AboutToolStripMenuItem.Size = New Size(139, 24)
         AboutToolStripMenuItem.Text = "About"
         ' 
         ' VersionNoToolStripMenuItem
