@@ -30,7 +30,7 @@ Partial Public Class Form1
                             g.Transform = matrix
                             ' This strip is drawn before the body so it shows behind it. Its width
                             ' grows with ch_Teki1_1_BkfCnt1_1 and is 0 when that count is 0.
-                            g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 46)
+                            g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, 12 * ch_Teki1_1_BkfCnt1_1(b), 46)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15, 60, 60)
                             g.Dispose()
                             matrix.Dispose()
@@ -40,7 +40,7 @@ Partial Public Class Form1
                             matrix.RotateAt(CSng(90 + ch_Teki1_1_Mr1_1(b)), New Point(ch_Teki1_1_Px(b) + 15, ch_Teki1_1_Py(b) + 15))
                             g = Graphics.FromImage(CanvasWork)
                             g.Transform = matrix
-                            g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 46)
+                            g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, 12 * ch_Teki1_1_BkfCnt1_1(b), 46)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15, 60, 60)
                             g.Dispose()
                             matrix.Dispose()
@@ -51,7 +51,7 @@ Partial Public Class Form1
                             matrix.RotateAt(CSng(-90 + ch_Teki1_1_Mr1_1(b)), New Point(ch_Teki1_1_Px(b) + 15, ch_Teki1_1_Py(b) + 15))
                             g = Graphics.FromImage(CanvasWork)
                             g.Transform = matrix
-                            g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 46)
+                            g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, 12 * ch_Teki1_1_BkfCnt1_1(b), 46)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15, 60, 60)
                             g.Dispose()
                             matrix.Dispose()
@@ -64,7 +64,7 @@ Partial Public Class Form1
                             matrix.RotateAt(0.0F, New Point(ch_Teki1_1_Px(b) + 15, ch_Teki1_1_Py(b) + 15))
                             g = Graphics.FromImage(CanvasWork)
                             g.Transform = matrix
-                            g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 46)
+                            g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 46, ch_Teki1_1_Py(b) - 15 + 10, 12 * ch_Teki1_1_BkfCnt1_1(b), 46)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15, 60, 60)
                             g.Dispose()
                             matrix.Dispose()
@@ -168,7 +168,7 @@ Partial Public Class Form1
                             g = Graphics.FromImage(CanvasWork)
                             ' The strip and the arm image share the term -4 * Rt1_4 + 4 * Rt1_5.
                             ' Change it in both places, or the strip will come apart from the arm.
-                            g.DrawImage(PicSt3_Sfs0_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 41 + 59, ch_Teki1_1_Py(b) - 15 - 24 + 29 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 84)
+                            g.DrawImage(PicSt3_Sfs0_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 41 + 59, ch_Teki1_1_Py(b) - 15 - 24 + 29 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), 12 * ch_Teki1_1_BkfCnt1_1(b), 84)
                             g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
@@ -189,7 +189,7 @@ Partial Public Class Form1
                             ' arm are drawn under the same rotation as the first image.
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15 + 4 * ch_Teki1_1_Rt1_6(b) - 4 * ch_Teki1_1_Rt1_7(b), 60, 60)
 
-                            g.DrawImage(PicSt3_Sfs0_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 41 + 59, ch_Teki1_1_Py(b) - 15 - 24 + 29 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 84)
+                            g.DrawImage(PicSt3_Sfs0_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 41 + 59, ch_Teki1_1_Py(b) - 15 - 24 + 29 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), 12 * ch_Teki1_1_BkfCnt1_1(b), 84)
 
                             g.DrawImage(PicSt3_Sfs0_0_Op0_0.Image, ch_Teki1_1_Px(b) - 15 + 41, ch_Teki1_1_Py(b) - 15 - 24 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), 80, 120)
                             g.Dispose()
@@ -207,7 +207,7 @@ Partial Public Class Form1
 
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15, ch_Teki1_1_Py(b) - 15 + 4 * ch_Teki1_1_Rt1_6(b) - 4 * ch_Teki1_1_Rt1_7(b), 60, 60)
 
-                            g.DrawImage(PicSt3_Sfs0_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 41 + 59, ch_Teki1_1_Py(b) - 15 - 24 + 29 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 84)
+                            g.DrawImage(PicSt3_Sfs0_0_Op0_0_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 41 + 59, ch_Teki1_1_Py(b) - 15 - 24 + 29 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), 12 * ch_Teki1_1_BkfCnt1_1(b), 84)
 
                             g.DrawImage(PicSt3_Sfs0_0_Op0_0.Image, ch_Teki1_1_Px(b) - 15 + 41, ch_Teki1_1_Py(b) - 15 - 24 - 4 * ch_Teki1_1_Rt1_4(b) + 4 * ch_Teki1_1_Rt1_5(b), 80, 120)
                             g.Dispose()
@@ -253,7 +253,7 @@ Partial Public Class Form1
 
 
                             g = Graphics.FromImage(CanvasWork)
-                            g.DrawImage(PicSt3_Sfs1_0.Image, ch_Teki1_1_Px(b) - 115 - 50 + 5 * ch_Teki1_1_Rt1_2(b), ch_Teki1_1_Py(b) - 65 - 120 + ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_Rt1_3(b), 260, 160)
+                            g.DrawImage(PicSt3_Sfs1_0.Image, ch_Teki1_1_Px(b) - 115 - 50 + 5 * ch_Teki1_1_Rt1_2(b), ch_Teki1_1_Py(b) - 65 - 120 + 12 * ch_Teki1_1_Rt1_3(b), 260, 160)
                             g.Dispose()
 
 
@@ -270,7 +270,7 @@ Partial Public Class Form1
                             Teki1_1_Kaihei2_6(b)
 
                             g = Graphics.FromImage(CanvasWork)
-                            g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 3 * ch_Teki1_1_Rt1_5(b) + 46, ch_Teki1_1_Py(b) - 15 + 10, ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_BkfCnt1_1(b), 46)
+                            g.DrawImage(PicZak3y_Bkf00.Image, ch_Teki1_1_Px(b) - 15 + 3 * ch_Teki1_1_Rt1_5(b) + 46, ch_Teki1_1_Py(b) - 15 + 10, 12 * ch_Teki1_1_BkfCnt1_1(b), 46)
                             g.Dispose()
                             g = Graphics.FromImage(CanvasWork)
                             g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 15 + 3 * ch_Teki1_1_Rt1_5(b), ch_Teki1_1_Py(b) - 15, 60, 60)

@@ -38,9 +38,7 @@ Partial Public Class Form1
                         ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) + 15
                         ' dx is Rnd.Next(64) minus Rnd.Next(12) plus 1, so it runs from -10 to 64
                         ' and debris drifts mostly right. dy runs from -24 to 22, centred on -1.
-                        ' The 12 is ch_Back4_0_0_O_B00_MAX, which also sets where shrinking starts
-                        ' in the draw step, so changing it moves both.
-                        ch_Teki1_1_Bakuhatuen1_1_0_dx(Kazu0, Kazu1) = Rnd.Next(ch_Teki1_1_Bakuhatuen1_1_0_MAX) - Rnd.Next(ch_Back4_0_0_O_B00_MAX) + 1
+                        ch_Teki1_1_Bakuhatuen1_1_0_dx(Kazu0, Kazu1) = Rnd.Next(ch_Teki1_1_Bakuhatuen1_1_0_MAX) - Rnd.Next(12) + 1
                         ch_Teki1_1_Bakuhatuen1_1_0_dy(Kazu0, Kazu1) = Rnd.Next(24) - Rnd.Next(24) - 1
                         ch_Teki1_1_Bakuhatuen1_1_0_bonbon(Kazu0, Kazu1) = 0
                         ch_Teki1_1_Bakuhatuen1_1_0_active(Kazu0, Kazu1) = 1
@@ -108,26 +106,26 @@ Partial Public Class Form1
                         ' count - 12, the size loses 2k, 4k, 6k or 8k px and the corner moves in
                         ' by half that. All tiers reach size zero at count 22. At count 17 the 40
                         ' px tier is drawn 20 by 20 at x - 10, y - 10.
-                        If ch_Teki1_1_BonBon_Cnt(Kazu0) >= ch_Back4_0_0_O_B00_MAX And ch_Teki1_1_BonBon_Cnt(Kazu0) <= 22 Then
+                        If ch_Teki1_1_BonBon_Cnt(Kazu0) >= 12 And ch_Teki1_1_BonBon_Cnt(Kazu0) <= 22 Then
                             If Kazu1 >= 0 And Kazu1 <= 15 Then
                                 CanvasGraphics.DrawImage(PicZbak5b_y.Image, _
-                                                        New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 10 + (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 10 + (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX)), New Size(20 - 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), 20 - 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX))), New Rectangle(New Point(80, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
+                                                        New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 10 + (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 10 + (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12)), New Size(20 - 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), 20 - 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12))), New Rectangle(New Point(80, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             If Kazu1 >= 16 And Kazu1 <= 31 Then
                                 CanvasGraphics.DrawImage(PicZbak5b_y.Image, _
-                                                        New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 20 + 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 20 + 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX)), New Size(40 - 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), 40 - 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX))), New Rectangle(New Point(160, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
+                                                        New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 20 + 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 20 + 2 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12)), New Size(40 - 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), 40 - 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12))), New Rectangle(New Point(160, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             If Kazu1 >= 32 And Kazu1 <= 47 Then
                                 CanvasGraphics.DrawImage(PicZbak5b.Image, _
-                                                        New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 30 + 3 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 30 + 3 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX)), New Size(60 - 6 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), 60 - 6 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX))), New Rectangle(New Point(240, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
+                                                        New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 30 + 3 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 30 + 3 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12)), New Size(60 - 6 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), 60 - 6 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12))), New Rectangle(New Point(240, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             If Kazu1 >= 48 And Kazu1 <= 55 Then
                                 CanvasGraphics.DrawImage(PicZbak5b_y.Image, _
-                                                        New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX)), New Size(80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), 80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX))), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
+                                                        New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12)), New Size(80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), 80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12))), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                             If Kazu1 >= ch_Teki1_1_MAX And Kazu1 <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
                                 CanvasGraphics.DrawImage(PicZbak5b.Image, _
-                                                        New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX)), New Size(80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX), 80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - ch_Back4_0_0_O_B00_MAX))), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
+                                                        New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12)), New Size(80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), 80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12))), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
                         End If
 

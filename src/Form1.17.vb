@@ -139,8 +139,8 @@ Partial Public Class Form1
             ' Speed, heading, curve timer and flags are set on every spawn, even when no group
             ' above matched. In that case x and y keep their previous values, which are 3830, 355
             ' after Init or an off-screen reset.
-            ch_Teki1_1_Bw_U_V1_Val0_0_0_dx(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
-            ch_Teki1_1_Bw_U_V1_Val0_0_0_dy(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
+            ch_Teki1_1_Bw_U_V1_Val0_0_0_dx(Kazu0, Kazu1) = 12
+            ch_Teki1_1_Bw_U_V1_Val0_0_0_dy(Kazu0, Kazu1) = 12
             ch_Teki1_1_Bw_U_V1_Val0_0_0_dr(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_U_V1_Val0_0_0_drt(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_U_V1_Val0_0_0_acnt(Kazu0, Kazu1) = 0
@@ -384,8 +384,8 @@ Partial Public Class Form1
                     ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 115 - 26 + 22
                 End If
             End If
-            ch_Teki1_1_Bw_U_V1_Val1_0_0_dx(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
-            ch_Teki1_1_Bw_U_V1_Val1_0_0_dy(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
+            ch_Teki1_1_Bw_U_V1_Val1_0_0_dx(Kazu0, Kazu1) = 12
+            ch_Teki1_1_Bw_U_V1_Val1_0_0_dy(Kazu0, Kazu1) = 12
             ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_U_V1_Val1_0_0_drt(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_U_V1_Val1_0_0_acnt(Kazu0, Kazu1) = 0

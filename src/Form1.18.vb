@@ -163,8 +163,8 @@ Partial Public Class Form1
             ' the slot starts from its previous x and y, which are (3830, 355) after Init or after
             ' an exit. Because dx and dy are equal, the unit moves that many pixels per call along
             ' heading dr.
-            ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dx(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
-            ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dy(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
+            ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dx(Kazu0, Kazu1) = 12
+            ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dy(Kazu0, Kazu1) = 12
 
             ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_dr(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_drt(Kazu0, Kazu1) = 0
@@ -381,8 +381,8 @@ Partial Public Class Form1
 
             End If
 
-            ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_dx(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
-            ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_dy(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
+            ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_dx(Kazu0, Kazu1) = 12
+            ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_dy(Kazu0, Kazu1) = 12
 
             ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_dr(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_drt(Kazu0, Kazu1) = 0

@@ -41,8 +41,8 @@ Partial Public Class Form1
                 End If
             End If
             ' Both axes get the same speed, so the heading alone sets the direction of travel.
-            ch_Teki1_1_Bw_D_V1_Val0_0_0_dx(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
-            ch_Teki1_1_Bw_D_V1_Val0_0_0_dy(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
+            ch_Teki1_1_Bw_D_V1_Val0_0_0_dx(Kazu0, Kazu1) = 12
+            ch_Teki1_1_Bw_D_V1_Val0_0_0_dy(Kazu0, Kazu1) = 12
             ch_Teki1_1_Bw_D_V1_Val0_0_0_dr(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_D_V1_Val0_0_0_drt(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_D_V1_Val0_0_0_acnt(Kazu0, Kazu1) = 0
@@ -286,10 +286,9 @@ Partial Public Class Form1
         If ch_Teki1_1_Bw_D_V1_Val1_0_0_active(Kazu0, Kazu1) = 0 Then
             If m_Back_No >= 1 And m_Back_No <= 7 Then
                 If Kazu0 = 28 Then
-                    ' This works out to x = Px - 45 + 5*Rt1_2 and y = Py - 33 +
-                    ' ch_Back4_0_0_O_B00_MAX*Rt1_3.
+                    ' This works out to x = Px - 45 + 5*Rt1_2 and y = Py - 33 + 12*Rt1_3.
                     ch_Teki1_1_Bw_D_V1_Val1_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 - 50 + 5 * ch_Teki1_1_Rt1_2(Kazu0) + 120
-                    ch_Teki1_1_Bw_D_V1_Val1_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 120 + ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_Rt1_3(Kazu0) + 152
+                    ch_Teki1_1_Bw_D_V1_Val1_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 120 + 12 * ch_Teki1_1_Rt1_3(Kazu0) + 152
                 End If
 
                 If Kazu0 >= 43 And Kazu0 <= 45 Then
@@ -298,8 +297,8 @@ Partial Public Class Form1
                     ch_Teki1_1_Bw_D_V1_Val1_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 115 + 260
                 End If
             End If
-            ch_Teki1_1_Bw_D_V1_Val1_0_0_dx(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
-            ch_Teki1_1_Bw_D_V1_Val1_0_0_dy(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
+            ch_Teki1_1_Bw_D_V1_Val1_0_0_dx(Kazu0, Kazu1) = 12
+            ch_Teki1_1_Bw_D_V1_Val1_0_0_dy(Kazu0, Kazu1) = 12
             ch_Teki1_1_Bw_D_V1_Val1_0_0_dr(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_D_V1_Val1_0_0_drt(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_D_V1_Val1_0_0_acnt(Kazu0, Kazu1) = 0

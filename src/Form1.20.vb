@@ -45,8 +45,8 @@ Partial Public Class Form1
             End If
             ' Both axes use the same speed, so the shot moves that many pixels per tick along its
             ' heading dr.
-            ch_Teki1_1_Bw_D_V1_Val2_0_0_dx(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
-            ch_Teki1_1_Bw_D_V1_Val2_0_0_dy(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
+            ch_Teki1_1_Bw_D_V1_Val2_0_0_dx(Kazu0, Kazu1) = 12
+            ch_Teki1_1_Bw_D_V1_Val2_0_0_dy(Kazu0, Kazu1) = 12
             ' This heading of 0 is overwritten on the first Move tick, which sets dr before
             ' moving.
             ch_Teki1_1_Bw_D_V1_Val2_0_0_dr(Kazu0, Kazu1) = 0
@@ -321,11 +321,11 @@ Partial Public Class Form1
                         matrix.RotateAt(CType(180 + ch_Teki1_1_C_V1_Val0_0_0_dr(chara_Kazu0, chara_Kazu1) * 180 / Math.PI, Integer), New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1), Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1), Integer)))
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = matrix
-                        If chara_Kazu0 >= 0 And chara_Kazu0 <= 2 Then g.DrawImage(PicZak3y_Val01.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 18, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 6, Integer)), New Size(36, ch_Back4_0_0_O_B00_MAX)), New System.Drawing.Rectangle(New Point(0, 0), New Size(36, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                        If chara_Kazu0 >= 0 And chara_Kazu0 <= 2 Then g.DrawImage(PicZak3y_Val01.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 18, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 6, Integer)), New Size(36, 12)), New System.Drawing.Rectangle(New Point(0, 0), New Size(36, 12)), GraphicsUnit.Pixel)
                         ' The 80 by 140 destination is centred on the shot (offsets -40, -70) and
                         ' copied 1:1.
                         If chara_Kazu0 >= 3 And chara_Kazu0 <= 18 Then g.DrawImage(PicZak3y_Val02.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 40, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 70, Integer)), New Size(80, 140)), New System.Drawing.Rectangle(New Point(0, 0), New Size(80, 140)), GraphicsUnit.Pixel)
-                        If chara_Kazu0 >= 22 And chara_Kazu0 <= 27 Then g.DrawImage(PicZak3y_Val01.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 18, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 6, Integer)), New Size(36, ch_Back4_0_0_O_B00_MAX)), New System.Drawing.Rectangle(New Point(0, 0), New Size(36, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                        If chara_Kazu0 >= 22 And chara_Kazu0 <= 27 Then g.DrawImage(PicZak3y_Val01.Image, New System.Drawing.Rectangle(New Point(CType(ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) - 18, Integer), CType(ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) - 6, Integer)), New Size(36, 12)), New System.Drawing.Rectangle(New Point(0, 0), New Size(36, 12)), GraphicsUnit.Pixel)
                         g.Dispose()
                         matrix.Dispose()
                     End If

@@ -383,9 +383,9 @@ Partial Public Class Form1
                         matrix1.RotateAt(CInt(180.0# + ch_Teki1_1_D_V1_Val0_0_0_dr(i, j) * 180.0# / Math.PI), New PointF(CInt(ch_Teki1_1_D_V1_Val0_0_0_x(i, j)), CInt(ch_Teki1_1_D_V1_Val0_0_0_y(i, j))))
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = matrix1
-                        ' The height comes from ch_Back4_0_0_O_B00_MAX for both the source and the
-                        ' destination rectangles, so the sprite is not scaled.
-                        g.DrawImage(PicZak3y_Val06.Image, New Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_D_V1_Val0_0_0_x(i, j) - 19), CInt(ch_Teki1_1_D_V1_Val0_0_0_y(i, j) - 6)), New System.Drawing.Size(38, ch_Back4_0_0_O_B00_MAX)), New Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(38, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                        ' The height is 12 for both the source and the destination rectangles, so
+                        ' the sprite is not scaled.
+                        g.DrawImage(PicZak3y_Val06.Image, New Rectangle(New System.Drawing.Point(CInt(ch_Teki1_1_D_V1_Val0_0_0_x(i, j) - 19), CInt(ch_Teki1_1_D_V1_Val0_0_0_y(i, j) - 6)), New System.Drawing.Size(38, 12)), New Rectangle(New System.Drawing.Point(0, 0), New System.Drawing.Size(38, 12)), GraphicsUnit.Pixel)
                         g.Dispose()
                         matrix1.Dispose()
                     End If

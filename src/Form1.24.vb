@@ -294,8 +294,8 @@ Partial Public Class Form1
                 If (Kazu0 = 28) Then
                     ' The constants sum to Px - 115, plus 5 per unit of Rt1_2.
                     ch_Teki1_1_D_V1_Val2_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 - 50 + 5 * ch_Teki1_1_Rt1_2(Kazu0) + 50
-                    ' The constants sum to Py - 42, plus ch_Back4_0_0_O_B00_MAX per unit of Rt1_3.
-                    ch_Teki1_1_D_V1_Val2_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 120 + ch_Back4_0_0_O_B00_MAX * ch_Teki1_1_Rt1_3(Kazu0) + 143
+                    ' The constants sum to Py - 42, plus 12 per unit of Rt1_3.
+                    ch_Teki1_1_D_V1_Val2_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 120 + 12 * ch_Teki1_1_Rt1_3(Kazu0) + 143
                 End If
                 If (Kazu0 >= 43 And Kazu0 <= 45) Then
                     ' The shot starts at (Px - 9, Py + 140).

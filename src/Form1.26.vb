@@ -27,7 +27,7 @@ Partial Public Class Form1
                         If i >= 9 And i <= 18 Then
                             ' The x offset is half the 36 px width, so the sprite stays centred
                             ' horizontally on the rotation pivot.
-                            graph.DrawImage(PicZak3y_Val01.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val0_0_0_x(i, j) - 18, ch_Teki1_1_V3_Val0_0_0_y(i, j) - 6), New Size(36, ch_Back4_0_0_O_B00_MAX)), New Rectangle(New Point(0, 0), New System.Drawing.Size(36, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                            graph.DrawImage(PicZak3y_Val01.Image, New Rectangle(New Point(ch_Teki1_1_V3_Val0_0_0_x(i, j) - 18, ch_Teki1_1_V3_Val0_0_0_y(i, j) - 6), New Size(36, 12)), New Rectangle(New Point(0, 0), New System.Drawing.Size(36, 12)), GraphicsUnit.Pixel)
                         End If
                         If i = 19 Then
                             ' A 46 by 18 sprite is offset by 23 and 9, half of each side, so the

@@ -337,10 +337,10 @@ Partial Public Class Form1
                             g.DrawImage(PicSt3_Sfs1_1_Op1_1_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(ie0, ie1) - 30), CInt(ch_Teki1_1_V5_Val0_0_0_y(ie0, ie1) - 9)), New Size(60, 18)), New Rectangle(New Point(0, 0), New Size(60, 18)), GraphicsUnit.Pixel)
                         End If
                         If ie0 >= 31 And ie0 <= 33 Then
-                            g.DrawImage(PicSt3_J03_Robo00_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(ie0, ie1) - 20), CInt(ch_Teki1_1_V5_Val0_0_0_y(ie0, ie1) - 6)), New Size(40, ch_Back4_0_0_O_B00_MAX)), New Rectangle(New Point(0, 0), New Size(40, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                            g.DrawImage(PicSt3_J03_Robo00_Val01.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(ie0, ie1) - 20), CInt(ch_Teki1_1_V5_Val0_0_0_y(ie0, ie1) - 6)), New Size(40, 12)), New Rectangle(New Point(0, 0), New Size(40, 12)), GraphicsUnit.Pixel)
                         End If
                         If (ie0 >= 34 And ie0 <= 38) Then
-                            g.DrawImage(PicSt3_J03_Robo00_Val05.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(ie0, ie1) - 20), CInt(ch_Teki1_1_V5_Val0_0_0_y(ie0, ie1) - 6)), New Size(40, ch_Back4_0_0_O_B00_MAX)), New Rectangle(New Point(0, 0), New Size(40, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                            g.DrawImage(PicSt3_J03_Robo00_Val05.Image, New Rectangle(New Point(CInt(ch_Teki1_1_V5_Val0_0_0_x(ie0, ie1) - 20), CInt(ch_Teki1_1_V5_Val0_0_0_y(ie0, ie1) - 6)), New Size(40, 12)), New Rectangle(New Point(0, 0), New Size(40, 12)), GraphicsUnit.Pixel)
                         End If
                         g.Dispose()
                         mat.Dispose()

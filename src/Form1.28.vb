@@ -643,10 +643,9 @@ Partial Public Class Form1
                         'Metal Komainu 2 MAX4 Hyouzi
                         'Metal Komainu 3 MAX5 Hyouzi
                         If 31 <= Kazu0 And Kazu0 <= 33 Then
-                            ' Sprite centered on x with a width of 46. The height comes from
-                            ' ch_Back4_0_0_O_B00_MAX, for both the source and the target
-                            ' rectangle.
-                            g.DrawImage(PicSt3_J03_Robo00_Val02.Image, New Rectangle(New Point(CInt(ch_Teki1_1_MJ_V5_Val0_0_0_x(Kazu0, ie1) - 23), CInt(ch_Teki1_1_MJ_V5_Val0_0_0_y(Kazu0, ie1) - 6)), New Size(46, ch_Back4_0_0_O_B00_MAX)), New Rectangle(New Point(0, 0), New Size(46, ch_Back4_0_0_O_B00_MAX)), GraphicsUnit.Pixel)
+                            ' Sprite centered on x with a width of 46. The height is 12, for both the
+                            ' source and the target rectangle.
+                            g.DrawImage(PicSt3_J03_Robo00_Val02.Image, New Rectangle(New Point(CInt(ch_Teki1_1_MJ_V5_Val0_0_0_x(Kazu0, ie1) - 23), CInt(ch_Teki1_1_MJ_V5_Val0_0_0_y(Kazu0, ie1) - 6)), New Size(46, 12)), New Rectangle(New Point(0, 0), New Size(46, 12)), GraphicsUnit.Pixel)
                         Else
 
                         End If

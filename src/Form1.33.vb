@@ -143,7 +143,7 @@ Partial Public Class Form1
         ' flag.
         If m_Kz_Staff_Roll_On = 1 Then
             ' This bound must match the 13 credit lines, 0 to 12, in Draw_Ptn_StaffRoll1_1_1.
-            For i = 0 To ch_Back4_0_0_O_B00_MAX
+            For i = 0 To 12
 
                 ' Ship i sits beside credit line i, whose y is Py + 160*i. It jitters while that y
                 ' is between 160 and 320, the same band the text uses. Both ends are inclusive, so
@@ -170,7 +170,7 @@ Partial Public Class Form1
         Dim i As Integer
 
         If m_Kz_Staff_Roll_On = 1 Then
-            For i = 0 To ch_Back4_0_0_O_B00_MAX
+            For i = 0 To 12
 
                 If ch_StaffRoll1_1_Py >= 160 - (160 * i) And ch_StaffRoll1_1_Py <= 320 - (160 * i) Then
                     Dim grap As Graphics
@@ -193,7 +193,7 @@ Partial Public Class Form1
         Dim i As Integer
 
         If m_Kz_Staff_Roll_On = 1 Then
-            For i = 0 To ch_Back4_0_0_O_B00_MAX
+            For i = 0 To 12
 
                 If ch_StaffRoll1_1_Py >= 160 - (160 * i) And ch_StaffRoll1_1_Py <= 320 - (160 * i) Then
                     Dim grap As Graphics

@@ -200,12 +200,12 @@ Partial Public Class Form1
                 ' Counts 0 to 10 grow the bar by 12 px each, reaching 590 at 10. Counts outside 0
                 ' to 20 draw no fill.
                 If (ch_Jiki1_1_BonBon_Cnt >= 0) And (ch_Jiki1_1_BonBon_Cnt <= 10) Then
-                    g.DrawLine(Poi5A1, 470, 680, 470 + ch_Back4_0_0_O_B00_MAX * ch_Jiki1_1_BonBon_Cnt, 680)
+                    g.DrawLine(Poi5A1, 470, 680, 470 + 12 * ch_Jiki1_1_BonBon_Cnt, 680)
                 End If
                 ' From count 11 the bar shrinks back from 590 by 12 px per count, reaching 482 at
                 ' 20. Because 10 and 11 both end at 590, the bar does not jump.
                 If (ch_Jiki1_1_BonBon_Cnt >= 11) And (ch_Jiki1_1_BonBon_Cnt <= 20) Then
-                    g.DrawLine(Poi5A1, 470, 680, 590 - ch_Back4_0_0_O_B00_MAX * (ch_Jiki1_1_BonBon_Cnt - 11), 680)
+                    g.DrawLine(Poi5A1, 470, 680, 590 - 12 * (ch_Jiki1_1_BonBon_Cnt - 11), 680)
                 End If
 
                 Dim Poi6 As Font = New Font("Geneva", 12, FontStyle.Bold)

@@ -294,9 +294,9 @@ Partial Public Class Form1
                 End If
                 If Click_Shot_No >= 2 Then Click_Shot_No = 0
                 ' Every click in this window also moves the shot index on, wrapping to 0 when it
-                ' reaches ch_Back4_0_0_O_B00_MAX. With a max of 10, index 9 goes to 0.
+                ' reaches 12, so index 11 goes to 0.
                 ch_Jiki1_1_Shot1_1_No += 1
-                If ch_Jiki1_1_Shot1_1_No >= ch_Back4_0_0_O_B00_MAX Then ch_Jiki1_1_Shot1_1_No = 0
+                If ch_Jiki1_1_Shot1_1_No >= 12 Then ch_Jiki1_1_Shot1_1_No = 0
             End If
 
             ' From -1200 to -800 clicks also cycle the ship, on top of flipping fire. Counts 1 to

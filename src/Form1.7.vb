@@ -184,7 +184,7 @@ Partial Public Class Form1
                 '第二スクロール−Ｒ
                 If m_GameTime >= 60 And m_GameTime <= 200 - 1 Then
                     ' The layer constant is also used here as the ship's x speed.
-                    ch_Jiki1_1_Dx = +ch_Back4_0_0_O_B00_MAX
+                    ch_Jiki1_1_Dx = +12
                     ch_Jiki1_1_Px += ch_Jiki1_1_Dx
                     ch_Jiki1_1_Py += ch_Jiki1_1_Dy
 

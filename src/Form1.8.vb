@@ -297,7 +297,7 @@ Partial Public Class Form1
 
     Private Sub MovePtnJiki1_1Shot1_1_Dr3_1(ByVal Jst001 As Integer, ByVal KakuDo1 As Integer, ByVal KakuDo2 As Double, ByVal Hasuu1 As Integer)
         ' The fast turn lasts 5 + Hasuu1 frames at KakuDo1 degrees each. The callers keep the
-        ' total at 180 degrees: 5 * 36, 10 * 18 and 15 * 12, with ch_Back4_0_0_O_B00_MAX = 12. The
+        ' total at 180 degrees: 5 * 36, 10 * 18 and 15 * 12. The
         ' drift that follows, KakuDo2, may be fractional, so it is a Double.
         If ch_Jiki1_1_Shot1_1_Drt(Jst001) >= 1 And ch_Jiki1_1_Shot1_1_Drt(Jst001) <= 5 + Hasuu1 Then
             ch_Jiki1_1_Shot1_1_Dr(Jst001) = ch_Jiki1_1_Shot1_1_Dr(Jst001) + KakuDo1 * Math.PI / 180
@@ -365,30 +365,30 @@ Partial Public Class Form1
                         If m_Suu >= 0 And m_Suu <= 49 Then MovePtnJiki1_1Shot1_1_Dr1_1(m_Suu, 0)
                         If m_Suu >= 50 And m_Suu <= 99 Then
                             ch_Jiki1_1_Shot1_1_Drt(m_Suu) += 1
-                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, ch_Back4_0_0_O_B00_MAX * 3, 0.6, 0)
+                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, 12 * 3, 0.6, 0)
                         End If
                         If m_Suu >= 100 And m_Suu <= 149 Then
                             ch_Jiki1_1_Shot1_1_Drt(m_Suu) += 1
-                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, -(ch_Back4_0_0_O_B00_MAX * 3), -0.6, 0)
+                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, -(12 * 3), -0.6, 0)
                         End If
                         If m_Suu >= 150 And m_Suu <= 199 Then
                             ch_Jiki1_1_Shot1_1_Drt(m_Suu) += 1
                             ' 12 * 1.5 is a Double passed to an Integer parameter. It converts to
                             ' exactly 18 here, but a base that is not even would be rounded and
                             ' break the 180 degree total.
-                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, ch_Back4_0_0_O_B00_MAX * 1.5, 1.2, 5)
+                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, 12 * 1.5, 1.2, 5)
                         End If
                         If m_Suu >= 200 And m_Suu <= 249 Then
                             ch_Jiki1_1_Shot1_1_Drt(m_Suu) += 1
-                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, -(ch_Back4_0_0_O_B00_MAX * 1.5), -1.2, 5)
+                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, -(12 * 1.5), -1.2, 5)
                         End If
                         If m_Suu >= 250 And m_Suu <= 299 Then
                             ch_Jiki1_1_Shot1_1_Drt(m_Suu) += 1
-                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, ch_Back4_0_0_O_B00_MAX * 1, 1.8, 10)
+                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, 12 * 1, 1.8, 10)
                         End If
                         If m_Suu >= 300 And m_Suu <= ch_Jiki1_1_Shot1_1_MAX Then
                             ch_Jiki1_1_Shot1_1_Drt(m_Suu) += 1
-                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, -(ch_Back4_0_0_O_B00_MAX * 1), -1.8, 10)
+                            MovePtnJiki1_1Shot1_1_Dr3_1(m_Suu, -(12 * 1), -1.8, 10)
                         End If
                     End If
                 End If

@@ -235,10 +235,9 @@ Partial Public Class Form1
             If m_Back_No >= 1 And m_Back_No <= 7 Then If Kazu0 = 28 Then _
                                                         ch_Teki1_1_Bw_U_V1_Val2_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 + 28 + 17 + 13 + 440 _
                                                         : ch_Teki1_1_Bw_U_V1_Val2_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 - 110 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX
-            ' Both axis speeds come from ch_Back4_0_0_O_B00_MAX (12), so changing that constant
-            ' changes this shot's speed.
-            ch_Teki1_1_Bw_U_V1_Val2_0_0_dx(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX + 0
-            ch_Teki1_1_Bw_U_V1_Val2_0_0_dy(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
+            ' Speed 12 on both axes.
+            ch_Teki1_1_Bw_U_V1_Val2_0_0_dx(Kazu0, Kazu1) = 12 + 0
+            ch_Teki1_1_Bw_U_V1_Val2_0_0_dy(Kazu0, Kazu1) = 12
             ch_Teki1_1_Bw_U_V1_Val2_0_0_dr(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_U_V1_Val2_0_0_drt(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_U_V1_Val2_0_0_acnt(Kazu0, Kazu1) = 0
@@ -374,9 +373,9 @@ Partial Public Class Form1
             If m_Back_No >= 1 And m_Back_No <= 7 Then If Kazu0 = 28 Then _
                                                         ch_Teki1_1_Bw_U_V1_Val3_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 - 196 + 28 + 90 - 133 + 13 + 200 _
                                                         : ch_Teki1_1_Bw_U_V1_Val3_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 - ch_Teki1_1_MAX + ch_Teki1_1_Bkf1_1_Hn1_1_MAX
-            ' Speed 12 on both axes, taken from ch_Back4_0_0_O_B00_MAX.
-            ch_Teki1_1_Bw_U_V1_Val3_0_0_dx(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX + 0
-            ch_Teki1_1_Bw_U_V1_Val3_0_0_dy(Kazu0, Kazu1) = ch_Back4_0_0_O_B00_MAX
+            ' Speed 12 on both axes.
+            ch_Teki1_1_Bw_U_V1_Val3_0_0_dx(Kazu0, Kazu1) = 12 + 0
+            ch_Teki1_1_Bw_U_V1_Val3_0_0_dy(Kazu0, Kazu1) = 12
             ch_Teki1_1_Bw_U_V1_Val3_0_0_dr(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_U_V1_Val3_0_0_drt(Kazu0, Kazu1) = 0
             ch_Teki1_1_Bw_U_V1_Val3_0_0_acnt(Kazu0, Kazu1) = 0
