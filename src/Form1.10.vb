@@ -108,8 +108,8 @@ Partial Public Class Form1
                 If ch_Jiki1_1_Bakuhatuen1_1_0_active(no) = 0 And ch_Jiki1_1_Active >= 1 Then
                     ch_Jiki1_1_Bakuhatuen1_1_0_x(no) = ch_Jiki1_1_Px + 60
                     ch_Jiki1_1_Bakuhatuen1_1_0_y(no) = ch_Jiki1_1_Py + 25
-                    ch_Jiki1_1_Bakuhatuen1_1_0_dx(no) = Rnd.Next(ch_Teki1_1_Bakuhatuen1_1_0_MAX) + Rnd.Next(ch_Teki1_1_Bakuhatuen1_1_0_MAX) + 8
-                    ch_Jiki1_1_Bakuhatuen1_1_0_dy(no) = Rnd.Next(ch_Teki1_1_Bakuhatuen1_1_0_MAX) - Rnd.Next(ch_Teki1_1_Bakuhatuen1_1_0_MAX) - 8
+                    ch_Jiki1_1_Bakuhatuen1_1_0_dx(no) = Rnd.Next(64) + Rnd.Next(64) + 8
+                    ch_Jiki1_1_Bakuhatuen1_1_0_dy(no) = Rnd.Next(64) - Rnd.Next(64) - 8
                     ch_Jiki1_1_Bakuhatuen1_1_0_active(no) = 1
                 End If
             End If
@@ -126,7 +126,7 @@ Partial Public Class Form1
                 End If
                 ' This range turns the other way. An index that falls in both ranges gets +18 and
                 ' -18 degrees and keeps its angle.
-                If no >= ch_Teki1_1_Bakuhatuen1_1_0_MAX And no <= ch_Jiki1_1_Bakuhatuen1_1_0_MAX Then
+                If no >= 64 And no <= ch_Jiki1_1_Bakuhatuen1_1_0_MAX Then
                     If ch_Jiki1_1_Bakuhatuen1_1_0_drt(no) >= 1 And ch_Jiki1_1_Bakuhatuen1_1_0_drt(no) <= 180 Then
                         ch_Jiki1_1_Bakuhatuen1_1_0_dr(no) -= 0.05 * Math.PI * 2
                     End If
@@ -193,7 +193,7 @@ Partial Public Class Form1
                                 .Dispose()
                             End With
                         End If
-                        If no >= 48 And no <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
+                        If no >= 48 And no <= 64 Then
                             With Graphics.FromImage(CanvasWork)
                                 .DrawImage(PicZbak5bb.Image, _
                                     New Rectangle(New Point(ch_Jiki1_1_Bakuhatuen1_1_0_x(no) - 40, ch_Jiki1_1_Bakuhatuen1_1_0_y(no) - 40), New Size(80, 80)), _

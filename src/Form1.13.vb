@@ -121,7 +121,7 @@ Partial Public Class Form1
 
                             ' The same g is reused, so this strip and the next image keep the
                             ' rotation set above and turn together with PicSt3_Sfs0_3.
-                            g.DrawImage(PicSt3_Sfs0_4_Bkf00.Image, ch_Teki1_1_Px(b) - 51 - 101 + 110 + 121, ch_Teki1_1_Py(b) - 54 - 21 - 75 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 17 * ch_Teki1_1_BkfCnt1_1(b), 92)
+                            g.DrawImage(PicSt3_Sfs0_4_Bkf00.Image, ch_Teki1_1_Px(b) - 51 - 101 + 110 + 121, ch_Teki1_1_Py(b) - 54 - 21 - 75 + 23, 17 * ch_Teki1_1_BkfCnt1_1(b), 92)
 
                             g.DrawImage(PicSt3_Sfs0_4.Image, ch_Teki1_1_Px(b) - 51 - 101 + 110, ch_Teki1_1_Py(b) - 54 - 21 - 75, 160, 130)
                             g.Dispose()
@@ -132,14 +132,14 @@ Partial Public Class Form1
                             ' PicSt3_Sfs0_2 drawn below (x offset Bakuhatuen1_1_0_MAX, y offset 33
                             ' + 80). The same g carries this rotation through the two draws that
                             ' follow it.
-                            matrix.RotateAt(CSng(110 - 11 * ch_Teki1_1_Rt1_4(b)), New Point(ch_Teki1_1_Px(b) - 51 + ch_Teki1_1_Bakuhatuen1_1_0_MAX, ch_Teki1_1_Py(b) - 54 + 62 - 29 + 80))
+                            matrix.RotateAt(CSng(110 - 11 * ch_Teki1_1_Rt1_4(b)), New Point(ch_Teki1_1_Px(b) - 51 + 64, ch_Teki1_1_Py(b) - 54 + 62 - 29 + 80))
                             g = Graphics.FromImage(CanvasWork)
                             g.Transform = matrix
                             g.DrawImage(PicSt3_Sfs0_1.Image, ch_Teki1_1_Px(b) - 51, ch_Teki1_1_Py(b) - 54 + 62, 260, 80)
 
-                            g.DrawImage(PicSt3_Sfs0_2_Bkf00.Image, ch_Teki1_1_Px(b) - 51 + ch_Teki1_1_Bakuhatuen1_1_0_MAX + 194, ch_Teki1_1_Py(b) - 54 + 62 - 29 + 31, 28 * ch_Teki1_1_BkfCnt1_1(b), 114)
+                            g.DrawImage(PicSt3_Sfs0_2_Bkf00.Image, ch_Teki1_1_Px(b) - 51 + 64 + 194, ch_Teki1_1_Py(b) - 54 + 62 - 29 + 31, 28 * ch_Teki1_1_BkfCnt1_1(b), 114)
 
-                            g.DrawImage(PicSt3_Sfs0_2.Image, ch_Teki1_1_Px(b) - 51 + ch_Teki1_1_Bakuhatuen1_1_0_MAX, ch_Teki1_1_Py(b) - 54 + 62 - 29, 260, 160)
+                            g.DrawImage(PicSt3_Sfs0_2.Image, ch_Teki1_1_Px(b) - 51 + 64, ch_Teki1_1_Py(b) - 54 + 62 - 29, 260, 160)
                             g.Dispose()
                             matrix.Dispose()
                         End If
@@ -219,36 +219,36 @@ Partial Public Class Form1
 
 
                             g = Graphics.FromImage(CanvasWork)
-                            g.DrawImage(PicSt3_Sfs1_6.Image, ch_Teki1_1_Px(b) - 115 + 28 + 17 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 - 110 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 440, 184)
+                            g.DrawImage(PicSt3_Sfs1_6.Image, ch_Teki1_1_Px(b) - 115 + 28 + 17 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 - 110 + 23, 440, 184)
                             g.Dispose()
 
 
                             g = Graphics.FromImage(CanvasWork)
-                            g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 60, 60)
+                            g.DrawImage(PicZak3y.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + 23, 60, 60)
                             g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
-                            g.DrawImage(PicSt3_Sfs1_3.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 120, 60)
+                            g.DrawImage(PicSt3_Sfs1_3.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 23, 120, 60)
                             g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
-                            g.DrawImage(PicSt3_Sfs1_2.Image, ch_Teki1_1_Px(b) - 115 + 28 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 80, 130)
+                            g.DrawImage(PicSt3_Sfs1_2.Image, ch_Teki1_1_Px(b) - 115 + 28 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 23, 80, 130)
                             g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
-                            g.DrawImage(PicSt3_Sfs1_4.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 133 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 - ch_Teki1_1_MAX + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 200, 90)
+                            g.DrawImage(PicSt3_Sfs1_4.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 133 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 - 56 + 23, 200, 90)
                             g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
-                            g.DrawImage(PicSt3_Sfs1_3.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 - 44 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + 51 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 120, 60)
+                            g.DrawImage(PicSt3_Sfs1_3.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 - 44 + 13, ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + 51 + 23, 120, 60)
                             g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
-                            g.DrawImage(PicSt3_Sfs1_5.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 - 44 - 189 - 298 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(b), ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 72 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 460, 54)
+                            g.DrawImage(PicSt3_Sfs1_5.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 - 44 - 189 - 298 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(b), ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 72 + 23, 460, 54)
                             g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
-                            g.DrawImage(PicSt3_Sfs1_0.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 - 44 - 189 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(b), ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 260, 160)
+                            g.DrawImage(PicSt3_Sfs1_0.Image, ch_Teki1_1_Px(b) - 115 - 196 + 28 + 90 - 31 - 44 - 189 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(b), ch_Teki1_1_Py(b) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 23, 260, 160)
                             g.Dispose()
 
 
@@ -400,7 +400,7 @@ Partial Public Class Form1
 
                             g = Graphics.FromImage(CanvasWork)
                             ' The strip width falls by 11 per count, from 110 at 0 to 0 at 10.
-                            g.DrawImage(PicSt3_S03_Robo0_2_Bkf00.Image, ch_Teki1_1_Px(b) - 230 + 216 - 36 + 42 + 81 + ch_Teki1_1_Bakuhatuen1_1_0_MAX - 3 * ch_Teki1_1_Rt1_6(b) + 3 * ch_Teki1_1_Rt1_7(b), ch_Teki1_1_Py(b) - 118 + 8 - 33 - 29 - 80 - 10 + 104 - 3 * ch_Teki1_1_Rt1_2(b) + 3 * ch_Teki1_1_Rt1_3(b) + 3 * ch_Teki1_1_Rt1_4(b) - 3 * ch_Teki1_1_Rt1_5(b), 110 - 11 * ch_Teki1_1_BkfCnt1_1(b), 52)
+                            g.DrawImage(PicSt3_S03_Robo0_2_Bkf00.Image, ch_Teki1_1_Px(b) - 230 + 216 - 36 + 42 + 81 + 64 - 3 * ch_Teki1_1_Rt1_6(b) + 3 * ch_Teki1_1_Rt1_7(b), ch_Teki1_1_Py(b) - 118 + 8 - 33 - 29 - 80 - 10 + 104 - 3 * ch_Teki1_1_Rt1_2(b) + 3 * ch_Teki1_1_Rt1_3(b) + 3 * ch_Teki1_1_Rt1_4(b) - 3 * ch_Teki1_1_Rt1_5(b), 110 - 11 * ch_Teki1_1_BkfCnt1_1(b), 52)
                             g.Dispose()
 
                             g = Graphics.FromImage(CanvasWork)
@@ -501,10 +501,9 @@ Partial Public Class Form1
                             ' it.
                             ch_Teki1_1_Px(b) = 3550
                             ch_Teki1_1_Py(b) = 345
-                            ' The count is reset to ch_Teki1_1_Bkf1_1_Hn1_1_MAX, not 0. The next
-                            ' explosion of this slot starts from that value, so it lasts 22 minus
-                            ' that value frames.
-                            ch_Teki1_1_BonBon_Cnt(b) = ch_Teki1_1_Bkf1_1_Hn1_1_MAX
+                            ' The count is reset to 23, not 0. The next explosion of this slot
+                            ' starts from that value, so it lasts 22 minus that value frames.
+                            ch_Teki1_1_BonBon_Cnt(b) = 23
                             ch_Teki1_1_BonBon(b) = 0
                             ch_Teki1_1_Active(b) = 0
                             ' Points rise with slot index, player number and stage. Example: slot

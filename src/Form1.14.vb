@@ -38,7 +38,7 @@ Partial Public Class Form1
                         ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) + 15
                         ' dx is Rnd.Next(64) minus Rnd.Next(12) plus 1, so it runs from -10 to 64
                         ' and debris drifts mostly right. dy runs from -24 to 22, centred on -1.
-                        ch_Teki1_1_Bakuhatuen1_1_0_dx(Kazu0, Kazu1) = Rnd.Next(ch_Teki1_1_Bakuhatuen1_1_0_MAX) - Rnd.Next(12) + 1
+                        ch_Teki1_1_Bakuhatuen1_1_0_dx(Kazu0, Kazu1) = Rnd.Next(64) - Rnd.Next(12) + 1
                         ch_Teki1_1_Bakuhatuen1_1_0_dy(Kazu0, Kazu1) = Rnd.Next(24) - Rnd.Next(24) - 1
                         ch_Teki1_1_Bakuhatuen1_1_0_bonbon(Kazu0, Kazu1) = 0
                         ch_Teki1_1_Bakuhatuen1_1_0_active(Kazu0, Kazu1) = 1
@@ -94,9 +94,7 @@ Partial Public Class Form1
                                 CanvasGraphics.DrawImage(PicZbak5b_y.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40, ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40), New Size(80, 80)), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
-                            ' The lower bound here is ch_Teki1_1_MAX, 56, so this last tier moves
-                            ' if that enemy constant changes.
-                            If Kazu1 >= ch_Teki1_1_MAX And Kazu1 <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
+                            If Kazu1 >= 56 And Kazu1 <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
                                 CanvasGraphics.DrawImage(PicZbak5b.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40, ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40), New Size(80, 80)), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
@@ -123,7 +121,7 @@ Partial Public Class Form1
                                 CanvasGraphics.DrawImage(PicZbak5b_y.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12)), New Size(80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), 80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12))), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
-                            If Kazu1 >= ch_Teki1_1_MAX And Kazu1 <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
+                            If Kazu1 >= 56 And Kazu1 <= ch_Teki1_1_Bakuhatuen1_1_0_MAX Then
                                 CanvasGraphics.DrawImage(PicZbak5b.Image, _
                                                         New Rectangle(New Point(ch_Teki1_1_Bakuhatuen1_1_0_x(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), ch_Teki1_1_Bakuhatuen1_1_0_y(Kazu0, Kazu1) - 40 + 4 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12)), New Size(80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12), 80 - 8 * (ch_Teki1_1_BonBon_Cnt(Kazu0) - 12))), New Rectangle(New Point(400, 0), New Size(80, 80)), Drawing.GraphicsUnit.Pixel)
                             End If
@@ -187,11 +185,10 @@ Partial Public Class Form1
                     ch_Teki1_1_V18_108_En_C_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 15 - 147 + 178 + 178 * Math.Cos((40 + 10 * ch_Teki1_1_Rt1_2(Kazu0) + 4 * ch_Teki1_1_Rt1_3(Kazu0)) * Math.PI / 180.0)
                     ch_Teki1_1_V18_108_En_C_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 15 + 35 + 22 + 178 * Math.Sin((40 + 10 * ch_Teki1_1_Rt1_2(Kazu0) + 4 * ch_Teki1_1_Rt1_3(Kazu0)) * Math.PI / 180.0)
                 End If
-                ' Offsets add to Px - 562 and Py + 80. The y sum includes
-                ' ch_Teki1_1_Bkf1_1_Hn1_1_MAX, 23, so changing that constant moves this muzzle.
+                ' Offsets add to Px - 562 and Py + 80.
                 If Kazu0 = 28 Then
                     ch_Teki1_1_V18_108_En_C_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 - 196 + 28 + 90 - 31 - 44 - 189 - 298 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(Kazu0)
-                    ch_Teki1_1_V18_108_En_C_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 72 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 27
+                    ch_Teki1_1_V18_108_En_C_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 72 + 23 + 27
                 End If
                 If Kazu0 = 29 Or Kazu0 = 30 Then
                     ch_Teki1_1_V18_108_En_C_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 15 - 69 + 20 - 2 * ch_Teki1_1_Rt1_3(Kazu0)

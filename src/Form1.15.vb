@@ -179,7 +179,7 @@ Partial Public Class Form1
                     ch_Teki1_1_V18_108_En_T_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) _
                     - 115 + 28 + 17 + 13 + 440
                     ch_Teki1_1_V18_108_En_T_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) _
-                    - 65 - 26 - 61 - 110 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX
+                    - 65 - 26 - 61 - 110 + 23
                 End If
                 ' For enemies 31 to 33 the offset is (-230, +14).
                 If 31 <= Kazu0 And Kazu0 <= 33 Then

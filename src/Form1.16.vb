@@ -18,8 +18,8 @@ Partial Public Class Form1
 
                     ' Summing the offsets gives Px + 383.
                     ch_Teki1_1_V18_108_En_T_Val1_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 + 28 + 17 + 13 + 440
-                    ' Summing the offsets gives Py - 262 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX.
-                    ch_Teki1_1_V18_108_En_T_Val1_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 - 110 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX
+                    ' Summing the offsets gives Py - 239.
+                    ch_Teki1_1_V18_108_En_T_Val1_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 - 110 + 23
                 End If
 
                 If Kazu0 >= 31 And Kazu0 <= 33 Then

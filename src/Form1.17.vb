@@ -107,7 +107,7 @@ Partial Public Class Form1
                     ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) + 15 - 30
                 End If
                 If Kazu0 = 19 Then
-                    ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 51 + ch_Teki1_1_Bakuhatuen1_1_0_MAX + 260
+                    ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 51 + 64 + 260
                     ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 54 + 62 - 29
                 End If
                 If Kazu0 = 20 Or Kazu0 = 21 Then
@@ -286,7 +286,7 @@ Partial Public Class Form1
                             g.DrawImage(PicZak3y_Val03.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i) - 40 / 2), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i) - 14 / 2)), New Size(40, 14)), New Rectangle(New Point(0, 0), New Size(40, 14)), GraphicsUnit.Pixel)
                         End If
                         If Kazu_No = 19 Then
-                            g.DrawImage(PicSt3_Sfs0_2_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i) - (3 * 20 - 4) / 2), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i) - 18 / 2)), New Size(ch_Teki1_1_MAX, 18)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 18)), GraphicsUnit.Pixel)
+                            g.DrawImage(PicSt3_Sfs0_2_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i) - (3 * 20 - 4) / 2), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i) - 18 / 2)), New Size(56, 18)), New Rectangle(New Point(0, 0), New Size(56, 18)), GraphicsUnit.Pixel)
                         End If
                         If Kazu_No = 20 Or Kazu_No = 21 Then
                             g.DrawImage(PicSt3_Sfs0_0_Op0_0_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i) - 46 / 2), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i) - 16 / 2)), New Size(46, 16)), New Rectangle(New Point(0, 0), New Size(46, 16)), GraphicsUnit.Pixel)
@@ -304,7 +304,7 @@ Partial Public Class Form1
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = tf
                         If Kazu_No = 28 Then
-                            g.DrawImage(PicSt3_Sfs1_1_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i) - (3 * 20 - 4) / 2), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i) - 18 / 2)), New Size(ch_Teki1_1_MAX, 18)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 18)), GraphicsUnit.Pixel)
+                            g.DrawImage(PicSt3_Sfs1_1_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i) - (3 * 20 - 4) / 2), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i) - 18 / 2)), New Size(56, 18)), New Rectangle(New Point(0, 0), New Size(56, 18)), GraphicsUnit.Pixel)
                         End If
                         If Kazu_No = 29 Or Kazu_No = 30 Then
                             g.DrawImage(PicSt3_Sfs1_0_Op1_0_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i) - 54 / 2), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i) - 20 / 2)), New Size(54, 20)), New Rectangle(New Point(0, 0), New Size(54, 20)), GraphicsUnit.Pixel)
@@ -372,7 +372,7 @@ Partial Public Class Form1
                 End If
                 If Kazu0 = 28 Then
                     ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 + 28 + 13 + 80
-                    ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX
+                    ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 23
                 End If
                 If Kazu0 >= 34 And Kazu0 <= 38 Then
                     ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 230 + 216 - 36 + 42 + 81 + 49 - 3 * ch_Teki1_1_Rt1_6(Kazu0) + 3 * ch_Teki1_1_Rt1_7(Kazu0) + 346

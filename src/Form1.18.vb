@@ -316,7 +316,7 @@ Partial Public Class Form1
                         If i >= 34 And i <= 38 Then
                             ' The image's corner is offset 28 left and 11 up from x, y, which
                             ' places the rotation pivot near the sprite's middle.
-                            g.DrawImage(PicSt3_J03_Robo01_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_x(i, j) - 28), CInt(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(i, j) - 22 / 2)), New Size(ch_Teki1_1_MAX, 22)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), GraphicsUnit.Pixel)
+                            g.DrawImage(PicSt3_J03_Robo01_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_x(i, j) - 28), CInt(ch_Teki1_1_Bw_H_A_D_V1_Val0_0_0_y(i, j) - 22 / 2)), New Size(56, 22)), New Rectangle(New Point(0, 0), New Size(56, 22)), GraphicsUnit.Pixel)
                         End If
                         g.Dispose()
                         matrix.Dispose()
@@ -499,7 +499,7 @@ Partial Public Class Form1
                         g.Transform = matrix
 
                         If i >= 34 And i <= 38 Then
-                            g.DrawImage(PicSt3_J03_Robo01_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j) - 28), CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j) - 22 / 2)), New Size(ch_Teki1_1_MAX, 22)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), GraphicsUnit.Pixel)
+                            g.DrawImage(PicSt3_J03_Robo01_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_x(i, j) - 28), CInt(ch_Teki1_1_Bw_M_A_D_V1_Val0_0_0_y(i, j) - 22 / 2)), New Size(56, 22)), New Rectangle(New Point(0, 0), New Size(56, 22)), GraphicsUnit.Pixel)
                         End If
                         g.Dispose()
                         matrix.Dispose()

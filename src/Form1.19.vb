@@ -16,7 +16,7 @@ Partial Public Class Form1
                     ch_Teki1_1_Bw_D_V1_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) + 15 + 30
                 End If
                 If Kazu0 = 19 Then
-                    ch_Teki1_1_Bw_D_V1_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 51 + ch_Teki1_1_Bakuhatuen1_1_0_MAX + 260
+                    ch_Teki1_1_Bw_D_V1_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 51 + 64 + 260
                     ch_Teki1_1_Bw_D_V1_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 54 + 62 - 29 + 160
                 End If
                 If Kazu0 = 20 Or Kazu0 = 21 Then
@@ -219,8 +219,8 @@ Partial Public Class Form1
                         If Kazu0 = 28 Then
                             myGraphics.DrawImage(PicSt3_Sfs1_1_Val01.Image, _
                              New Rectangle(New Point(CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_x(Kazu0, Kazu1) - 56 / 2), _
-                              CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(Kazu0, Kazu1) - 22 / 2)), New Size(ch_Teki1_1_MAX, 22)), _
-                             New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), GraphicsUnit.Pixel)
+                              CInt(ch_Teki1_1_Bw_D_V1_Val0_0_0_y(Kazu0, Kazu1) - 22 / 2)), New Size(56, 22)), _
+                             New Rectangle(New Point(0, 0), New Size(56, 22)), GraphicsUnit.Pixel)
                         End If
                         myGraphics.Dispose()
                         myMatrix3.Dispose()

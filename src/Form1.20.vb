@@ -39,8 +39,8 @@ Partial Public Class Form1
                     ' The offsets sum to -39, so x = Px - 18 * Rt1_4 - 39. With Px 600 and Rt1_4 2
                     ' this gives 525.
                     ch_Teki1_1_Bw_D_V1_Val2_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 - 196 + 28 + 90 - 31 - 44 - 189 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(Kazu0) + 225
-                    ' The offsets sum to 118, so y = Py + ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 118.
-                    ch_Teki1_1_Bw_D_V1_Val2_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 160
+                    ' The offsets sum to 141, so y = Py + 141.
+                    ch_Teki1_1_Bw_D_V1_Val2_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 23 + 160
                 End If
             End If
             ' Both axes use the same speed, so the shot moves that many pixels per tick along its
@@ -376,11 +376,11 @@ Partial Public Class Form1
                     ch_Teki1_1_U_V1_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 15 + 4 * ch_Teki1_1_Rt1_6(Kazu0) - 4 * ch_Teki1_1_Rt1_7(Kazu0) + 28
                 End If
                 If Kazu0 = 28 Then
-                    ' The offsets sum to -255 and 17: x = Px - 18 * Rt1_4 - 255, y = Py +
-                    ' ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 17. Compared with enemy 28's curving shot,
-                    ' this starts 216 pixels left and 101 higher.
+                    ' The offsets sum to -255 and 40: x = Px - 18 * Rt1_4 - 255, y = Py + 40.
+                    ' Compared with enemy 28's curving shot, this starts 216 pixels left and 101
+                    ' higher.
                     ch_Teki1_1_U_V1_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 - 196 + 28 + 90 - 31 - 44 - 189 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(Kazu0) + 9
-                    ch_Teki1_1_U_V1_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 59
+                    ch_Teki1_1_U_V1_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 23 + 59
                 End If
                 If Kazu0 = 29 Or Kazu0 = 30 Then
                     ' x = Px + 49, y = Py - 71 - 4 * Rt1_2.

@@ -299,11 +299,10 @@ Partial Public Class Form1
                     ch_Teki1_1_U_V1_Val1_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 15 + 41 + 20
                     ch_Teki1_1_U_V1_Val1_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 15 - 24 - 4 * ch_Teki1_1_Rt1_4(Kazu0) + 4 * ch_Teki1_1_Rt1_5(Kazu0) + 14
                 End If
-                ' The offsets sum to Px - 202 - 18 * ch_Teki1_1_Rt1_4 and Py - 21 +
-                ' ch_Teki1_1_Bkf1_1_Hn1_1_MAX.
+                ' The offsets sum to Px - 202 - 18 * ch_Teki1_1_Rt1_4 and Py + 2.
                 If Kazu0 = 28 Then
                     ch_Teki1_1_U_V1_Val1_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 - 196 + 28 + 90 - 31 - 44 - 189 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(Kazu0) + 62
-                    ch_Teki1_1_U_V1_Val1_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 21
+                    ch_Teki1_1_U_V1_Val1_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 23 + 21
                 End If
                 ' The offsets sum to Px - 113 and Py - 177, each plus half of ch_Teki1_1_Rtk1_2.
                 If Kazu0 >= 34 And Kazu0 <= 38 Then

@@ -146,10 +146,8 @@ Partial Public Class Form1
                 If Kazu0 = 28 Then
                     ' The offsets add up to -262, so the shot starts at Px - 262.
                     Me.ch_Teki1_1_U_V1_Val2_0_0_x(Kazu0, Kazu1) = (Me.ch_Teki1_1_Px(Kazu0) - 115 - 196 + 28 + 90 - 133 + 13 + 51)
-                    ' The two array bound constants are part of this sum, so changing
-                    ' ch_Teki1_1_MAX or ch_Teki1_1_Bkf1_1_Hn1_1_MAX also moves this start point.
-                    ' With 56 and 23 the result is Py - 60.
-                    Me.ch_Teki1_1_U_V1_Val2_0_0_y(Kazu0, Kazu1) = (Me.ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 - ch_Teki1_1_MAX + ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 84)
+                    ' The offsets add up to -60, so the shot starts at Py - 60.
+                    Me.ch_Teki1_1_U_V1_Val2_0_0_y(Kazu0, Kazu1) = (Me.ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 - 56 + 23 + 84)
                 End If
                 If Kazu0 >= 34 And Kazu0 <= 38 Then ' ロボ
 
@@ -463,7 +461,7 @@ Partial Public Class Form1
                     Me.ch_Teki1_1_U_V1_Val3_0_0_x(Kazu0, Kazu1) = (Me.ch_Teki1_1_Px(Kazu0) - 115 - 196 + 28 + 90 - 133 + 13 + 46)
                     ' As above, both MAX constants enter this sum. With 56 and 23 the result is Py
                     ' - 131, which is 71 px above the other shot type from enemy 28.
-                    Me.ch_Teki1_1_U_V1_Val3_0_0_y(Kazu0, Kazu1) = (Me.ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 - ch_Teki1_1_MAX + ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 13)
+                    Me.ch_Teki1_1_U_V1_Val3_0_0_y(Kazu0, Kazu1) = (Me.ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 - 56 + 23 + 13)
                 End If
 
                 If Kazu0 >= 34 And Kazu0 <= 38 Then ' ロボ

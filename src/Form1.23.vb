@@ -189,10 +189,9 @@ Partial Public Class Form1
                     ch_Teki1_1_D_V1_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) + 15 + 18
                 End If
                 If Kazu0 = 28 Then
-                    ' The constants fold to x = Px - 196 - 18*Rt1_4 and y = Py + 103 +
-                    ' ch_Teki1_1_Bkf1_1_Hn1_1_MAX.
+                    ' The constants fold to x = Px - 196 - 18*Rt1_4 and y = Py + 126.
                     ch_Teki1_1_D_V1_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 - 196 + 28 + 90 - 31 - 44 - 189 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(Kazu0) + 68
-                    ch_Teki1_1_D_V1_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 145
+                    ch_Teki1_1_D_V1_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 23 + 145
                 End If
                 If Kazu0 = 29 Or Kazu0 = 30 Then
                     ch_Teki1_1_D_V1_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 15 + 3 * ch_Teki1_1_Rt1_5(Kazu0)

@@ -234,8 +234,8 @@ Partial Public Class Form1
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = m
                         g.DrawImage(PicSt3_Sfs1_1_Val02.Image, _
-                                    New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1) - 28), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1) - 11)), New Size(ch_Teki1_1_MAX, 22)), _
-                                    New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), _
+                                    New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1) - 28), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1) - 11)), New Size(56, 22)), _
+                                    New Rectangle(New Point(0, 0), New Size(56, 22)), _
                                     GraphicsUnit.Pixel)
                         g.Dispose()
                         m.Dispose()
@@ -410,8 +410,8 @@ Partial Public Class Form1
                         g = Graphics.FromImage(CanvasWork)
                         g.Transform = m
                         g.DrawImage(PicSt3_Sfs1_0_Val04.Image, _
-                                    New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val2_0_0_x(Kazu_0, Kazu_1) - 28), CInt(ch_Teki1_1_D_V1_Val2_0_0_y(Kazu_0, Kazu_1) - 11)), New Size(ch_Teki1_1_MAX, 22)), _
-                                    New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 22)), _
+                                    New Rectangle(New Point(CInt(ch_Teki1_1_D_V1_Val2_0_0_x(Kazu_0, Kazu_1) - 28), CInt(ch_Teki1_1_D_V1_Val2_0_0_y(Kazu_0, Kazu_1) - 11)), New Size(56, 22)), _
+                                    New Rectangle(New Point(0, 0), New Size(56, 22)), _
                                     GraphicsUnit.Pixel)
                         g.Dispose()
                         m.Dispose()

@@ -15,7 +15,7 @@ Partial Public Class Form1
         End If
         ' From drt 4 the heading turns by Suuji2 degrees each frame. The 24..400 range below can
         ' overlap this one, and on a frame that falls in both ranges the two turns add up.
-        If ch_Teki1_1_MJ_V3_Val0_0_0_drt(ie0, ie1) >= 4 And ch_Teki1_1_MJ_V3_Val0_0_0_drt(ie0, ie1) <= ch_Teki1_1_Bkf1_1_Hn1_1_MAX Then
+        If ch_Teki1_1_MJ_V3_Val0_0_0_drt(ie0, ie1) >= 4 And ch_Teki1_1_MJ_V3_Val0_0_0_drt(ie0, ie1) <= 23 Then
             ch_Teki1_1_MJ_V3_Val0_0_0_dr(ie0, ie1) += Suuji2 * Math.PI / 180
         End If
         If ch_Teki1_1_MJ_V3_Val0_0_0_drt(ie0, ie1) >= 24 And ch_Teki1_1_MJ_V3_Val0_0_0_drt(ie0, ie1) <= 400 Then
@@ -147,7 +147,7 @@ Partial Public Class Form1
                 If Kazu0 = 28 Then
                     ' The constant terms add up to -313, so x = Px - 313.
                     ch_Teki1_1_V5_Val0_0_0_x(Kazu0, Kazu1) = (ch_Teki1_1_Px(Kazu0) - 115) + (-196) + (28) + (90) + (-133) + (13)
-                    ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) = (ch_Teki1_1_Py(Kazu0) - 65) + (-26) + (-61) + (41) + (-ch_Teki1_1_MAX) + (ch_Teki1_1_Bkf1_1_Hn1_1_MAX) + (45)
+                    ch_Teki1_1_V5_Val0_0_0_y(Kazu0, Kazu1) = (ch_Teki1_1_Py(Kazu0) - 65) + (-26) + (-61) + (41) + (-56) + (23) + (45)
                 End If
                 If Kazu0 = 29 Or Kazu0 = 30 Then
                     ' The constants give x = Px - 64 - 2 * Rt1_3 and y = Py - 26 + Rt1_4.
@@ -394,7 +394,7 @@ Partial Public Class Form1
             If m_Back_No >= 1 And m_Back_No <= 7 Then
                 If Kazu0 = 28 Then
                     ch_Teki1_1_V5_Val1_0_0_x(Kazu0, Kazu1) = (ch_Teki1_1_Px(Kazu0) - 115) + (-196) + (28) + (90) + (-133) + (13)
-                    ch_Teki1_1_V5_Val1_0_0_y(Kazu0, Kazu1) = (ch_Teki1_1_Py(Kazu0) - 65) + (-26) + (-61) + (41) + (-ch_Teki1_1_MAX) + (ch_Teki1_1_Bkf1_1_Hn1_1_MAX) + (45)
+                    ch_Teki1_1_V5_Val1_0_0_y(Kazu0, Kazu1) = (ch_Teki1_1_Py(Kazu0) - 65) + (-26) + (-61) + (41) + (-56) + (23) + (45)
                 End If
                 If Kazu0 = 29 Or Kazu0 = 30 Then
                     ch_Teki1_1_V5_Val1_0_0_x(Kazu0, Kazu1) = (ch_Teki1_1_Px(Kazu0) - 15) + (-69) + (20) + (-2 * ch_Teki1_1_Rt1_3(Kazu0))

@@ -446,7 +446,7 @@ Partial Public Class Form1
 
         ' This upper bound is a shared field. If it is 24 or more, this range overlaps the one
         ' below, and on those ticks both turns apply together.
-        If 4 <= ch_Teki1_1_MJ_V5_Val0_0_0_drt(ie0, ie1) And ch_Teki1_1_MJ_V5_Val0_0_0_drt(ie0, ie1) <= ch_Teki1_1_Bkf1_1_Hn1_1_MAX Then
+        If 4 <= ch_Teki1_1_MJ_V5_Val0_0_0_drt(ie0, ie1) And ch_Teki1_1_MJ_V5_Val0_0_0_drt(ie0, ie1) <= 23 Then
             ch_Teki1_1_MJ_V5_Val0_0_0_dr(ie0, ie1) += Suuji2 * Math.PI / 180
         Else
 
@@ -788,10 +788,10 @@ Partial Public Class Form1
                 'Kazu0=28...Chado1 DMove
                 If Kazu0 = 28 Then
 
-                    ' The offsets sum to x = Px - 562 - 18 * Rt1_4 and y = Py + 57 +
-                    ' ch_Teki1_1_Bkf1_1_Hn1_1_MAX. The heading is due left.
+                    ' The offsets sum to x = Px - 562 - 18 * Rt1_4 and y = Py + 80. The heading is
+                    ' due left.
                     ch_Teki1_1_V7_Val0_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 - 196 + 28 + 90 - 31 - 44 - 189 - 298 + 13 + 180 - 18 * ch_Teki1_1_Rt1_4(Kazu0)
-                    ch_Teki1_1_V7_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 72 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX + 27
+                    ch_Teki1_1_V7_Val0_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 + 14 + 51 + 4 + 72 + 23 + 27
                     ch_Teki1_1_V7_Val0_0_0_dr(Kazu0, Kazu1) = Math.PI
 
                 Else

@@ -111,9 +111,9 @@ Partial Public Class Form1
                         g.Transform = Mtx1
                         g.DrawImage(PicSt3_Sfs1_5_Val01.Image,
                                     New Rectangle(New Point(ch_Teki1_1_V7_Val0_0_0_x(ie0, ie1) - 28, ch_Teki1_1_V7_Val0_0_0_y(ie0, ie1) - 9),
-                                                  New Size(ch_Teki1_1_MAX, 18)),
+                                                  New Size(56, 18)),
                                     New Rectangle(New Point(0, 0),
-                                                  New Size(ch_Teki1_1_MAX, 18)),
+                                                  New Size(56, 18)),
                                     GraphicsUnit.Pixel)
                         g.Dispose()
                         Mtx1.Dispose()
@@ -143,9 +143,9 @@ Partial Public Class Form1
                         If ie0 >= 34 And ie0 <= 38 Then
                             g.DrawImage(PicSt3_S03_Robo0_6_Val01.Image,
                                         New Rectangle(New Point(ch_Teki1_1_V7_Val0_0_0_x(ie0, ie1) - 28, ch_Teki1_1_V7_Val0_0_0_y(ie0, ie1) - 8),
-                                                      New Size(ch_Teki1_1_MAX, 16)),
+                                                      New Size(56, 16)),
                                         New Rectangle(New Point(0, 0),
-                                                      New Size(ch_Teki1_1_MAX, 16)),
+                                                      New Size(56, 16)),
                                         GraphicsUnit.Pixel)
                         End If
                         g.Dispose()

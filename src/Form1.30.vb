@@ -157,9 +157,9 @@ Partial Public Class Form1
                                         New Rectangle(New Point(
                                                       CInt(ch_Teki1_1_V9_Val1_0_0_x(a1, a2) - 32),
                                                       CInt(ch_Teki1_1_V9_Val1_0_0_y(a1, a2) - 8)),
-                                                      New Size(ch_Teki1_1_Bakuhatuen1_1_0_MAX, 16)),
+                                                      New Size(64, 16)),
                                               New Rectangle(New Point(0, 0),
-                                                      New Size(ch_Teki1_1_Bakuhatuen1_1_0_MAX, 16)),
+                                                      New Size(64, 16)),
                                                       GraphicsUnit.Pixel)
 
                         GraTeki1_1.Dispose()

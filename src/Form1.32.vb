@@ -317,21 +317,20 @@ Partial Public Class Form1
             If (m_GameTime >= -1199 And m_GameTime <= -1180) Then
                 If (m_Jiki_No = 1) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
-                    ' ch_Teki1_1_Bakuhatuen1_1_0_MAX (64) is the width step here, and 64:36 keeps
-                    ' the 1280:720 ratio, so changing that constant distorts this zoom. At -1180
+                    ' The width step 64 and height step 36 keep the 1280:720 ratio. At -1180
                     ' (step 19) the image is 1216x684 at (32,18). Full size is only reached by the
                     ' hold below.
-                    g.DrawImage(PicJikiSelect01.Image, 640 - 32 * (m_GameTime + 1199), 360 - 18 * (m_GameTime + 1199), ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 1199), 36 * (m_GameTime + 1199))
+                    g.DrawImage(PicJikiSelect01.Image, 640 - 32 * (m_GameTime + 1199), 360 - 18 * (m_GameTime + 1199), 64 * (m_GameTime + 1199), 36 * (m_GameTime + 1199))
                     g.Dispose()
                 End If
                 If (m_Jiki_No = 2) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
-                    g.DrawImage(PicJikiSelect02.Image, 640 - 32 * (m_GameTime + 1199), 360 - 18 * (m_GameTime + 1199), ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 1199), 36 * (m_GameTime + 1199))
+                    g.DrawImage(PicJikiSelect02.Image, 640 - 32 * (m_GameTime + 1199), 360 - 18 * (m_GameTime + 1199), 64 * (m_GameTime + 1199), 36 * (m_GameTime + 1199))
                     g.Dispose()
                 End If
                 If (m_Jiki_No = 3) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
-                    g.DrawImage(PicJikiSelect03.Image, 640 - 32 * (m_GameTime + 1199), 360 - 18 * (m_GameTime + 1199), ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 1199), 36 * (m_GameTime + 1199))
+                    g.DrawImage(PicJikiSelect03.Image, 640 - 32 * (m_GameTime + 1199), 360 - 18 * (m_GameTime + 1199), 64 * (m_GameTime + 1199), 36 * (m_GameTime + 1199))
                     g.Dispose()
                 End If
             End If
@@ -358,17 +357,17 @@ Partial Public Class Form1
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
                     ' Steps 0..19 pull every edge toward the center by 32/18 per frame. At -800
                     ' the image is 64x36 at (608,342).
-                    g.DrawImage(PicJikiSelect01.Image, 32 * (m_GameTime + 819), 18 * (m_GameTime + 819), B1280 - ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 819), B720 - 36 * (m_GameTime + 819))
+                    g.DrawImage(PicJikiSelect01.Image, 32 * (m_GameTime + 819), 18 * (m_GameTime + 819), B1280 - 64 * (m_GameTime + 819), B720 - 36 * (m_GameTime + 819))
                     g.Dispose()
                 End If
                 If (m_Jiki_No = 2) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
-                    g.DrawImage(PicJikiSelect02.Image, 32 * (m_GameTime + 819), 18 * (m_GameTime + 819), B1280 - ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 819), B720 - 36 * (m_GameTime + 819))
+                    g.DrawImage(PicJikiSelect02.Image, 32 * (m_GameTime + 819), 18 * (m_GameTime + 819), B1280 - 64 * (m_GameTime + 819), B720 - 36 * (m_GameTime + 819))
                     g.Dispose()
                 End If
                 If (m_Jiki_No = 3) Then
                     Dim g As Graphics = Graphics.FromImage(CanvasWork)
-                    g.DrawImage(PicJikiSelect03.Image, 32 * (m_GameTime + 819), 18 * (m_GameTime + 819), B1280 - ch_Teki1_1_Bakuhatuen1_1_0_MAX * (m_GameTime + 819), B720 - 36 * (m_GameTime + 819))
+                    g.DrawImage(PicJikiSelect03.Image, 32 * (m_GameTime + 819), 18 * (m_GameTime + 819), B1280 - 64 * (m_GameTime + 819), B720 - 36 * (m_GameTime + 819))
                     g.Dispose()
                 End If
             End If

@@ -49,25 +49,25 @@ Partial Public Class Form1
                                     ' offset of 120 right and 2 down. It is not placed from the
                                     ' shot's own position, so it appears at the same spot relative
                                     ' to the fighter wherever the shot is.
-                                    gStf.DrawImage(PicJiki01_Shot1_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 2 Then
-                                    gStf.DrawImage(PicJiki01_Shot1_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 3 Then
-                                    gStf.DrawImage(PicJiki01_Shot1_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 4 Then
-                                    gStf.DrawImage(PicJiki01_Shot1_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 5 Then
-                                    gStf.DrawImage(PicJiki01_Shot1_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 6 Then
-                                    gStf.DrawImage(PicJiki01_Shot1_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 7 Then
-                                    gStf.DrawImage(PicJiki01_Shot1_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki01_Shot1_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 End Using
                                 ' Clearing Stf here limits the flash to the first frame the shot
@@ -191,25 +191,25 @@ Partial Public Class Form1
                             If ch_Jiki1_1_Shot1_1_No >= 0 And ch_Jiki1_1_Shot1_1_No <= 11 Then
                                 Using gStf As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 If m_Back_No = 0 Or m_Back_No = 1 Then
-                                    gStf.DrawImage(PicJiki02_Shot2_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 2 Then
-                                    gStf.DrawImage(PicJiki02_Shot2_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 3 Then
-                                    gStf.DrawImage(PicJiki02_Shot2_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 4 Then
-                                    gStf.DrawImage(PicJiki02_Shot2_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 5 Then
-                                    gStf.DrawImage(PicJiki02_Shot2_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 6 Then
-                                    gStf.DrawImage(PicJiki02_Shot2_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 7 Then
-                                    gStf.DrawImage(PicJiki02_Shot2_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki02_Shot2_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 End Using
                                 ch_Jiki1_1_Shot1_1_Stf(obj_No) = 0
@@ -304,25 +304,25 @@ Partial Public Class Form1
                             If ch_Jiki1_1_Shot1_1_No >= 0 And ch_Jiki1_1_Shot1_1_No <= 11 Then
                                 Using gStf As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                                 If m_Back_No = 0 Or m_Back_No = 1 Then
-                                    gStf.DrawImage(PicJiki03_Shot3_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_1_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 2 Then
-                                    gStf.DrawImage(PicJiki03_Shot3_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_2_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 3 Then
-                                    gStf.DrawImage(PicJiki03_Shot3_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_3_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 4 Then
-                                    gStf.DrawImage(PicJiki03_Shot3_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_4_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 5 Then
-                                    gStf.DrawImage(PicJiki03_Shot3_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_5_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 6 Then
-                                    gStf.DrawImage(PicJiki03_Shot3_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_6_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 If m_Back_No = 7 Then
-                                    gStf.DrawImage(PicJiki03_Shot3_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, ch_Teki1_1_MAX)
+                                    gStf.DrawImage(PicJiki03_Shot3_7_Stf00.Image, ch_Jiki1_1_Px + 120, ch_Jiki1_1_Py + 2, 48, 56)
                                 End If
                                 End Using
                                 ch_Jiki1_1_Shot1_1_Stf(obj_No) = 0

@@ -153,9 +153,8 @@ Partial Public Class Form1
                         Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(CanvasWork)
                         g.Transform = mtx
                         If Kazu0 = 28 Then
-                            ' Width here is ch_Teki1_1_MAX (56), half of which is the -28 offset.
-                            ' Changing that enemy count also resizes this sprite.
-                            g.DrawImage(PicSt3_Sfs1_2_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1) - 28), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1) - 10)), New Size(ch_Teki1_1_MAX, 20)), New Rectangle(New Point(0, 0), New Size(ch_Teki1_1_MAX, 20)), GraphicsUnit.Pixel)
+                            ' Width here is 56, half of which is the -28 offset.
+                            g.DrawImage(PicSt3_Sfs1_2_Val00.Image, New Rectangle(New Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1) - 28), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1) - 10)), New Size(56, 20)), New Rectangle(New Point(0, 0), New Size(56, 20)), GraphicsUnit.Pixel)
                         End If
                         g.Dispose()
                         mtx.Dispose()
@@ -230,11 +229,10 @@ Partial Public Class Form1
     Private Sub PutTeki1_1_Bw_U_V1_Val2_0_0(ByVal Kazu0 As Integer, ByVal Kazu1 As Integer)
         If ch_Teki1_1_Bw_U_V1_Val2_0_0_active(Kazu0, Kazu1) = 0 Then
             ' The single-line If covers both statements after the colon. Worked out, the spawn
-            ' point is x = Px + 383, y = Py - 239. Changing ch_Teki1_1_Bkf1_1_Hn1_1_MAX moves it
-            ' too.
+            ' point is x = Px + 383, y = Py - 239.
             If m_Back_No >= 1 And m_Back_No <= 7 Then If Kazu0 = 28 Then _
                                                         ch_Teki1_1_Bw_U_V1_Val2_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 + 28 + 17 + 13 + 440 _
-                                                        : ch_Teki1_1_Bw_U_V1_Val2_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 - 110 + ch_Teki1_1_Bkf1_1_Hn1_1_MAX
+                                                        : ch_Teki1_1_Bw_U_V1_Val2_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 - 110 + 23
             ' Speed 12 on both axes.
             ch_Teki1_1_Bw_U_V1_Val2_0_0_dx(Kazu0, Kazu1) = 12 + 0
             ch_Teki1_1_Bw_U_V1_Val2_0_0_dy(Kazu0, Kazu1) = 12
@@ -368,11 +366,11 @@ Partial Public Class Form1
     Private Sub PutTeki1_1_Bw_U_V1_Val3_0_0(ByVal Kazu0 As Integer, ByVal Kazu1 As Integer)
         If ch_Teki1_1_Bw_U_V1_Val3_0_0_active(Kazu0, Kazu1) = 0 Then
             ' The spawn point works out to x = Px - 113 and y = Py - 144, the y part including -56
-            ' from ch_Teki1_1_MAX and +23 from ch_Teki1_1_Bkf1_1_Hn1_1_MAX. It is set only for
+            ' and +23. It is set only for
             ' enemy 28 on stages 1 to 7.
             If m_Back_No >= 1 And m_Back_No <= 7 Then If Kazu0 = 28 Then _
                                                         ch_Teki1_1_Bw_U_V1_Val3_0_0_x(Kazu0, Kazu1) = ch_Teki1_1_Px(Kazu0) - 115 - 196 + 28 + 90 - 133 + 13 + 200 _
-                                                        : ch_Teki1_1_Bw_U_V1_Val3_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 - ch_Teki1_1_MAX + ch_Teki1_1_Bkf1_1_Hn1_1_MAX
+                                                        : ch_Teki1_1_Bw_U_V1_Val3_0_0_y(Kazu0, Kazu1) = ch_Teki1_1_Py(Kazu0) - 65 - 26 - 61 + 41 - 56 + 23
             ' Speed 12 on both axes.
             ch_Teki1_1_Bw_U_V1_Val3_0_0_dx(Kazu0, Kazu1) = 12 + 0
             ch_Teki1_1_Bw_U_V1_Val3_0_0_dy(Kazu0, Kazu1) = 12
