@@ -12,7 +12,7 @@ Partial Public Class Form1
 
         For no0 = 0 To ch_Teki1_1_MAX
             For no1 = 0 To ch_Jiki1_1_Shot1_1_MAX
-                For no2 = 0 To 7
+                For no2 = 0 To ch_Jiki1_1_Stb1_1_Shot1_1_MAX
                     If ch_Jiki1_1_Stb1_1_Shot1_1_Active(no0, no1, no2) = 0 And ch_Jiki1_1_Shot1_1_Stb(no1, no0) = 1 Then
                         ch_Jiki1_1_Stb1_1_Shot1_1_Px(no0, no1, no2) = ch_Teki1_1_Px(no0) + 15
                         ch_Jiki1_1_Stb1_1_Shot1_1_Py(no0, no1, no2) = ch_Teki1_1_Py(no0) + 15
@@ -61,7 +61,7 @@ Partial Public Class Form1
         If m_Teki_Bakuen_On = 1 Then
             For no0 = 0 To ch_Teki1_1_MAX
                 For no1 = 0 To ch_Jiki1_1_Shot1_1_MAX
-                    For no2 = 0 To 7
+                    For no2 = 0 To ch_Jiki1_1_Stb1_1_Shot1_1_MAX
                         If ch_Jiki1_1_Stb1_1_Shot1_1_Active(no0, no1, no2) = 1 Then
                             With Graphics.FromImage(CanvasWork)
                                 ' Fragment no2 uses the 8 x 8 tile at x = 8 * no2. It is drawn at
@@ -310,7 +310,7 @@ Partial Public Class Form1
     Private Sub InitItem1_1()
 
         For no0 = 0 To ch_Teki1_1_MAX
-            For no1 = 0 To 8
+            For no1 = 0 To ch_Item1_1_MAX
                 ' Parked at y 5550, past the 820 limit, so an idle slot always counts as off the
                 ' field.
                 ch_Item1_1_x(no0, no1) = -5550
@@ -340,7 +340,7 @@ Partial Public Class Form1
         Dim no1 As Integer
 
         For no0 = 0 To ch_Teki1_1_MAX
-            For no1 = 0 To 8
+            For no1 = 0 To ch_Item1_1_MAX
                 '--- アイテム出現 -------------------------------------------------------
                 If m_Item_Level = 5 Then
                     ' All 9 slots of an enemy spawn together on the frame its BonBon_Cnt is
@@ -524,7 +524,7 @@ Partial Public Class Form1
             If m_Itemu_On = 1 Then
                 If m_GameTime >= 201 Then
                     For no0 = 0 To ch_Teki1_1_MAX
-                        For no1 = 0 To 8
+                        For no1 = 0 To ch_Item1_1_MAX
                             ' Slots are drawn while flying or during the pickup pulse. Slots that
                             ' are finished (Active2 = 2) are not drawn.
                             If ch_Item1_1_Active(no0, no1) = 1 _

@@ -140,7 +140,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub InitTeki1_1_V18_108_En_C_Val0_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For Kazu1 As Integer = 0 To 107
+            For Kazu1 As Integer = 0 To ch_Teki1_1_V18_108_En_C_Val0_0_0_MAX
                 ch_Teki1_1_V18_108_En_C_Val0_0_0_x(Kazu0, Kazu1) = 3830
                 ch_Teki1_1_V18_108_En_C_Val0_0_0_y(Kazu0, Kazu1) = 360
                 ch_Teki1_1_V18_108_En_C_Val0_0_0_dx(Kazu0, Kazu1) = 0
@@ -303,7 +303,7 @@ Partial Public Class Form1
     End Sub
     Private Sub MoveTeki1_1_V18_108_En_C_Val0_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For Kazu1 As Integer = 0 To 107
+            For Kazu1 As Integer = 0 To ch_Teki1_1_V18_108_En_C_Val0_0_0_MAX
                 If ch_Teki1_1_V18_108_En_C_Val0_0_0_active(Kazu0, Kazu1) = 1 Then
                     ' Bullets move before the bounds and hit checks, so both checks see this
                     ' frame's position.

@@ -18,7 +18,7 @@ Partial Public Class Form1
         If m_Back_No >= 1 And m_Back_No <= 7 Then
 
             For i = 0 To 18 + 10 + 2
-                For j = 0 To 107
+                For j = 0 To ch_Teki1_1_V18_108_En_C_Val0_0_0_MAX
                     If ch_Teki1_1_V18_108_En_C_Val0_0_0_active(i, j) = 1 Then
                         matrix = New System.Drawing.Drawing2D.Matrix()
                         ' dr is in radians; the sum is scaled by 180/π and rounded to a whole
@@ -80,7 +80,7 @@ Partial Public Class Form1
                 Next
             Next
             For i = 34 To 34 + 11
-                For j = 0 To 107
+                For j = 0 To ch_Teki1_1_V18_108_En_C_Val0_0_0_MAX
                     If ch_Teki1_1_V18_108_En_C_Val0_0_0_active(i, j) = 1 Then
                         matrix = New System.Drawing.Drawing2D.Matrix()
                         matrix.RotateAt(CSng(CInt((135 + ch_Teki1_1_V18_108_En_C_Val0_0_0_dr(i, j)) * 180 / Math.PI)), _
@@ -116,7 +116,7 @@ Partial Public Class Form1
             Next
             ' Only the last enemy is drawn in this band.
             For i = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For j = 0 To 107
+                For j = 0 To ch_Teki1_1_V18_108_En_C_Val0_0_0_MAX
                     If ch_Teki1_1_V18_108_En_C_Val0_0_0_active(i, j) = 1 Then
                         matrix = New System.Drawing.Drawing2D.Matrix()
                         matrix.RotateAt(CSng(CInt((135 + ch_Teki1_1_V18_108_En_C_Val0_0_0_dr(i, j)) * 180 / Math.PI)), _
@@ -147,7 +147,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub InitTeki1_1_V18_108_En_T_Val0_0_0()
         For i = 0 To ch_Teki1_1_MAX
-            For j = 0 To 107
+            For j = 0 To ch_Teki1_1_V18_108_En_T_Val0_0_0_MAX
                 ch_Teki1_1_V18_108_En_T_Val0_0_0_x(i, j) = 3830
                 ch_Teki1_1_V18_108_En_T_Val0_0_0_y(i, j) = 360
                 ch_Teki1_1_V18_108_En_T_Val0_0_0_dx(i, j) = 0
@@ -300,7 +300,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub MoveTeki1_1_V18_108_En_T_Val0_0_0()
         For i = 0 To ch_Teki1_1_MAX
-            For j = 0 To 107
+            For j = 0 To ch_Teki1_1_V18_108_En_T_Val0_0_0_MAX
                 If ch_Teki1_1_V18_108_En_T_Val0_0_0_active(i, j) = 1 Then
                     ' dx and dy are both 16, so each step covers 16 pixels along dr. Screen y
                     ' grows downward, so a positive sine moves the bullet down.
@@ -358,7 +358,7 @@ Partial Public Class Form1
         If m_Back_No >= 1 And m_Back_No <= 7 Then
 
             For i = 28 + 0 To 28 + 0
-                For j = 0 To 107
+                For j = 0 To ch_Teki1_1_V18_108_En_T_Val0_0_0_MAX
                     If ch_Teki1_1_V18_108_En_T_Val0_0_0_active(i, j) = 1 Then
                         matrix = New System.Drawing.Drawing2D.Matrix()
                         matrix.RotateAt(CSng(CInt((135 + ch_Teki1_1_V18_108_En_T_Val0_0_0_dr(i, j)) * 180 / Math.PI)), _
@@ -381,7 +381,7 @@ Partial Public Class Form1
                 Next
             Next
             For i = 31 To 31 + 2
-                For j = 0 To 107
+                For j = 0 To ch_Teki1_1_V18_108_En_T_Val0_0_0_MAX
                     If ch_Teki1_1_V18_108_En_T_Val0_0_0_active(i, j) = 1 Then
                         matrix = New System.Drawing.Drawing2D.Matrix()
                         matrix.RotateAt(CSng(CInt((135 + ch_Teki1_1_V18_108_En_T_Val0_0_0_dr(i, j)) * 180 / Math.PI)), _
@@ -404,7 +404,7 @@ Partial Public Class Form1
                 Next
             Next
             For i = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For j = 0 To 107
+                For j = 0 To ch_Teki1_1_V18_108_En_T_Val0_0_0_MAX
                     If ch_Teki1_1_V18_108_En_T_Val0_0_0_active(i, j) = 1 Then
                         matrix = New System.Drawing.Drawing2D.Matrix()
                         matrix.RotateAt(CSng(CInt((135 + ch_Teki1_1_V18_108_En_T_Val0_0_0_dr(i, j)) * 180 / Math.PI)), _
@@ -435,7 +435,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub InitTeki1_1_V18_108_En_T_Val1_0_0()
         For i = 0 To ch_Teki1_1_MAX
-            For j = 0 To 107
+            For j = 0 To ch_Teki1_1_V18_108_En_T_Val1_0_0_MAX
                 ch_Teki1_1_V18_108_En_T_Val1_0_0_x(i, j) = 3830
                 ch_Teki1_1_V18_108_En_T_Val1_0_0_y(i, j) = 360
                 ch_Teki1_1_V18_108_En_T_Val1_0_0_dx(i, j) = 0

@@ -129,7 +129,7 @@ Partial Public Class Form1
     End Sub
     Private Sub MoveTeki1_1_V18_108_En_T_Val1_0_0()
         For I As Integer = 0 To ch_Teki1_1_MAX
-            For J As Integer = 0 To 107
+            For J As Integer = 0 To ch_Teki1_1_V18_108_En_T_Val1_0_0_MAX
                 If ch_Teki1_1_V18_108_En_T_Val1_0_0_active(I, J) = 1 Then
 
                     ' Both speeds are 16, so each step moves the bullet 16 px along dr. At dr = π
@@ -178,7 +178,7 @@ Partial Public Class Form1
 
             ' Only the ch_Teki1_1_MAX row is drawn, even though Move steps every row.
             For I As Integer = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For J As Integer = 0 To 107
+                For J As Integer = 0 To ch_Teki1_1_V18_108_En_T_Val1_0_0_MAX
                     If ch_Teki1_1_V18_108_En_T_Val1_0_0_active(I, J) = 1 Then
                         Dim G As Graphics, matrix As New Drawing2D.Matrix
                         ' The sprite is rotated about the bullet's own centre, with the angle
@@ -206,7 +206,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub InitTeki1_1_V18_108_En_T_Val2_0_0()
         For I As Integer = 0 To ch_Teki1_1_MAX
-            For J As Integer = 0 To 107
+            For J As Integer = 0 To ch_Teki1_1_V18_108_En_T_Val2_0_0_MAX
                 ch_Teki1_1_V18_108_En_T_Val2_0_0_x(I, J) = 3830
                 ch_Teki1_1_V18_108_En_T_Val2_0_0_y(I, J) = 360
                 ch_Teki1_1_V18_108_En_T_Val2_0_0_dx(I, J) = 0
@@ -319,7 +319,7 @@ Partial Public Class Form1
     End Sub
     Private Sub MoveTeki1_1_V18_108_En_T_Val2_0_0()
         For I As Integer = 0 To ch_Teki1_1_MAX
-            For J As Integer = 0 To 107
+            For J As Integer = 0 To ch_Teki1_1_V18_108_En_T_Val2_0_0_MAX
                 If ch_Teki1_1_V18_108_En_T_Val2_0_0_active(I, J) = 1 Then
 
                     ch_Teki1_1_V18_108_En_T_Val2_0_0_x(I, J) += ch_Teki1_1_V18_108_En_T_Val2_0_0_dx(I, J) * Math.Cos(ch_Teki1_1_V18_108_En_T_Val2_0_0_dr(I, J))
@@ -352,7 +352,7 @@ Partial Public Class Form1
         If m_Back_No >= 1 And m_Back_No <= 7 Then
 
             For I As Integer = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For J As Integer = 0 To 107
+                For J As Integer = 0 To ch_Teki1_1_V18_108_En_T_Val2_0_0_MAX
                     If ch_Teki1_1_V18_108_En_T_Val2_0_0_active(I, J) = 1 Then
                         Dim G As Graphics, matrix As New Drawing2D.Matrix
                         matrix.RotateAt(CInt((135 + ch_Teki1_1_V18_108_En_T_Val2_0_0_dr(I, J)) * 180 / Math.PI), New Point(ch_Teki1_1_V18_108_En_T_Val2_0_0_x(I, J), ch_Teki1_1_V18_108_En_T_Val2_0_0_y(I, J)))
@@ -371,7 +371,7 @@ Partial Public Class Form1
 
     Private Sub InitTeki1_1_V18_108_En_T_Val3_0_0()
         For I As Integer = 0 To ch_Teki1_1_MAX
-            For J As Integer = 0 To 107
+            For J As Integer = 0 To ch_Teki1_1_V18_108_En_T_Val3_0_0_MAX
                 ch_Teki1_1_V18_108_En_T_Val3_0_0_x(I, J) = 3830
                 ch_Teki1_1_V18_108_En_T_Val3_0_0_y(I, J) = 360
                 ch_Teki1_1_V18_108_En_T_Val3_0_0_dx(I, J) = 0

@@ -11,7 +11,7 @@ Partial Public Class Form1
         Dim Kazu_No As Integer
         Dim i As Integer
         For Kazu_No = 0 To ch_Teki1_1_MAX
-            For i = 0 To 107
+            For i = 0 To ch_Teki1_1_V18_108_En_T_Val3_0_0_MAX
                 If ch_Teki1_1_V18_108_En_T_Val3_0_0_active(Kazu_No, i) = 1 Then
                     ' Each axis uses its own speed, dx with cos and dy with sin of the heading dr
                     ' in radians.
@@ -53,7 +53,7 @@ Partial Public Class Form1
         Dim i As Integer
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             For Kazu_No = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For i = 0 To 107
+                For i = 0 To ch_Teki1_1_V18_108_En_T_Val3_0_0_MAX
                     If ch_Teki1_1_V18_108_En_T_Val3_0_0_active(Kazu_No, i) = 1 Then
                         tf = New Drawing2D.Matrix()
                         tf.RotateAt(CInt((135 + ch_Teki1_1_V18_108_En_T_Val3_0_0_dr(Kazu_No, i)) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_V18_108_En_T_Val3_0_0_x(Kazu_No, i)), CInt(ch_Teki1_1_V18_108_En_T_Val3_0_0_y(Kazu_No, i))))
@@ -76,7 +76,7 @@ Partial Public Class Form1
         Dim Kazu_No As Integer
         Dim i As Integer
         For Kazu_No = 0 To ch_Teki1_1_MAX
-            For i = 0 To 19
+            For i = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX
                 ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i) = 3830
                 ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i) = 355
                 ch_Teki1_1_Bw_U_V1_Val0_0_0_dx(Kazu_No, i) = 0
@@ -187,7 +187,7 @@ Partial Public Class Form1
         Dim Kazu_No As Integer
         Dim i As Integer
         For Kazu_No = 0 To ch_Teki1_1_MAX
-            For i = 0 To 19
+            For i = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX
                 If ch_Teki1_1_Bw_U_V1_Val0_0_0_active(Kazu_No, i) = 1 Then
                     ' The curve applies only on backgrounds 1 to 7 and for the listed enemy
                     ' indices. Any other active bullet keeps dr = 0, so cos = 1 and sin = 0, and
@@ -271,7 +271,7 @@ Partial Public Class Form1
             ' Only enemies 9 to 21, 28 to 30 and 34 to 45 are drawn, each group with its own
             ' sprite and size.
             For Kazu_No = 9 To 21
-                For i = 0 To 19
+                For i = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX
                     If ch_Teki1_1_Bw_U_V1_Val0_0_0_active(Kazu_No, i) = 1 Then
                         tf = New Drawing2D.Matrix()
                         ' dr is in radians and is converted to whole degrees, plus 180 so the
@@ -297,7 +297,7 @@ Partial Public Class Form1
                 Next i
             Next Kazu_No
             For Kazu_No = 28 To 30
-                For i = 0 To 19
+                For i = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX
                     If ch_Teki1_1_Bw_U_V1_Val0_0_0_active(Kazu_No, i) = 1 Then
                         tf = New Drawing2D.Matrix()
                         tf.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val0_0_0_dr(Kazu_No, i) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i)), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i))))
@@ -315,7 +315,7 @@ Partial Public Class Form1
                 Next i
             Next Kazu_No
             For Kazu_No = 34 To 45
-                For i = 0 To 19
+                For i = 0 To ch_Teki1_1_Bw_U_V1_Val0_0_0_MAX
                     If ch_Teki1_1_Bw_U_V1_Val0_0_0_active(Kazu_No, i) = 1 Then
                         tf = New Drawing2D.Matrix()
                         tf.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val0_0_0_dr(Kazu_No, i) * 180 / Math.PI), New Point(CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_x(Kazu_No, i)), CInt(ch_Teki1_1_Bw_U_V1_Val0_0_0_y(Kazu_No, i))))
@@ -342,7 +342,7 @@ Partial Public Class Form1
         Dim Kazu_No As Integer
         Dim i As Integer
         For Kazu_No = 0 To ch_Teki1_1_MAX
-            For i = 0 To 19
+            For i = 0 To ch_Teki1_1_Bw_U_V1_Val1_0_0_MAX
                 ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu_No, i) = 3830
                 ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu_No, i) = 355
                 ch_Teki1_1_Bw_U_V1_Val1_0_0_dx(Kazu_No, i) = 0

@@ -9,7 +9,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub InitTeki1_1_Bw_D_V1_Val2_0_0()
         For chara_Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For chara_Kazu1 As Integer = 0 To 19
+            For chara_Kazu1 As Integer = 0 To ch_Teki1_1_Bw_D_V1_Val2_0_0_MAX
                 ch_Teki1_1_Bw_D_V1_Val2_0_0_x(chara_Kazu0, chara_Kazu1) = 3830
                 ch_Teki1_1_Bw_D_V1_Val2_0_0_y(chara_Kazu0, chara_Kazu1) = 355
                 ch_Teki1_1_Bw_D_V1_Val2_0_0_dx(chara_Kazu0, chara_Kazu1) = 0
@@ -90,7 +90,7 @@ Partial Public Class Form1
 
     Private Sub MoveTeki1_1_Bw_D_V1_Val2_0_0()
         For chara_Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For chara_Kazu1 As Integer = 0 To 19
+            For chara_Kazu1 As Integer = 0 To ch_Teki1_1_Bw_D_V1_Val2_0_0_MAX
                 If ch_Teki1_1_Bw_D_V1_Val2_0_0_active(chara_Kazu0, chara_Kazu1) = 1 Then
                     If (m_Back_No >= 1 And m_Back_No <= 7) Then
                         If chara_Kazu0 = 28 Then
@@ -150,7 +150,7 @@ Partial Public Class Form1
         If (m_Back_No >= 1 And m_Back_No <= 7) Then
             ' Only enemy 28 is drawn, and only in stages 1 to 7.
             For chara_Kazu0 As Integer = 28 To 28
-                For chara_Kazu1 As Integer = 0 To 19
+                For chara_Kazu1 As Integer = 0 To ch_Teki1_1_Bw_D_V1_Val2_0_0_MAX
                     If ch_Teki1_1_Bw_D_V1_Val2_0_0_active(chara_Kazu0, chara_Kazu1) = 1 Then
                         Dim g As System.Drawing.Graphics
                         Dim matrix As New System.Drawing.Drawing2D.Matrix
@@ -185,7 +185,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub InitTeki1_1_C_V1_Val0_0_0()
         For chara_Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For chara_Kazu1 As Integer = 0 To 19
+            For chara_Kazu1 As Integer = 0 To ch_Teki1_1_C_V1_Val0_0_0_MAX
                 ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) = 3830
                 ch_Teki1_1_C_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) = 355
                 ch_Teki1_1_C_V1_Val0_0_0_dx(chara_Kazu0, chara_Kazu1) = 0
@@ -278,7 +278,7 @@ Partial Public Class Form1
 
     Private Sub MoveTeki1_1_C_V1_Val0_0_0()
         For chara_Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For chara_Kazu1 As Integer = 0 To 19
+            For chara_Kazu1 As Integer = 0 To ch_Teki1_1_C_V1_Val0_0_0_MAX
                 If ch_Teki1_1_C_V1_Val0_0_0_active(chara_Kazu0, chara_Kazu1) = 1 Then
                     ' No steering: the heading fixed at spawn is kept until the shot leaves.
                     ch_Teki1_1_C_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) += ch_Teki1_1_C_V1_Val0_0_0_dx(chara_Kazu0, chara_Kazu1) * Math.Cos(ch_Teki1_1_C_V1_Val0_0_0_dr(chara_Kazu0, chara_Kazu1))
@@ -314,7 +314,7 @@ Partial Public Class Form1
             ' The image depends on the enemy range: 0 to 2 and 22 to 27 share one image, 3 to 18
             ' use another, and 19 to 21 draw nothing.
             For chara_Kazu0 As Integer = 0 To 27
-                For chara_Kazu1 As Integer = 0 To 19
+                For chara_Kazu1 As Integer = 0 To ch_Teki1_1_C_V1_Val0_0_0_MAX
                     If ch_Teki1_1_C_V1_Val0_0_0_active(chara_Kazu0, chara_Kazu1) = 1 Then
                         Dim g As System.Drawing.Graphics
                         Dim matrix As New System.Drawing.Drawing2D.Matrix
@@ -342,7 +342,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub InitTeki1_1_U_V1_Val0_0_0()
         For chara_Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For chara_Kazu1 As Integer = 0 To 19
+            For chara_Kazu1 As Integer = 0 To ch_Teki1_1_U_V1_Val0_0_0_MAX
                 ch_Teki1_1_U_V1_Val0_0_0_x(chara_Kazu0, chara_Kazu1) = 3830
                 ch_Teki1_1_U_V1_Val0_0_0_y(chara_Kazu0, chara_Kazu1) = 355
                 ch_Teki1_1_U_V1_Val0_0_0_dx(chara_Kazu0, chara_Kazu1) = 0

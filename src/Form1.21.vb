@@ -32,7 +32,7 @@ Partial Public Class Form1
     Private Sub MoveTeki1_1_U_V1_Val0_0_0()
 
         For j = 0 To ch_Teki1_1_MAX Step 1
-            For k = 0 To 19
+            For k = 0 To ch_Teki1_1_U_V1_Val0_0_0_MAX
 
                 If ch_Teki1_1_U_V1_Val0_0_0_active(j, k) = 1 Then
 
@@ -173,7 +173,7 @@ Partial Public Class Form1
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             '弾
             For j = 9 To 21 Step 1
-                For k = 0 To 19 Step 1
+                For k = 0 To ch_Teki1_1_U_V1_Val0_0_0_MAX Step 1
                     If ch_Teki1_1_U_V1_Val0_0_0_active(j, k) = 1 Then
                         ' The rotation is 180 plus the heading in degrees. At the starting heading
                         ' of pi the total is 360, so the sprite is drawn as stored. CInt rounds
@@ -205,7 +205,7 @@ Partial Public Class Form1
             Next
 
             For j = 28 To 30 Step 1
-                For k = 0 To 19 Step 1
+                For k = 0 To ch_Teki1_1_U_V1_Val0_0_0_MAX Step 1
                     If ch_Teki1_1_U_V1_Val0_0_0_active(j, k) = 1 Then
                         Dim MD0 As New System.Drawing.Drawing2D.Matrix
                         '斜め座標用
@@ -231,7 +231,7 @@ Partial Public Class Form1
 
             '弾_Val0_0_0(S1_0.v04)
             For j = 34 To 45 Step 1
-                For k = 0 To 19 Step 1
+                For k = 0 To ch_Teki1_1_U_V1_Val0_0_0_MAX Step 1
                     If ch_Teki1_1_U_V1_Val0_0_0_active(j, k) = 1 Then
                         Dim MD0 As New System.Drawing.Drawing2D.Matrix
                         '斜め座標用
@@ -265,7 +265,7 @@ Partial Public Class Form1
         ' Every slot of every enemy starts parked at (3830, 355), speedless and inactive, and each
         ' enemy's volley counter starts at 0.
         For j = 0 To ch_Teki1_1_MAX Step 1
-            For k = 0 To 19 Step 1
+            For k = 0 To ch_Teki1_1_U_V1_Val1_0_0_MAX Step 1
                 ch_Teki1_1_U_V1_Val1_0_0_x(j, k) = 3830
                 ch_Teki1_1_U_V1_Val1_0_0_y(j, k) = 355
                 ch_Teki1_1_U_V1_Val1_0_0_dx(j, k) = 0
@@ -386,7 +386,7 @@ Partial Public Class Form1
     Private Sub MoveTeki1_1_U_V1_Val1_0_0()
 
         For j = 0 To ch_Teki1_1_MAX Step 1
-            For k = 0 To 19
+            For k = 0 To ch_Teki1_1_U_V1_Val1_0_0_MAX
 
                 If ch_Teki1_1_U_V1_Val1_0_0_active(j, k) = 1 Then
 

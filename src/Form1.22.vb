@@ -10,7 +10,7 @@ Partial Public Class Form1
 
 
             For i = 20 To 21
-                For t As Integer = 0 To 19
+                For t As Integer = 0 To ch_Teki1_1_U_V1_Val1_0_0_MAX
                     If Me.ch_Teki1_1_U_V1_Val1_0_0_active(i, t) = 1 Then
                         Dim MyMatrix As New Drawing2D.Matrix()
                         ' Same rotation rule as the other shot group: dr = π draws the image
@@ -35,7 +35,7 @@ Partial Public Class Form1
 
 
             For i = 28 To 28
-                For t As Integer = 0 To 19
+                For t As Integer = 0 To ch_Teki1_1_U_V1_Val1_0_0_MAX
                     If Me.ch_Teki1_1_U_V1_Val1_0_0_active(i, t) = 1 Then
                         Dim MyMatrix As New Drawing2D.Matrix()
                         MyMatrix.RotateAt(CType(180 + Me.ch_Teki1_1_U_V1_Val1_0_0_dr(i, t) * 180 / Math.PI, Integer), New Point(CType(Me.ch_Teki1_1_U_V1_Val1_0_0_x(i, t), Integer), CType(Me.ch_Teki1_1_U_V1_Val1_0_0_y(i, t), Integer)))
@@ -58,7 +58,7 @@ Partial Public Class Form1
 
 
             For i = 34 To 38
-                For t As Integer = 0 To 19
+                For t As Integer = 0 To ch_Teki1_1_U_V1_Val1_0_0_MAX
                     If Me.ch_Teki1_1_U_V1_Val1_0_0_active(i, t) = 1 Then
                         Dim MyMatrix As New Drawing2D.Matrix()
                         MyMatrix.RotateAt(CType(180 + Me.ch_Teki1_1_U_V1_Val1_0_0_dr(i, t) * 180 / Math.PI, Integer), New Point(CType(Me.ch_Teki1_1_U_V1_Val1_0_0_x(i, t), Integer), CType(Me.ch_Teki1_1_U_V1_Val1_0_0_y(i, t), Integer)))
@@ -81,7 +81,7 @@ Partial Public Class Form1
 
 
             For i = 43 To 45
-                For t As Integer = 0 To 19
+                For t As Integer = 0 To ch_Teki1_1_U_V1_Val1_0_0_MAX
                     If Me.ch_Teki1_1_U_V1_Val1_0_0_active(i, t) = 1 Then
                         Dim MyMatrix As New Drawing2D.Matrix()
                         MyMatrix.RotateAt(CType(180 + Me.ch_Teki1_1_U_V1_Val1_0_0_dr(i, t) * 180 / Math.PI, Integer), New Point(CType(Me.ch_Teki1_1_U_V1_Val1_0_0_x(i, t), Integer), CType(Me.ch_Teki1_1_U_V1_Val1_0_0_y(i, t), Integer)))
@@ -114,7 +114,7 @@ Partial Public Class Form1
         Dim i, t As Integer
 
         For i = 0 To ch_Teki1_1_MAX
-            For t = 0 To 19
+            For t = 0 To ch_Teki1_1_U_V1_Val2_0_0_MAX
                 ' 3830,355 is the parking spot for idle shots, the same spot
                 ' MoveTeki1_1_U_V1_Val2_0_0 uses when a shot leaves.
                 Me.ch_Teki1_1_U_V1_Val2_0_0_x(i, t) = 3830.0
@@ -232,7 +232,7 @@ Partial Public Class Form1
         Dim i, t As Integer
 
         For i = 0 To ch_Teki1_1_MAX
-            For t = 0 To 19
+            For t = 0 To ch_Teki1_1_U_V1_Val2_0_0_MAX
                 If Me.ch_Teki1_1_U_V1_Val2_0_0_active(i, t) = 1 Then
 
                     If Me.m_Back_No >= 1 And Me.m_Back_No <= 7 Then 'レベル別
@@ -374,7 +374,7 @@ Partial Public Class Form1
 
 
             For i = 28 To 28
-                For t As Integer = 0 To 19
+                For t As Integer = 0 To ch_Teki1_1_U_V1_Val2_0_0_MAX
                     If Me.ch_Teki1_1_U_V1_Val2_0_0_active(i, t) = 1 Then
                         Dim MyMatrix As New Drawing2D.Matrix()
                         ' With dr = π the angle is 180 + 180 = 360°, so a shot moving left is
@@ -402,7 +402,7 @@ Partial Public Class Form1
 
 
             For i = 34 To 38
-                For t As Integer = 0 To 19
+                For t As Integer = 0 To ch_Teki1_1_U_V1_Val2_0_0_MAX
                     If Me.ch_Teki1_1_U_V1_Val2_0_0_active(i, t) = 1 Then
                         Dim MyMatrix As New Drawing2D.Matrix()
                         MyMatrix.RotateAt(CType(180 + Me.ch_Teki1_1_U_V1_Val2_0_0_dr(i, t) * 180 / Math.PI, Integer), New Point(CType(Me.ch_Teki1_1_U_V1_Val2_0_0_x(i, t), Integer), CType(Me.ch_Teki1_1_U_V1_Val2_0_0_y(i, t), Integer)))
@@ -434,7 +434,7 @@ Partial Public Class Form1
         Dim i, t As Integer
 
         For i = 0 To ch_Teki1_1_MAX
-            For t = 0 To 19
+            For t = 0 To ch_Teki1_1_U_V1_Val3_0_0_MAX
                 Me.ch_Teki1_1_U_V1_Val3_0_0_x(i, t) = 3830.0
                 Me.ch_Teki1_1_U_V1_Val3_0_0_y(i, t) = 355.0
                 Me.ch_Teki1_1_U_V1_Val3_0_0_dx(i, t) = 0

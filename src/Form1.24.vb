@@ -17,7 +17,7 @@ Partial Public Class Form1
         ' This covers enemy indexes 0 to ch_Teki1_1_MAX inclusive with 20 slots each, so every
         ' array must hold at least that many entries.
         For Kazu_0 = 0 To ch_Teki1_1_MAX
-            For Kazu_1 = 0 To 19
+            For Kazu_1 = 0 To ch_Teki1_1_D_V1_Val1_0_0_MAX
                 ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1) = 3830
                 ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1) = 355
                 ch_Teki1_1_D_V1_Val1_0_0_dx(Kazu_0, Kazu_1) = 0
@@ -119,7 +119,7 @@ Partial Public Class Form1
     Private Sub MoveTeki1_1_D_V1_Val1_0_0()
         Dim Kazu_0, Kazu_1 As Integer
         For Kazu_0 = 0 To ch_Teki1_1_MAX
-            For Kazu_1 = 0 To 19
+            For Kazu_1 = 0 To ch_Teki1_1_D_V1_Val1_0_0_MAX
                 If (ch_Teki1_1_D_V1_Val1_0_0_active(Kazu_0, Kazu_1) = 1) Then
                     ' Only steering is limited to stages 1 to 7. The move, despawn and hit test
                     ' below run on any stage.
@@ -203,7 +203,7 @@ Partial Public Class Form1
 
         If (m_Back_No >= 1 And m_Back_No <= 7) Then
             For Kazu_0 = 20 To 21
-                For Kazu_1 = 0 To 19
+                For Kazu_1 = 0 To ch_Teki1_1_D_V1_Val1_0_0_MAX
                     If (ch_Teki1_1_D_V1_Val1_0_0_active(Kazu_0, Kazu_1) = 1) Then
                         m = New Matrix
                         ' The angle is 180 degrees plus the heading in degrees, rounded to whole
@@ -227,7 +227,7 @@ Partial Public Class Form1
             Next
 
             For Kazu_0 = 28 To 28
-                For Kazu_1 = 0 To 19
+                For Kazu_1 = 0 To ch_Teki1_1_D_V1_Val1_0_0_MAX
                     If (ch_Teki1_1_D_V1_Val1_0_0_active(Kazu_0, Kazu_1) = 1) Then
                         m = New Matrix
                         m.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val1_0_0_dr(Kazu_0, Kazu_1) * 180 / PI), New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1)), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1))))
@@ -245,7 +245,7 @@ Partial Public Class Form1
 
             'Short-cut Pattern
             For Kazu_0 = 43 To 45
-                For Kazu_1 = 0 To 19
+                For Kazu_1 = 0 To ch_Teki1_1_D_V1_Val1_0_0_MAX
                     If (ch_Teki1_1_D_V1_Val1_0_0_active(Kazu_0, Kazu_1) = 1) Then
                         m = New Matrix
                         m.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val1_0_0_dr(Kazu_0, Kazu_1) * 180 / PI), New Point(CInt(ch_Teki1_1_D_V1_Val1_0_0_x(Kazu_0, Kazu_1)), CInt(ch_Teki1_1_D_V1_Val1_0_0_y(Kazu_0, Kazu_1))))
@@ -272,7 +272,7 @@ Partial Public Class Form1
         Dim Kazu_0, Kazu_1 As Integer
 
         For Kazu_0 = 0 To ch_Teki1_1_MAX
-            For Kazu_1 = 0 To 19
+            For Kazu_1 = 0 To ch_Teki1_1_D_V1_Val2_0_0_MAX
                 ch_Teki1_1_D_V1_Val2_0_0_x(Kazu_0, Kazu_1) = 3830
                 ch_Teki1_1_D_V1_Val2_0_0_y(Kazu_0, Kazu_1) = 355
                 ch_Teki1_1_D_V1_Val2_0_0_dx(Kazu_0, Kazu_1) = 0
@@ -348,7 +348,7 @@ Partial Public Class Form1
     Private Sub MoveTeki1_1_D_V1_Val2_0_0()
         Dim Kazu_0, Kazu_1 As Integer
         For Kazu_0 = 0 To ch_Teki1_1_MAX
-            For Kazu_1 = 0 To 19
+            For Kazu_1 = 0 To ch_Teki1_1_D_V1_Val2_0_0_MAX
                 If (ch_Teki1_1_D_V1_Val2_0_0_active(Kazu_0, Kazu_1) = 1) Then
                     If (m_Back_No >= 1 And m_Back_No <= 7) Then
                         'Short-cut Pattern
@@ -403,7 +403,7 @@ Partial Public Class Form1
 
         If (m_Back_No >= 1 And m_Back_No <= 7) Then
             For Kazu_0 = 28 To 28
-                For Kazu_1 = 0 To 19
+                For Kazu_1 = 0 To ch_Teki1_1_D_V1_Val2_0_0_MAX
                     If (ch_Teki1_1_D_V1_Val2_0_0_active(Kazu_0, Kazu_1) = 1) Then
                         m = New Matrix
                         m.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val2_0_0_dr(Kazu_0, Kazu_1) * 180 / PI), New Point(CInt(ch_Teki1_1_D_V1_Val2_0_0_x(Kazu_0, Kazu_1)), CInt(ch_Teki1_1_D_V1_Val2_0_0_y(Kazu_0, Kazu_1))))
@@ -421,7 +421,7 @@ Partial Public Class Form1
 
             'Short-cut Pattern
             For Kazu_0 = 43 To 45
-                For Kazu_1 = 0 To 19
+                For Kazu_1 = 0 To ch_Teki1_1_D_V1_Val2_0_0_MAX
                     If (ch_Teki1_1_D_V1_Val2_0_0_active(Kazu_0, Kazu_1) = 1) Then
                         m = New Matrix
                         m.RotateAt(CInt(180 + ch_Teki1_1_D_V1_Val2_0_0_dr(Kazu_0, Kazu_1) * 180 / PI), New Point(CInt(ch_Teki1_1_D_V1_Val2_0_0_x(Kazu_0, Kazu_1)), CInt(ch_Teki1_1_D_V1_Val2_0_0_y(Kazu_0, Kazu_1))))
@@ -448,7 +448,7 @@ Partial Public Class Form1
         Dim Kazu_0, Kazu_1 As Integer
 
         For Kazu_0 = 0 To ch_Teki1_1_MAX
-            For Kazu_1 = 0 To 19
+            For Kazu_1 = 0 To ch_Teki1_1_D_V1_Val3_0_0_MAX
                 ch_Teki1_1_D_V1_Val3_0_0_x(Kazu_0, Kazu_1) = 3830
                 ch_Teki1_1_D_V1_Val3_0_0_y(Kazu_0, Kazu_1) = 355
                 ch_Teki1_1_D_V1_Val3_0_0_dx(Kazu_0, Kazu_1) = 0

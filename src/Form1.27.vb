@@ -31,7 +31,7 @@ Partial Public Class Form1
 
     Private Sub MoveTeki1_1_MJ_V3_Val0_0_0()
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 59
+            For ie1 As Integer = 0 To ch_Teki1_1_MJ_V3_Val0_0_0_MAX
                 If ch_Teki1_1_MJ_V3_Val0_0_0_active(ie0, ie1) = 1 Then
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
                         If ie0 >= 31 And ie0 <= 33 Then
@@ -88,7 +88,7 @@ Partial Public Class Form1
         Dim ie0, ie1 As Integer
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             For ie0 = 31 To 33
-                For ie1 = 0 To 59
+                For ie1 = 0 To ch_Teki1_1_MJ_V3_Val0_0_0_MAX
                     If ch_Teki1_1_MJ_V3_Val0_0_0_active(ie0, ie1) = 1 Then
                         Dim g As Graphics
                         Dim mat As New System.Drawing.Drawing2D.Matrix()
@@ -118,7 +118,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub InitTeki1_1_V5_Val0_0_0()
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 99
+            For ie1 As Integer = 0 To ch_Teki1_1_V5_Val0_0_0_MAX
                 ch_Teki1_1_V5_Val0_0_0_x(ie0, ie1) = 3830
                 ch_Teki1_1_V5_Val0_0_0_y(ie0, ie1) = 355
                 ch_Teki1_1_V5_Val0_0_0_dx(ie0, ie1) = 0
@@ -251,7 +251,7 @@ Partial Public Class Form1
 
     Private Sub MoveTeki1_1_V5_Val0_0_0()
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 99
+            For ie1 As Integer = 0 To ch_Teki1_1_V5_Val0_0_0_MAX
                 If ch_Teki1_1_V5_Val0_0_0_active(ie0, ie1) = 1 Then
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
                         If ie0 = 28 Or ie0 = ch_Teki1_1_MAX Then
@@ -323,7 +323,7 @@ Partial Public Class Form1
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             ' Rows 28..38 are drawn only in stages 1..7.
             For ie0 = 28 To 38
-                For ie1 = 0 To 99
+                For ie1 = 0 To ch_Teki1_1_V5_Val0_0_0_MAX
                     If ch_Teki1_1_V5_Val0_0_0_active(ie0, ie1) = 1 Then
                         Dim g As Graphics
                         Dim mat As New System.Drawing.Drawing2D.Matrix()
@@ -350,7 +350,7 @@ Partial Public Class Form1
         End If
         ' This single-row loop draws the ch_Teki1_1_MAX row regardless of stage.
         For ie0 = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-            For ie1 = 0 To 99
+            For ie1 = 0 To ch_Teki1_1_V5_Val0_0_0_MAX
                 If ch_Teki1_1_V5_Val0_0_0_active(ie0, ie1) = 1 Then
                     Dim g As Graphics
                     Dim mat As New System.Drawing.Drawing2D.Matrix()
@@ -371,7 +371,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub InitTeki1_1_V5_Val1_0_0()
         For ie0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 99
+            For ie1 As Integer = 0 To ch_Teki1_1_V5_Val1_0_0_MAX
                 ch_Teki1_1_V5_Val1_0_0_x(ie0, ie1) = 3830
                 ch_Teki1_1_V5_Val1_0_0_y(ie0, ie1) = 355
                 ch_Teki1_1_V5_Val1_0_0_dx(ie0, ie1) = 0

@@ -101,7 +101,7 @@ Partial Public Class Form1
 
         For Kazu0 = 0 To ch_Teki1_1_MAX
 
-            For ie1 = 0 To 99
+            For ie1 = 0 To ch_Teki1_1_V5_Val1_0_0_MAX
 
                 If ch_Teki1_1_V5_Val1_0_0_active(Kazu0, ie1) = 1 Then
 
@@ -215,7 +215,7 @@ Partial Public Class Form1
             ' Only the last kind is drawn, matching the only kind that launches and steers.
             For Kazu0 = ch_Teki1_1_MAX To ch_Teki1_1_MAX
 
-                For ie1 = 0 To 99
+                For ie1 = 0 To ch_Teki1_1_V5_Val1_0_0_MAX
 
                     If ch_Teki1_1_V5_Val1_0_0_active(Kazu0, ie1) = 1 Then
 
@@ -265,7 +265,7 @@ Partial Public Class Form1
 
         For Kazu0 = 0 To ch_Teki1_1_MAX
 
-            For N = 0 To 99
+            For N = 0 To ch_Teki1_1_MJ_V5_Val0_0_0_MAX
 
                 ch_Teki1_1_MJ_V5_Val0_0_0_x(Kazu0, N) = 3830
                 ch_Teki1_1_MJ_V5_Val0_0_0_y(Kazu0, N) = 355
@@ -507,7 +507,7 @@ Partial Public Class Form1
 
         For Kazu0 = 0 To ch_Teki1_1_MAX
 
-            For ie1 = 0 To 99
+            For ie1 = 0 To ch_Teki1_1_MJ_V5_Val0_0_0_MAX
 
                 If ch_Teki1_1_MJ_V5_Val0_0_0_active(Kazu0, ie1) = 1 Then
 
@@ -622,7 +622,7 @@ Partial Public Class Form1
             ' Only kinds 31 to 38 are drawn. They are the only kinds Put gives a start position.
             For Kazu0 = 31 To 38
 
-                For ie1 = 0 To 99
+                For ie1 = 0 To ch_Teki1_1_MJ_V5_Val0_0_0_MAX
 
                     If ch_Teki1_1_MJ_V5_Val0_0_0_active(Kazu0, ie1) = 1 Then
 

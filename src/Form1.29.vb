@@ -189,7 +189,7 @@ Partial Public Class Form1
         Dim ie0 As Integer
         Dim ie1 As Integer
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 179
+            For ie1 = 0 To ch_Teki1_1_V9_Val0_0_0_MAX
                 ch_Teki1_1_V9_Val0_0_0_x(ie0, ie1) = 3830
                 ch_Teki1_1_V9_Val0_0_0_y(ie0, ie1) = 355
                 ch_Teki1_1_V9_Val0_0_0_dx(ie0, ie1) = 0
@@ -310,7 +310,7 @@ Partial Public Class Form1
         Dim ie0 As Integer
         Dim ie1 As Integer
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 179
+            For ie1 = 0 To ch_Teki1_1_V9_Val0_0_0_MAX
                 If ch_Teki1_1_V9_Val0_0_0_active(ie0, ie1) = 1 Then
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
                         If ie0 = ch_Teki1_1_MAX Then
@@ -376,7 +376,7 @@ Partial Public Class Form1
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             ' Only row ch_Teki1_1_MAX fires V9 shots, so only that row is drawn.
             For ie0 = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For ie1 = 0 To 179
+                For ie1 = 0 To ch_Teki1_1_V9_Val0_0_0_MAX
                     If ch_Teki1_1_V9_Val0_0_0_active(ie0, ie1) = 1 Then
                         Dim Mtx1 As New System.Drawing.Drawing2D.Matrix
                         Mtx1.RotateAt(CInt(180 + ch_Teki1_1_V9_Val0_0_0_dr(ie0, ie1) * 180 / Math.PI),
@@ -403,7 +403,7 @@ Partial Public Class Form1
         Dim ie0 As Integer
         Dim ie1 As Integer
         For ie0 = 0 To ch_Teki1_1_MAX
-            For ie1 = 0 To 179
+            For ie1 = 0 To ch_Teki1_1_V9_Val1_0_0_MAX
                 ch_Teki1_1_V9_Val1_0_0_x(ie0, ie1) = 3830
                 ch_Teki1_1_V9_Val1_0_0_y(ie0, ie1) = 355
                 ch_Teki1_1_V9_Val1_0_0_dx(ie0, ie1) = 0

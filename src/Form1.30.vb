@@ -25,7 +25,7 @@ Partial Public Class Form1
 
         ' The arrays must be at least 57 by 180, because both bounds are inclusive.
         For a1 As Integer = 0 To ch_Teki1_1_MAX
-            For a2 As Integer = 0 To 179
+            For a2 As Integer = 0 To ch_Teki1_1_V9_Val1_0_0_MAX
 
                 If ch_Teki1_1_V9_Val1_0_0_active(a1, a2) = 1 Then
 
@@ -134,7 +134,7 @@ Partial Public Class Form1
         If m_Back_No >= 1 And m_Back_No <= 7 Then
 
             For a1 As Integer = ch_Teki1_1_MAX To ch_Teki1_1_MAX
-                For a2 As Integer = 0 To 179
+                For a2 As Integer = 0 To ch_Teki1_1_V9_Val1_0_0_MAX
 
                     If ch_Teki1_1_V9_Val1_0_0_active(a1, a2) = 1 Then
 

@@ -433,7 +433,7 @@ Partial Public Class Form1
                 ' The inner dimension is fixed at 0 to 7, so these arrays need at least 8 entries
                 ' there. With both MAX values at 9, the loops set 10 × 10 × 8 = 800 entries in
                 ' each of the six tables.
-                For sentaku_No = 0 To 7
+                For sentaku_No = 0 To ch_Jiki1_1_Stb1_1_Shot1_1_MAX
 
                     '-----------------------------------
 

@@ -55,7 +55,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub MoveTeki1_1_Bw_U_V1_Val1_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 19
+            For ie1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val1_0_0_MAX
                 If ch_Teki1_1_Bw_U_V1_Val1_0_0_active(Kazu0, ie1) = 1 Then
                     If m_Back_No >= 1 And m_Back_No <= 7 _
                        And (Kazu0 = 19 Or Kazu0 = 28 Or (Kazu0 >= 34 And Kazu0 <= 38) Or (Kazu0 >= 43 And Kazu0 <= 45)) Then
@@ -126,7 +126,7 @@ Partial Public Class Form1
     Private Sub DrawTeki1_1_Bw_U_V1_Val1_0_0(ByVal CanvasWork As Bitmap)
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             For Kazu0 As Integer = 19 To 19
-                For ie1 As Integer = 0 To 19
+                For ie1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val1_0_0_MAX
                     If ch_Teki1_1_Bw_U_V1_Val1_0_0_active(Kazu0, ie1) = 1 Then
                         Dim mtx As New System.Drawing.Drawing2D.Matrix
                         ' CInt rounds the angle to whole degrees, so the sprite turns in 1° steps
@@ -146,7 +146,7 @@ Partial Public Class Form1
             Next Kazu0
 
             For Kazu0 As Integer = 28 To 28
-                For ie1 As Integer = 0 To 19
+                For ie1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val1_0_0_MAX
                     If ch_Teki1_1_Bw_U_V1_Val1_0_0_active(Kazu0, ie1) = 1 Then
                         Dim mtx As New System.Drawing.Drawing2D.Matrix
                         mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) * 180 / Math.PI), New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1))))
@@ -163,7 +163,7 @@ Partial Public Class Form1
             Next Kazu0
 
             For Kazu0 As Integer = 34 To 38
-                For ie1 As Integer = 0 To 19
+                For ie1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val1_0_0_MAX
                     If ch_Teki1_1_Bw_U_V1_Val1_0_0_active(Kazu0, ie1) = 1 Then
                         Dim mtx As New System.Drawing.Drawing2D.Matrix
                         mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) * 180 / Math.PI), New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1))))
@@ -179,7 +179,7 @@ Partial Public Class Form1
             Next Kazu0
 
             For Kazu0 As Integer = 43 To 45
-                For ie1 As Integer = 0 To 19
+                For ie1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val1_0_0_MAX
                     If ch_Teki1_1_Bw_U_V1_Val1_0_0_active(Kazu0, ie1) = 1 Then
                         Dim mtx As New System.Drawing.Drawing2D.Matrix
                         mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val1_0_0_dr(Kazu0, ie1) * 180 / Math.PI), New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val1_0_0_y(Kazu0, ie1))))
@@ -205,7 +205,7 @@ Partial Public Class Form1
         ' Resets all 20 shot slots for enemy indices 0 to ch_Teki1_1_MAX inclusive. The arrays
         ' need upper bounds of at least ch_Teki1_1_MAX and 19.
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 19
+            For ie1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val2_0_0_MAX
                 ch_Teki1_1_Bw_U_V1_Val2_0_0_x(Kazu0, ie1) = 383 * 10
                 ch_Teki1_1_Bw_U_V1_Val2_0_0_y(Kazu0, ie1) = 355
                 ch_Teki1_1_Bw_U_V1_Val2_0_0_dx(Kazu0, ie1) = 0
@@ -269,7 +269,7 @@ Partial Public Class Form1
 #Region "Move"
     Private Sub MoveTeki1_1_Bw_U_V1_Val2_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 19
+            For ie1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val2_0_0_MAX
                 If ch_Teki1_1_Bw_U_V1_Val2_0_0_active(Kazu0, ie1) = 1 Then
                     If m_Back_No >= 1 And m_Back_No <= 7 Then
                         If Kazu0 = 28 Then
@@ -321,7 +321,7 @@ Partial Public Class Form1
     Private Sub DrawTeki1_1_Bw_U_V1_Val2_0_0(ByVal CanvasWork As Bitmap)
         If m_Back_No >= 1 And m_Back_No <= 7 Then
             For Kazu0 As Integer = 28 To 28
-                For ie1 As Integer = 0 To 19
+                For ie1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val2_0_0_MAX
                     If ch_Teki1_1_Bw_U_V1_Val2_0_0_active(Kazu0, ie1) = 1 Then
                         Dim mtx As New System.Drawing.Drawing2D.Matrix
                         mtx.RotateAt(CInt(180 + ch_Teki1_1_Bw_U_V1_Val2_0_0_dr(Kazu0, ie1) * 180 / Math.PI), New System.Drawing.Point(CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_x(Kazu0, ie1)), CInt(ch_Teki1_1_Bw_U_V1_Val2_0_0_y(Kazu0, ie1))))
@@ -347,7 +347,7 @@ Partial Public Class Form1
     '=========================================================================
     Private Sub InitTeki1_1_Bw_U_V1_Val3_0_0()
         For Kazu0 As Integer = 0 To ch_Teki1_1_MAX
-            For ie1 As Integer = 0 To 19
+            For ie1 As Integer = 0 To ch_Teki1_1_Bw_U_V1_Val3_0_0_MAX
                 ch_Teki1_1_Bw_U_V1_Val3_0_0_x(Kazu0, ie1) = 383 * 10
                 ch_Teki1_1_Bw_U_V1_Val3_0_0_y(Kazu0, ie1) = 355
                 ch_Teki1_1_Bw_U_V1_Val3_0_0_dx(Kazu0, ie1) = 0
