@@ -11,7 +11,6 @@ Partial Public Class Form1
 	''' the score text.
 	''' </summary>
 	Private Sub DisplayScoreRanking1_1_1(ByVal CanvasWork As Bitmap, ByVal Suu7001 As Integer, ByVal Suu7500 As Integer, ByVal Color_Y As System.Drawing.Color)
-		Dim g As Graphics = Graphics.FromImage(CanvasWork)
 		' Only background numbers 1 to 7 show the banner. Any other m_Back_No draws nothing, even
 		' inside the time window.
 		If (m_Back_No >= 1) And (m_Back_No <= 7) Then
@@ -19,6 +18,7 @@ Partial Public Class Form1
             ' 6 px left per tick. With 8500..9000 it starts at X = 1389 and ends at 1389 - 6 * 500
             ' = -1611.
             If (m_GameTime >= Suu7001) And (m_GameTime <= Suu7500) Then
+                Dim g As Graphics = Graphics.FromImage(CanvasWork)
                 ' The header strip is placed 300 px right of the base X, at the top (Y = 60), so
                 ' it spans base+300 to base+800. Source and destination are both 500x50, so the
                 ' top-left 500x50 of the image is copied unscaled.
@@ -151,10 +151,10 @@ Partial Public Class Form1
                 If m_Jiki_No = 3 Then
                     g.DrawImage(PicLayerCg14_3.Image, New Rectangle(New Point((1389 - (6 * (m_GameTime - Suu7001))) + 800 + 400, 60), New Size(270, 600)), New Rectangle(New Point(0, 0), New Size(270, 600)), GraphicsUnit.Pixel)
                 End If
+                g.Dispose()
             End If
 		End If
 		
-		g.Dispose()
 	End Sub
 	''' <summary>
 	''' Chooses the text colour for the current ship and runs the banner over ticks 8500 to 9000

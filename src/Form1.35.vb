@@ -31,11 +31,11 @@ Partial Public Class Form1
     ''' ship number.
     ''' </summary>
     Private Sub Draw_Gage1_1_1(ByVal CanvasWork As Bitmap)
-        Dim g As Graphics = Graphics.FromImage(CanvasWork)
         '   ==================================================================================================
 
         If (m_GameTime >= 101 + 100) Then
             If (m_Gage_On = 1) Then
+                Dim g As Graphics = Graphics.FromImage(CanvasWork)
                 Dim Poi1 As Font
                 Dim Poi2 As SolidBrush
                 Dim Poi3 As Point
@@ -233,9 +233,9 @@ Partial Public Class Form1
                 Next
                 Poi5_1.Dispose() : Poi5_2.Dispose() : Poi5_4.Dispose() : Poi5_5.Dispose() : Poi5_6.Dispose() : Poi5_7.Dispose()
                 Poi5_9.Dispose() : Poi5A1.Dispose() : Poi6.Dispose() : Poi7.Dispose() : Poi9.Dispose() : Poi10.Dispose()
+                g.Dispose()
             End If
         End If
-        g.Dispose()
     End Sub
 
     ''' <summary>
@@ -270,7 +270,6 @@ Partial Public Class Form1
     ''' then restores the ship with 10 lives once frame 181 is reached.
     ''' </summary>
     Private Sub DisplayGameOver1_1_1(ByVal CanvasWork As Bitmap)
-        Dim g As Graphics = Graphics.FromImage(CanvasWork)
         '   ==================================================================================================
         Dim Moji1 As String
         Dim Poi1 As Font
@@ -289,8 +288,9 @@ Partial Public Class Form1
                 ' Each Next(10) returns 0 to 9, so the text shakes up to 9 px either way around
                 ' (530, 300).
                 Poi3 = New Point(530 + Rnd.Next(10) - Rnd.Next(10), 300 + Rnd.Next(10) - Rnd.Next(10))
+                Dim g As Graphics = Graphics.FromImage(CanvasWork)
                 g.DrawString(Moji1, Poi1, Poi2, Poi3)
-                Poi1.Dispose() : Poi2.Dispose()
+                g.Dispose() : Poi1.Dispose() : Poi2.Dispose()
             End If
 
             ' A ship number outside 1 to 3 shows the text but no picture.
@@ -319,7 +319,6 @@ Partial Public Class Form1
             End If
         End If
 
-        g.Dispose()
     End Sub
 
     ''' <summary>
